@@ -1,0 +1,589 @@
+Imports System.IO, System.Text, Microsoft.Win32
+Imports System.ComponentModel
+Imports ComponentFactory.Krypton.Toolkit
+
+Partial Public Class FrmMain
+    Inherits Form
+
+#Region " Declarations "
+
+#End Region
+
+#Region " Registry - Delete a entry "
+
+    ''' <summary>
+    ''' Removes the selected entry after a Yes answer. The store touched depends on ListOrigin:
+    ''' OriginList(0) deletes a value under UserRootKey\RegSubKey, OriginList(2) deletes a file or
+    ''' folder at ListType\ListName, and any other origin deletes a subkey tree under
+    ''' HKEY_LOCAL_MACHINE\RegSubKey.
+    ''' </summary>
+    Private Sub DeleteEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
+        If ListItem < 0 Then ListItem = 0
+
+        Dim result As DialogResult = MessageBox.Show( _
+            Language.MsgQuestion & ListName, _
+            My.Application.Info.Description, _
+            MessageBoxButtons.YesNo, _
+            MessageBoxIcon.Exclamation, _
+            MessageBoxDefaultButton.Button1)
+
+        If result = Windows.Forms.DialogResult.Yes Then
+            Try
+                Dim key As RegistryKey
+
+                If ListOrigin = Language.OriginList(0) Then
+
+                    key = UserRootKey.OpenSubKey(RegSubKey, True)
+                    ' With throwOnMissingValue False, a value that is already gone is not an
+                    ' error. If the key itself is absent, OpenSubKey returns Nothing and the next
+                    ' call throws into the catch.
+                    key.DeleteValue(ListName, False)
+                    key.Close()
+
+                ElseIf ListOrigin = Language.OriginList(2) Then
+
+                    If IO.File.Exists(ListType & "\" & ListName) Then
+                        IO.File.Delete(ListType & "\" & ListName)
+                    ElseIf IO.Directory.Exists(ListType & "\" & ListName) Then
+                        ' Without the recursive flag only an empty folder is removed; a non-empty
+                        ' one throws and is reported by the catch.
+                        IO.Directory.Delete(ListType & "\" & ListName)
+                    Else
+                        MessageBox.Show( _
+                            Language.MsgBadPath, _
+                            My.Application.Info.Description, _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Error, _
+                            MessageBoxDefaultButton.Button1)
+                    End If
+
+                Else
+
+                    key = Registry.LocalMachine.OpenSubKey(RegSubKey, True)
+                    ' Needs write access to HKEY_LOCAL_MACHINE, so without elevation the open or
+                    ' the delete fails and MsgBadPath is shown. A missing subkey is not an error
+                    ' here.
+                    key.DeleteSubKeyTree(ListName, False)
+                    key.Close()
+
+                End If
+
+            Catch ex As Exception
+                MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End Try
+            ' The list is reloaded whether the delete worked or failed.
+            MenuItemTwo.PerformClick()
+        End If
+    End Sub
+
+#End Region
+
+#Region " Registry - Disable and Enable "
+
+    ''' <summary>
+    ''' While the button text reads MsgAction1 the entry is disabled, otherwise it is re-enabled.
+    ''' Registry values of OriginList(0) go to RegStrName on disable and to RegSubKey1 on enable.
+    ''' Files and folders move between the Startup folders and StartupOff or CommonStartupOff.
+    ''' </summary>
+    Private Sub ToggleStartupEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
+        If ListItem < 0 Then ListItem = 0
+
+        If ButtonSpecSeven.Text = Language.MsgAction1 Then
+
+            ' Disabling needs StartupMaster.dll beside the executable. Without it nothing moves,
+            ' MsgBadCore is shown, and Exit Sub skips the reload.
+            If IO.File.Exists(Application.StartupPath & "\StartupMaster.dll") Then
+
+                Try
+
+                    If ListOrigin = Language.OriginList(0) Then
+
+                        ' The copy is written before the original is deleted, so a failure between
+                        ' the two steps leaves the entry in both places rather than in neither.
+                        Dim key As RegistryKey = UserRootKey.CreateSubKey(RegStrName, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                        key.SetValue(ListName, ListPath, Microsoft.Win32.RegistryValueKind.String)
+                        key = UserRootKey.OpenSubKey(RegSubKey, True)
+                        key.DeleteValue(ListName, False)
+                        key.Close()
+
+                    Else
+
+                        If IO.File.Exists(ListType & "\" & ListName) Then
+                            ' Only the per-user and common Startup folders are handled; an item in
+                            ' any other folder matches neither branch and is left as it is.
+                            If ListType = Environment.GetFolderPath(Environment.SpecialFolder.Startup) Then
+                                ' The folder for disabled items is created on first use, because
+                                ' File.Move needs an existing target directory.
+                                If Not IO.Directory.Exists(StartupOff) Then
+                                    IO.Directory.CreateDirectory(StartupOff)
+                                End If
+                                ' File.Move throws if a file of that name already exists in
+                                ' StartupOff; the catch then shows MsgBadPath.
+                                File.Move(ListType & "\" & ListName, StartupOff & "\" & ListName)
+                            ElseIf ListType = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) Then
+                                If Not Directory.Exists(CommonStartupOff) Then
+                                    Directory.CreateDirectory(CommonStartupOff)
+                                End If
+                                File.Move(ListType & "\" & ListName, CommonStartupOff & "\" & ListName)
+                            End If
+                        ElseIf IO.Directory.Exists(ListType & "\" & ListName) Then
+                            If ListType = Environment.GetFolderPath(Environment.SpecialFolder.Startup) Then
+                                If Not IO.Directory.Exists(StartupOff) Then
+                                    IO.Directory.CreateDirectory(StartupOff)
+                                End If
+                                IO.Directory.Move(ListType & "\" & ListName, StartupOff & "\" & ListName)
+                            ElseIf ListType = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) Then
+                                If Not IO.Directory.Exists(CommonStartupOff) Then
+                                    IO.Directory.CreateDirectory(CommonStartupOff)
+                                End If
+                                IO.Directory.Move(ListType & "\" & ListName, CommonStartupOff & "\" & ListName)
+                            End If
+                        Else
+                            MessageBox.Show( _
+                            Language.MsgBadPath, _
+                            My.Application.Info.Description, _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Error, _
+                            MessageBoxDefaultButton.Button1)
+                        End If
+
+                    End If
+                Catch ex As Exception
+                    MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                End Try
+
+            Else
+                MessageBox.Show(Language.MsgBadCore, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                Exit Sub
+            End If
+
+        Else
+
+            Try
+
+                If ListOrigin = Language.OriginList(0) Then
+
+                    ' Re-enabling writes the value under RegSubKey1 and then removes it from
+                    ' RegStrName.
+                    Dim key As RegistryKey = UserRootKey.CreateSubKey(RegSubKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                    key.SetValue(ListName, ListPath, Microsoft.Win32.RegistryValueKind.String)
+                    key = UserRootKey.OpenSubKey(RegStrName, True)
+                    key.DeleteValue(ListName, False)
+                    key.Close()
+
+                ElseIf IO.File.Exists(ListType & "\" & ListName) Then
+
+                    ' Only items that sit in StartupOff or CommonStartupOff are moved back.
+                    If ListType = StartupOff Then
+                        File.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & ListName)
+                    ElseIf ListType = CommonStartupOff Then
+                        File.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\" & ListName)
+                    End If
+
+                ElseIf IO.Directory.Exists(ListType & "\" & ListName) Then
+
+                    If ListType = StartupOff Then
+                        IO.Directory.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & ListName)
+                    ElseIf ListType = CommonStartupOff Then
+                        IO.Directory.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\" & ListName)
+                    End If
+
+                Else
+                    MessageBox.Show( _
+                    Language.MsgBadPath, _
+                    My.Application.Info.Description, _
+                    MessageBoxButtons.OK, _
+                    MessageBoxIcon.Error, _
+                    MessageBoxDefaultButton.Button1)
+                End If
+
+            Catch ex As Exception
+                MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End Try
+
+        End If
+
+        MenuItemTwo.PerformClick()
+    End Sub
+
+#End Region
+
+#Region " Registry - Run a entry "
+
+    ''' <summary>
+    ''' Shell runs ListPath as a command line. If that fails, the path in subitem 7 is opened with
+    ''' Process.Start, which goes through the shell's file associations.
+    ''' </summary>
+    Private Sub RunEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
+        ' A negative ListItem becomes 0, so the first row is used when nothing is selected.
+        If ListItem < 0 Then ListItem = 0
+
+        Try
+            ' Wait is False, so the call returns at once and the -1 timeout has no effect.
+            Shell(ListPath, AppWinStyle.NormalFocus, False, -1)
+        Catch ex As Exception
+            Try
+                Process.Start(FileList.Items(ListItem).SubItems(7).Text)
+            Catch ex2 As Exception
+                MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End Try
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region " Registry - Add a new entry "
+
+    Private Sub ShowAddDialog(ByVal e As Object, ByVal [as] As System.EventArgs)
+        ' Adding works only while ButtonSpecOne is enabled; otherwise this handler does nothing.
+        If ButtonSpecOne.Enabled = ButtonEnabled.[True] Then
+
+            If ListItem < 0 Then ListItem = 0
+            If FrmAdd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                MenuItemTwo.PerformClick()
+            End If
+
+        End If
+
+    End Sub
+
+#End Region
+
+#Region " Registry - Backup a entry "
+
+    ''' <summary>
+    ''' Writes BackupDir\ListName.reg and replaces any earlier backup with the same name. For
+    ''' OriginList(0) the file is written here; for OriginList(1) and OriginList(4) regedit exports
+    ''' the key.
+    ''' </summary>
+    Private Sub ExportScript(ByVal e As Object, ByVal [as] As System.EventArgs)
+        If Not Directory.Exists(BackupDir) Then Directory.CreateDirectory(BackupDir)
+        ' ListName becomes the file name unchanged, so characters that are invalid in file names
+        ' make the write throw and MsgBackupError is shown.
+        Dim path As String = BackupDir & "\" & ListName & ".reg"
+        If File.Exists(path) Then File.Delete(path)
+
+        Try
+            If ListOrigin = Language.OriginList(0) Then
+
+                ' In .reg string data, backslash and double quote are escaped with a backslash.
+                ' For example, "C:\App\a.exe" /s becomes \"C:\\App\\a.exe\" /s. Backslashes are
+                ' doubled first; otherwise the backslashes added before the quotes would be
+                ' doubled as well.
+                Dim line1 As String = ListPath.Replace("\", "\\").Replace("""", "\""")
+
+                Dim sw As New StreamWriter(path)
+                With sw
+                    ' Regedit imports the file only if this header is the first line.
+                    .WriteLine("Windows Registry Editor Version 5.00")
+                    .WriteLine("")
+                    ' ToString on a RegistryKey gives its full name, for example
+                    ' HKEY_CURRENT_USER, followed here by the subkey path.
+                    .WriteLine("[" & UserRootKey.ToString & "\" & RegSubKey & "]")
+                    .WriteLine("""" & ListName & """=" & _
+                                    """" & line1 & """")
+                    .Close()
+                End With
+
+            ElseIf ListOrigin = Language.OriginList(1) OrElse ListOrigin = Language.OriginList(4) Then
+
+                Dim line2 As String = UserRootKey.ToString & "\" & RegSubKey & "\" & ListName
+                ' Quotes are stripped from the file path and the key name before each is wrapped
+                ' in quotes, so neither can split the arguments. Shell does not wait, so the
+                ' message below appears before regedit finishes writing the file.
+                Shell((SystemRegeditPath & """") & path.Replace("""", "") & """ """ & line2.Replace("""", "") & """", AppWinStyle.Hide, False, -1)
+
+            End If
+
+            MessageBox.Show(Language.MsgBackupSuccess & path, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        Catch ex As Exception
+            MessageBox.Show(Language.MsgBackupError, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region " Open settings "
+
+    Private Sub OpenSettingsDialog(ByVal e As Object, ByVal [as] As System.EventArgs)
+
+        ' The second item of cmbRegistry is preselected every time the dialog opens.
+        FormRegedit.cmbRegistry.SelectedIndex = 1
+        If FormRegedit.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            MenuItemTwo.PerformClick()
+        End If
+
+    End Sub
+
+#End Region
+
+#Region " Open selected item "
+
+    Private Sub OpenSelectedItem(ByVal e As Object, ByVal [as] As System.EventArgs)
+        If ListItem < 0 Then ListItem = 0
+
+        Try
+            ' Errors are ignored; a path that cannot be opened does nothing.
+            RunShellExecute(FileList.Items(ListItem).SubItems(7).Text)
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+#End Region
+
+    Private Sub OpenHomepage(ByVal e As Object, ByVal [as] As System.EventArgs)
+
+        Try
+            My.Computer.Registry.SetValue("", "", "" & UserRootKey.ToString & "\" & RegSubKey, Microsoft.Win32.RegistryValueKind.String)
+            Process.Start("")
+        Catch ex As System.ComponentModel.Win32Exception
+            MessageBox.Show("", My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+
+    End Sub
+
+#Region " Open browser with a search "
+
+    Private Sub SearchOnline(ByVal e As Object, ByVal [as] As System.EventArgs)
+
+        Try
+            ' The entry name is appended in quotes directly after SearchEngine, so SearchEngine
+            ' must end where a query term can follow. A prefix ending in q= with the name Foo
+            ' gives q="Foo".
+            Process.Start(SearchEngine & """" & ListName & """")
+        Catch ex As System.ComponentModel.Win32Exception
+            MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region " Open containing folder "
+
+    ''' <summary>
+    ''' For a file, its parent folder opens; for a folder, the folder itself opens. A path that is
+    ''' neither does nothing and shows no message.
+    ''' </summary>
+    Private Sub OpenContainingFolder(ByVal e As Object, ByVal [as] As System.EventArgs)
+        If ListItem < 0 Then ListItem = 0
+
+        Dim subitemText As String = FileList.Items(ListItem).SubItems(7).Text
+
+        Try
+            If File.Exists(subitemText) Then
+                Process.Start(My.Computer.FileSystem.GetFileInfo(subitemText).DirectoryName)
+            ElseIf Directory.Exists(subitemText) Then
+                Process.Start(subitemText)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Export "
+
+    ' Export style
+    Private Sub ExportReport(ByVal e As Object, ByVal [as] As System.EventArgs)
+        ' Layout: a header, then one block per row with columns 1 to 6 as "Name: value.", a line
+        ' holding "." after each item, and finally the row count.
+        Dim ParsedReport As New StringBuilder("StartupMaster Report")
+
+        ParsedReport.AppendLine()
+        ParsedReport.AppendLine("############################################################################")
+        ParsedReport.AppendLine("# Generated by " & My.Application.Info.Description & " ##############################################")
+        ParsedReport.AppendLine("############################################################################")
+        With ParsedReport
+            .AppendLine("Report: " & My.Application.Info.ProductName & " on " & DateTime.Now.ToShortDateString & ".")
+        End With
+
+        For i As Integer = 0 To FileList.Items.Count - 1
+            ParsedReport.AppendLine(vbTab & "Item: " & FileList.Items(i).Text & ".")
+
+            ' Column 0 is already printed as the item text, and column 7 is not included.
+            For i2 As Integer = 1 To 6
+                With ParsedReport
+                    .AppendLine(vbTab & vbTab & FileList.Columns(i2).Text & ": " & FileList.Items(i).SubItems(i2).Text & ".")
+                End With
+            Next
+            ParsedReport.AppendLine(".")
+        Next
+
+        ' For twelve rows this line reads ",12".
+        ParsedReport.AppendLine("," & FileList.Items.Count)
+        ParsedReport.AppendLine("############################################################################")
+        ParsedReport.AppendLine("############################################################################")
+
+        If SaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' Encoding.Default is the system ANSI code page, so characters outside it do not
+            ' survive. The saved file is then opened with its associated program.
+            Dim sw As New StreamWriter(SaveDialog.FileName, False, System.Text.Encoding.Default)
+            sw.Write(ParsedReport.ToString)
+            sw.Close()
+            Diagnostics.Process.Start(SaveDialog.FileName)
+        End If
+
+        ParsedReport = Nothing
+    End Sub
+
+#End Region
+
+#Region " Reset selection "
+
+    ''' <summary>
+    ''' Unchecks whichever filter is active and clicks it. Each load handler runs only while its
+    ''' item is unchecked, so this reloads the same view. When nothing is checked, the full list is
+    ''' loaded.
+    ''' </summary>
+    Private Sub ResetFilterSelection(ByVal e As Object, ByVal [as] As System.EventArgs)
+        If MenuItemTwelve.Checked Then
+            MenuItemTwelve.Checked = False
+            MenuItemTwelve.PerformClick()
+        ElseIf MenuItemSix.Checked Then
+            MenuItemSix.Checked = False
+            MenuItemSix.PerformClick()
+        ElseIf MenuItemFour.Checked Then
+            MenuItemFour.Checked = False
+            MenuItemFour.PerformClick()
+        ElseIf MenuItemFive.Checked Then
+            MenuItemFive.Checked = False
+            MenuItemFive.PerformClick()
+        ElseIf MenuItemNine.Checked Then
+            MenuItemNine.Checked = False
+            MenuItemNine.PerformClick()
+        ElseIf MenuSelectionCU.Checked Then
+            MenuSelectionCU.Checked = False
+            MenuSelectionCU.PerformClick()
+        ElseIf MenuItemEight.Checked Then
+            MenuItemEight.Checked = False
+            MenuItemEight.PerformClick()
+        ElseIf MenuItemFifteen.Checked Then
+            MenuItemFifteen.Checked = False
+            MenuItemFifteen.PerformClick()
+        Else
+            MenuItemTwelve.Checked = False
+            MenuItemTwelve.PerformClick()
+        End If
+    End Sub
+
+#End Region
+
+#Region " Load entries "
+
+    ''' <summary>
+    ''' Does nothing if MenuItemTwelve is already checked; to force a reload, clear Checked first.
+    ''' </summary>
+    Private Sub LoadAllEntries(ByVal e As Object, ByVal [as] As System.EventArgs)
+
+        If Not MenuItemTwelve.Checked Then
+
+            FileList.SuspendLayout()
+            FileList.Items.Clear()
+
+            AddRegistryItems(Registry.CurrentUser, RegSubKey1, StartMenu1, Language.MsgLoaded)
+            AddRegistryItems(Registry.CurrentUser, RegSubKey3, StartMenu1, Language.MsgLoaded)
+
+            AddRegistryItems(Registry.CurrentUser, RegSubKey4, StartMenu1, Language.MsgLoaded)
+            AddRegistryItems(Registry.CurrentUser, RegSubKey5, StartMenu1, Language.MsgLoaded)
+            AddRegistryItems(Registry.CurrentUser, RegSubKey6, StartMenu1, Language.MsgLoaded)
+
+
+            AddRegistryItems(Registry.LocalMachine, RegSubKey1, grpCommon, Language.MsgLoaded)
+            AddRegistryItems(Registry.LocalMachine, RegSubKey3, grpCommon, Language.MsgLoaded)
+
+            AddRegistryItems(Registry.LocalMachine, RegSubKey4, grpCommon, Language.MsgLoaded)
+            AddRegistryItems(Registry.LocalMachine, RegSubKey5, grpCommon, Language.MsgLoaded)
+            AddRegistryItems(Registry.LocalMachine, RegSubKey6, grpCommon, Language.MsgLoaded)
+
+
+            ' Reads the SID subkey under HKEY_USERS.
+            AddRegistryItems(Registry.Users, SID, UsersGroupCommon, Language.MsgLoaded)
+
+            AddRegistryItems(Registry.CurrentUser, RegStrName, StartMenu2, Language.MsgLoaded)
+            AddRegistryItems(Registry.LocalMachine, RegStrName, StartMenu2, Language.MsgLoaded)
+
+            AddRegistryItems(Registry.CurrentUser, RegSubKey7, RunServicesOnce, Language.MsgLoadedW)
+            AddRegistryItems(Registry.CurrentUser, RegSubKey8, RunServices, Language.MsgLoadedW)
+            AddRegistryItems(Registry.CurrentUser, RegSubKey9, RunServicesOnce, Language.MsgLoadedW)
+
+            AddRegistryItems(Registry.LocalMachine, RegSubKey7, grpServices, Language.MsgLoadedW)
+            AddRegistryItems(Registry.LocalMachine, RegSubKey8, grpServices, Language.MsgLoadedW)
+            AddRegistryItems(Registry.LocalMachine, RegSubKey9, grpServices, Language.MsgLoadedW)
+
+            AddInstalledProgramItems("", "")
+            AddInstalledProgramItems("", "")
+
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
+
+            AddDirectoryItems(StartupOff, StartupUserOFF, Language.MsgLoaded)
+            AddDirectoryItems(CommonStartupOff, StartupUserOFFCommon, Language.MsgLoaded)
+
+            AddDirectoryItems(RunOnce64, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(RunOnce, RunOnceWin, Language.MsgLoadedW)
+
+            FileList.ResumeLayout()
+
+            RefreshSelection()
+
+            ' Exactly one filter item is left checked to mark the current view. The others are
+            ' cleared so that their next click reloads.
+            MenuItemTwelve.Checked = True
+            MenuItemSix.Checked = False
+            MenuItemFour.Checked = False
+            MenuItemFive.Checked = False
+            MenuItemNine.Checked = False
+            MenuSelectionCU.Checked = False
+            MenuItemEight.Checked = False
+            MenuItemFifteen.Checked = False
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Loads only the folder-based items: the enabled and disabled startup folders plus RunOnce64
+    ''' and RunOnce. It runs only while MenuItemSix is unchecked.
+    ''' </summary>
+    Private Sub LoadStartupEntries(ByVal e As Object, ByVal [as] As System.EventArgs)
+
+        If Not MenuItemSix.Checked Then
+
+            FileList.SuspendLayout()
+            FileList.Items.Clear()
+
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
+
+            AddDirectoryItems(StartupOff, StartupUserOFF, Language.MsgLoaded)
+            AddDirectoryItems(CommonStartupOff, StartupUserOFFCommon, Language.MsgLoaded)
+
+            AddDirectoryItems(RunOnce64, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(RunOnce, RunOnceWin, Language.MsgLoadedW)
+
+            FileList.ResumeLayout()
+
+            RefreshSelection()
+
+            MenuItemSix.Checked = True
+            MenuItemTwelve.Checked = False
+            MenuItemFour.Checked = False
+            MenuItemFive.Checked = False
+            MenuItemNine.Checked = False
+            MenuSelectionCU.Checked = False
+            MenuItemEight.Checked = False
+            MenuItemFifteen.Checked = False
+
+        End If
+
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,199 @@
+Imports System.IO
+Imports System.Runtime.InteropServices
+
+Imports ComponentFactory.Krypton.Toolkit
+
+Partial Public Class FrmMain
+    Inherits Form
+
+    ''' <summary>
+    ''' Selects the stored entry, else the first one, else resets the detail panel, buttons, tray
+    ''' menu and selection state. Every path ends by updating the count label.
+    ''' </summary>
+    Private Sub RefreshSelection()
+        If SelectionState.SelectedItemIndex <> -1 Then
+            Try
+                ' A stale index throws ArgumentOutOfRangeException. The catch is empty so control
+                ' falls through to selecting the first entry.
+                FileList.Items(SelectionState.SelectedItemIndex).Selected = True
+                ButtonSpecFive.Enabled = ButtonEnabled.True
+                ButtonSpecFour.Enabled = ButtonEnabled.True
+
+                GetDeleteMenuItem.Enabled = True
+                MenuItemSixteen.Enabled = True
+                MenuItemSeventeen.Enabled = True
+
+                GetReportMenuItem.Enabled = True
+                GetStartupMenuItem.Enabled = True
+                MNU_Delete.Enabled = True
+
+                GetHeaderGroupTwo.Visible = True
+
+                If FileList.Items.Count <> 0 Then
+                    StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count & StringLookup.GetString(-684260589)
+                Else
+                    StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count
+                End If
+                ' Returning skips the fallback and the count update below, so the count is set
+                ' here as well.
+                Return
+            Catch ex As ArgumentOutOfRangeException
+            End Try
+        End If
+
+        ' This is reached when no index is stored or the stored index is past the end. An empty
+        ' list throws here, and the catch block resets everything.
+        Try
+            FileList.Items(0).Selected = True
+            ButtonSpecFive.Enabled = ButtonEnabled.True
+            ButtonSpecFour.Enabled = ButtonEnabled.True
+
+            GetDeleteMenuItem.Enabled = True
+            MenuItemSixteen.Enabled = True
+            MenuItemSeventeen.Enabled = True
+
+            GetReportMenuItem.Enabled = True
+            GetStartupMenuItem.Enabled = True
+            MNU_Delete.Enabled = True
+
+            GetHeaderGroupTwo.Visible = True
+        Catch ex As ArgumentOutOfRangeException
+            ButtonSpecFive.Image = StringResources.Registry_24x24
+            ButtonSpecFive.Text = StringLookup.GetString(-684247254)
+            ButtonSpecFive.ToolTipBody = StringLookup.GetString(-684247237)
+            ButtonSpecFive.Enabled = ButtonEnabled.False
+
+            ButtonSpecFour.Enabled = ButtonEnabled.False
+
+            ButtonSpecSeven.Text = StringLookup.GetString(-684251015)
+            ButtonSpecSeven.ToolTipBody = StringLookup.GetString(-684248684)
+            ButtonSpecSeven.Enabled = ButtonEnabled.False
+
+            ButtonSpecTwo.Enabled = ButtonEnabled.False
+            ButtonSpecOne.Enabled = ButtonEnabled.False
+            GetScanHeaderButton.Enabled = ButtonEnabled.False
+
+            GetDeleteMenuItem.Enabled = False
+            GetSelectAllMenuItem.Enabled = False
+
+            GetHeaderGroupTwo.Visible = False
+
+            PCT_ItemIcon.Image = Nothing
+            DetailLabel.Text = String.Empty
+            TitleLabel.Text = String.Empty
+
+            InfoLabel.Text = String.Empty
+
+            NoteLabel.Image = Nothing
+            NoteLabel.Text = String.Empty
+
+            MenuItemSixteen.Text = StringLookup.GetString(-684249200)
+            MenuItemOne.Text = StringLookup.GetString(-684249130)
+
+            ' This leaves the first and last tray items enabled. With fewer than three items the
+            ' loop does not run.
+            For i As Integer = 1 To TrayContextMenu.Items.Count - 2
+                TrayContextMenu.Items(i).Enabled = False
+            Next
+
+            GetStatusLabel.Text = String.Empty
+            ' The value -1 means no selection, matching the check at the top.
+            SelectionState.SelectedItemIndex = -1
+            SelectionState.SelectedItem = Nothing
+            SelectionState.ItemName = String.Empty
+            SelectionState.ItemLocation = String.Empty
+            SelectionState.ItemValue = String.Empty
+            SelectionState.ItemCommand = String.Empty
+            SelectionState.ItemRegistryPath = String.Empty
+        End Try
+
+        If FileList.Items.Count <> 0 Then
+            StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count & StringLookup.GetString(-684260589)
+        Else
+            StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Tries to find the true path of a startup file.
+    ''' </summary>
+    ''' <param name="TargetPath">The file path to the startup file or partial command to find.</param>
+    ''' <returns>The full path to the file.</returns>
+    Protected Friend Shared Function Get_TruePath(ByVal TargetPath As String) As String
+        Try
+            If File.Exists(TargetPath) Then
+                Return TargetPath
+            Else
+                Dim filePath As String = TargetPath.Replace(StringLookup.GetString(-684252540), String.Empty)
+
+                ' For "C:\app\run.exe -min" the extension is ".exe -min", and splitting on a space
+                ' keeps ".exe", so newPath becomes "C:\app\run.exe".
+                Dim extension() As String = Path.GetExtension(filePath).Split(CChar(" "))
+                Dim newPath As String = Path.Combine(Path.GetDirectoryName(filePath), Path.GetFileNameWithoutExtension(filePath) & extension(0))
+
+                If File.Exists(newPath) Then
+                    Return newPath
+                Else
+                    ' For "C:\app\run.exe /silent" the part before the first slash is
+                    ' "C:\app\run.exe ", which is then trimmed.
+                    Dim param() As String = filePath.Split(CChar("/"))
+
+                    If File.Exists(param(0).Trim) Then
+                        Return param(0).Trim()
+                    Else
+                        Return TargetPath
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            ' A null argument, a path with no directory part or invalid path characters lands
+            ' here, and the input comes back unchanged.
+            Return TargetPath
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Resolves the full path of a lnk shortcuts target.
+    ''' </summary>
+    ''' <param name="shortcutFilename">The shortcut to resolve.</param>
+    Private Shared Function ResolveShortcutTarget(ByVal shortcutFilename As String) As String
+        Try
+            ' The COM type is created late from its CLSID, so no registered class is needed at
+            ' compile time.
+            Dim shellLink As Type = Type.GetTypeFromCLSID(New Guid(StringLookup.GetString(-684253156)))
+            Dim WshLinkObject As IWshRuntimeLibrary.WshShell = CType(Activator.CreateInstance(shellLink), IWshRuntimeLibrary.WshShell)
+            Dim LinkObject As IWshRuntimeLibrary.IWshShortcut = CType(WshLinkObject.CreateShortcut(shortcutFilename), IWshRuntimeLibrary.IWshShortcut)
+
+            Return LinkObject.TargetPath
+        Catch ex As Exception
+            ' On any failure the shortcut path itself is returned, so callers still get a path.
+            Return shortcutFilename
+        End Try
+    End Function
+
+    Private Structure ShellExecuteInfo
+        Friend Attributes As Integer
+        Friend Kind As Integer
+        Friend Handle As IntPtr
+        Friend Title As String
+        Friend Path As String
+        Friend Location As String
+        Friend Label As String
+        Friend Flags As Integer
+        Friend Offset As IntPtr
+        Friend Length As IntPtr
+        Friend Description As String
+        Friend Token As IntPtr
+        Friend Revision As Integer
+        Friend Cookie As IntPtr
+        Friend Context As IntPtr
+    End Structure
+
+    Private Structure ShellFileInfo
+        Friend Code As Integer
+        Friend Count As Integer
+        Friend Index As Integer
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> <VBFixedString(260)> Friend FullName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> <VBFixedString(80)> Friend ShortName As String
+    End Structure
+End Class

@@ -23,6 +23,17 @@ Public Class FrmMain
         ' host the tray icon, the menu and the timer.
         Me.Visible = False
 
+        ' The options saved by StartupMaster's settings set the guard, its icon and its menu.
+        AppState.al = AppState.SavedOption("Guard Items")
+        AppState.am = AppState.SavedOption("Guard Start")
+        AppState.an = AppState.SavedOption("Guard Logging")
+        AppState.EnableSounds = AppState.SavedOption("Guard Alert")
+        NIcon.Icon = If(AppState.al, Resources2.aj(), Resources2.er())
+        ItmEnableGuard.Checked = AppState.al
+        ItmEnableLog.Checked = AppState.an
+        ItmOpenLog.Enabled = AppState.an
+        ItmPlayAlert.Checked = AppState.EnableSounds
+
         ' The baseline has to be in place before the first timer tick compares against it.
         LoadBaseline()
 
@@ -73,7 +84,7 @@ Public Class FrmMain
         End If
 
         ' The sound plays after either toggle, but only while alerts are switched on.
-        If AppState.ao Then
+        If AppState.EnableSounds Then
 
             My.Computer.Audio.Play(Resources2.eq(), AudioPlayMode.Background)
 
@@ -112,10 +123,10 @@ Public Class FrmMain
     Private Sub ItmPlayAlert_Click(sender As Object, e As System.EventArgs) Handles ItmPlayAlert.Click
 
         ' This handler only changes the flag and saves it. Tick and ItmEnableGuard_Click read
-        ' AppState.ao when they decide whether to play a sound.
+        ' AppState.EnableSounds when they decide whether to play a sound.
         If ItmPlayAlert.Checked Then
 
-            AppState.ao = False
+            AppState.EnableSounds = False
 
             ItmPlayAlert.Checked = False
 
@@ -123,7 +134,7 @@ Public Class FrmMain
 
         Else
 
-            AppState.ao = True
+            AppState.EnableSounds = True
 
             ItmPlayAlert.Checked = True
 
@@ -156,7 +167,7 @@ Public Class FrmMain
             ' An entry counts as new only if it is in neither the baseline (ap) nor the set
             ' already alerted this session (ar). Adding it to ar below stops the same entry from
             ' raising a window on every one-second tick.
-            If Not AppState.ap.Contains(entry) AndAlso Not AppState.ar.Contains(entry) Then
+            If Not AppState.AllowedValues.Contains(entry) AndAlso Not AppState.DetectedValues.Contains(entry) Then
 
                 If AppState.al Then
 
@@ -181,7 +192,7 @@ Public Class FrmMain
                     ' folder scan. The same pairing is used in the removal branch.
                     notify.EntryKind = 0
 
-                    AppState.ar.Add(entry)
+                    AppState.DetectedValues.Add(entry)
 
                     notify.Show()
 
@@ -189,7 +200,7 @@ Public Class FrmMain
 
                     ' With the guard off, a new entry goes straight into the baseline, so turning
                     ' the guard on later does not alert on it.
-                    AppState.ap.Add(entry)
+                    AppState.AllowedValues.Add(entry)
 
                 End If
 
@@ -204,7 +215,7 @@ Public Class FrmMain
 
         For Each entry As String In AppState.av
 
-            If Not AppState.au.Contains(entry) AndAlso Not AppState.aw.Contains(entry) Then
+            If Not AppState.AllowedStartupFiles.Contains(entry) AndAlso Not AppState.DetectedStartupFiles.Contains(entry) Then
 
                 If AppState.al Then
 
@@ -224,13 +235,13 @@ Public Class FrmMain
 
                     notify.EntryKind = 1
 
-                    AppState.aw.Add(entry)
+                    AppState.DetectedStartupFiles.Add(entry)
 
                     notify.Show()
 
                 Else
 
-                    AppState.au.Add(entry)
+                    AppState.AllowedStartupFiles.Add(entry)
 
                 End If
 
@@ -248,7 +259,7 @@ Public Class FrmMain
 
             AppState.ax.Clear()
 
-            For Each entry As String In AppState.ap
+            For Each entry As String In AppState.AllowedValues
 
                 If Not AppState.aq.Contains(entry) Then
 
@@ -279,7 +290,7 @@ Public Class FrmMain
                         AppState.at.Add(entry)
 
                         ' The log line is written only for removals reported with the guard on.
-                        AppState.ak.AppendLine(Chr(32) & Chr(32) & Chr(32) & Chr(91) & Chr(37) & Chr(103) & Chr(114) & Chr(111) & Chr(117) & Chr(112) & Chr(32) & Chr(62) & Chr(49) & Chr(93) & Chr(32) & Chr(68) & Chr(101) & Chr(115) & Chr(107) & Chr(116) & Chr(111) & Chr(112) & Chr(32) & Chr(75) & Chr(101) & Chr(121) & Chr(32) & Chr(97) & Chr(117) & Chr(116) & Chr(111) & Chr(32) & Chr(114) & Chr(117) & Chr(110) & Chr(102) & Chr(32) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(0).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(80) & Chr(97) & Chr(116) & Chr(104) & Chr(32) & Chr(62) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(1).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(84) & Chr(105) & Chr(109) & Chr(101) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
+                        AppState.History.AppendLine(Chr(32) & Chr(32) & Chr(32) & Chr(91) & Chr(37) & Chr(103) & Chr(114) & Chr(111) & Chr(117) & Chr(112) & Chr(32) & Chr(62) & Chr(49) & Chr(93) & Chr(32) & Chr(68) & Chr(101) & Chr(115) & Chr(107) & Chr(116) & Chr(111) & Chr(112) & Chr(32) & Chr(75) & Chr(101) & Chr(121) & Chr(32) & Chr(97) & Chr(117) & Chr(116) & Chr(111) & Chr(32) & Chr(114) & Chr(117) & Chr(110) & Chr(102) & Chr(32) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(0).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(80) & Chr(97) & Chr(116) & Chr(104) & Chr(32) & Chr(62) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(1).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(84) & Chr(105) & Chr(109) & Chr(101) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
 
                     End If
 
@@ -291,11 +302,11 @@ Public Class FrmMain
             ' ap is never changed while it is being enumerated.
             For Each removed As String In AppState.at
 
-                AppState.ap.Remove(removed)
+                AppState.AllowedValues.Remove(removed)
 
             Next
 
-            For Each entry As String In AppState.au
+            For Each entry As String In AppState.AllowedStartupFiles
 
                 If Not AppState.av.Contains(entry) Then
 
@@ -321,7 +332,7 @@ Public Class FrmMain
 
                         AppState.ax.Add(entry)
 
-                        AppState.ak.AppendLine(Chr(32) & Chr(32) & Chr(32) & Chr(91) & Chr(37) & Chr(103) & Chr(114) & Chr(111) & Chr(117) & Chr(112) & Chr(32) & Chr(62) & Chr(49) & Chr(93) & Chr(32) & Chr(68) & Chr(101) & Chr(115) & Chr(107) & Chr(116) & Chr(111) & Chr(112) & Chr(32) & Chr(75) & Chr(101) & Chr(121) & Chr(32) & Chr(97) & Chr(117) & Chr(116) & Chr(111) & Chr(32) & Chr(114) & Chr(117) & Chr(110) & Chr(102) & Chr(32) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(0).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(80) & Chr(97) & Chr(116) & Chr(104) & Chr(32) & Chr(62) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(1).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(84) & Chr(105) & Chr(109) & Chr(101) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
+                        AppState.History.AppendLine(Chr(32) & Chr(32) & Chr(32) & Chr(91) & Chr(37) & Chr(103) & Chr(114) & Chr(111) & Chr(117) & Chr(112) & Chr(32) & Chr(62) & Chr(49) & Chr(93) & Chr(32) & Chr(68) & Chr(101) & Chr(115) & Chr(107) & Chr(116) & Chr(111) & Chr(112) & Chr(32) & Chr(75) & Chr(101) & Chr(121) & Chr(32) & Chr(97) & Chr(117) & Chr(116) & Chr(111) & Chr(32) & Chr(114) & Chr(117) & Chr(110) & Chr(102) & Chr(32) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(0).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(80) & Chr(97) & Chr(116) & Chr(104) & Chr(32) & Chr(62) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(1).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(84) & Chr(105) & Chr(109) & Chr(101) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
 
                     End If
 
@@ -331,7 +342,7 @@ Public Class FrmMain
 
             For Each removed As String In AppState.ax
 
-                AppState.au.Remove(removed)
+                AppState.AllowedStartupFiles.Remove(removed)
 
             Next
 
@@ -365,7 +376,7 @@ Public Class FrmMain
 
             For Each registryNode In registryNodes
 
-                AppState.ap.Add(registryNode.InnerText)
+                AppState.AllowedValues.Add(registryNode.InnerText)
 
             Next
 
@@ -381,7 +392,7 @@ Public Class FrmMain
 
             For Each folderNode In folderNodes
 
-                AppState.au.Add(folderNode.InnerText)
+                AppState.AllowedStartupFiles.Add(folderNode.InnerText)
 
             Next
 
@@ -406,7 +417,7 @@ Public Class FrmMain
 
         End If
 
-        AppState.ak.AppendLine("" & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
+        AppState.History.AppendLine("" & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
 
     End Sub
 
@@ -483,9 +494,9 @@ Public Class FrmMain
 
                 Else
 
-                    If Not AppState.ap.Contains(record) Then
+                    If Not AppState.AllowedValues.Contains(record) Then
 
-                        AppState.ap.Add(record)
+                        AppState.AllowedValues.Add(record)
 
                     End If
 
@@ -529,9 +540,9 @@ Public Class FrmMain
 
                     Else
 
-                        If Not AppState.au.Contains(record) Then
+                        If Not AppState.AllowedStartupFiles.Contains(record) Then
 
-                            AppState.au.Add(record)
+                            AppState.AllowedStartupFiles.Add(record)
 
                         End If
 
@@ -557,9 +568,9 @@ Public Class FrmMain
 
                     Else
 
-                        If Not AppState.au.Contains(record) Then
+                        If Not AppState.AllowedStartupFiles.Contains(record) Then
 
-                            AppState.au.Add(record)
+                            AppState.AllowedStartupFiles.Add(record)
 
                         End If
 

@@ -1,0 +1,90 @@
+Imports System.IO
+Imports System.Text
+Imports System.Xml
+
+''' <summary>
+''' The guard's state: its options, the baseline and scan sets that the monitor compares, the
+''' activity history, the two extra watched folders and the files the baseline and log live in.
+''' </summary>
+Friend Module AppState
+
+    ''' <summary>
+    ''' The key under which StartupMaster's settings save the guard's options.
+    ''' </summary>
+    Friend Const OptionsKey As String = "HKEY_CURRENT_USER\Software\Startup-Master\Guard"
+
+    ' Guard on: new entries raise a window instead of joining the baseline.
+    Friend al As Boolean
+    ' Removal watch on.
+    Friend am As Boolean
+    ' Activity log on.
+    Friend an As Boolean
+    ' Alert sound on.
+    Friend EnableSounds As Boolean
+
+    ' Registry baseline, this tick's registry scan, the new values already raised, and the
+    ' baseline values this tick found removed.
+    Friend AllowedValues As New List(Of String)
+    Friend aq As New List(Of String)
+    Friend DetectedValues As New List(Of String)
+    Friend at As New List(Of String)
+
+    ' The same four sets for the watched folders.
+    Friend AllowedStartupFiles As New List(Of String)
+    Friend av As New List(Of String)
+    Friend DetectedStartupFiles As New List(Of String)
+    Friend ax As New List(Of String)
+
+    Friend History As New StringBuilder
+
+    Private ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "StartupGuard")
+
+    ' The activity log.
+    Friend ay As String = Path.Combine(DataFolder, "Activity.txt")
+
+    ' Two more watched folders, beside the two startup folders.
+    Friend az As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+    Friend ba As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+
+    ' The saved registry and folder baselines.
+    Friend bc As String = Path.Combine(DataFolder, "RegistryBaseline.xml")
+    Friend bd As String = Path.Combine(DataFolder, "FolderBaseline.xml")
+
+    ''' <summary>
+    ''' One saved option; a missing value reads as off.
+    ''' </summary>
+    Friend Function SavedOption(ByVal name As String) As Boolean
+        Return CInt(My.Computer.Registry.GetValue(OptionsKey, name, 0)) = 1
+    End Function
+
+    ''' <summary>
+    ''' Saves the registry and folder baselines, one element for each entry.
+    ''' </summary>
+    Friend Sub be()
+        Directory.CreateDirectory(DataFolder)
+        SaveEntries(bc, AllowedValues)
+        SaveEntries(bd, AllowedStartupFiles)
+    End Sub
+
+    Private Sub SaveEntries(ByVal fileName As String, ByVal entries As List(Of String))
+        ' Entries hold control characters, which XML carries only as unchecked character
+        ' references.
+        Using writer As XmlWriter = XmlWriter.Create(fileName, New XmlWriterSettings With {.CheckCharacters = False, .Indent = True})
+            writer.WriteStartElement("Entries")
+            For Each entry As String In entries
+                writer.WriteElementString("Entry", entry)
+            Next
+            writer.WriteEndElement()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Adds the history gathered since the last call to the activity log.
+    ''' </summary>
+    Friend Sub bf()
+        Directory.CreateDirectory(DataFolder)
+        File.AppendAllText(ay, History.ToString())
+        History.Clear()
+    End Sub
+
+End Module

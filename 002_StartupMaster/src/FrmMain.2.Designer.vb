@@ -62,4 +62,33 @@ Partial Class FrmMain
     Friend WithEvents MenuItemEighteen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItemNineteen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItemTwenty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusTextLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend Shadows WithEvents HelpButton As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents OptionsButton As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents TrayMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents LinkMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorThree As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents WebsiteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FilterMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorFour As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToggleMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RunNowMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowOnStartMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorFive As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HeaderGroupButtonThree As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents ListMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SelectAllMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProtectHeaderButton As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents HeaderGroupButtonOne As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents ScanHeaderButton As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents FooterHeaderGroup As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents HeaderGroupButtonTwo As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents ResultsHeaderGroup As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents ScanMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeselectMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorTwo As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StartupMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -78,18 +78,18 @@ Partial Public Class FrmMain
         ' The codes are 1, 2 and 3, the same ones written on closing; a missing value defaults to
         ' 2, the details view.
         If CInt(My.Computer.Registry.GetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 2)) = 1 Then
-            largeIconsMenuItem.PerformClick()
+            ToggleMenuItem.PerformClick()
         ElseIf CInt(My.Computer.Registry.GetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 2)) = 3 Then
-            tileMenuItem.PerformClick()
+            ShowOnStartMenuItem.PerformClick()
         Else
-            viewDetailsMenuItem.Checked = True
+            RunNowMenuItem.Checked = True
         End If
 
         MenuItemTwelve.PerformClick()
 
         ' Hide the tile view option under Windows Xp & before
         If Environment.OSVersion.Version.Major < 6 Then
-            tileMenuItem.Visible = False
+            ShowOnStartMenuItem.Visible = False
         End If
     End Sub
 
@@ -154,9 +154,9 @@ Partial Public Class FrmMain
         End If
 
         ' Save settings to the registry
-        If largeIconsMenuItem.Checked Then
+        If ToggleMenuItem.Checked Then
             My.Computer.Registry.SetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 1, RegistryValueKind.DWord)
-        ElseIf viewDetailsMenuItem.Checked Then
+        ElseIf RunNowMenuItem.Checked Then
             My.Computer.Registry.SetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 2, RegistryValueKind.DWord)
         Else
             My.Computer.Registry.SetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 3, RegistryValueKind.DWord)
@@ -164,13 +164,13 @@ Partial Public Class FrmMain
 
         ' A missing value counts as 0, so the dialog is shown.
         If CInt(My.Computer.Registry.GetValue(StringLookup.GetString(-684248133), StringLookup.GetString(-684248072), 0)) = 0 Then
-            My.Forms.FrmAbout.ShowDialog(Me)
+            My.Forms.FrmUpgrade.ShowDialog(Me)
         End If
     End Sub
 #End Region
 
 #Region "Button Click Events"
-    Private Sub OpenHelpLink(sender As Object, e As EventArgs) Handles adButton.Click
+    Private Sub OpenHelpLink(sender As Object, e As EventArgs) Handles HelpButton.Click
         ' A failure to open the link, such as no registered handler, is ignored without a message.
         Try
             Process.Start(StringLookup.GetString(-684248297))
@@ -178,26 +178,26 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OpenOptionsDialog(sender As Object, e As EventArgs) Handles settingsButton.Click
+    Private Sub OpenOptionsDialog(sender As Object, e As EventArgs) Handles OptionsButton.Click
         ' The dialog is a shared default instance that keeps its last tab, so the tab is set
         ' before each show.
-        My.Forms.FrmOptions.OptionsTabs.SelectedIndex = 0
+        My.Forms.FrmSettings.TabMain.SelectedIndex = 0
 
-        If My.Forms.FrmOptions.ShowDialog(Me) = DialogResult.OK Then
+        If My.Forms.FrmSettings.ShowDialog(Me) = DialogResult.OK Then
             MenuItemTwo.PerformClick()
         End If
     End Sub
 
 
-    Private Sub ToggleScanPanel(sender As Object, e As EventArgs)
+    Private Sub ToggleScanPanel(sender As Object, e As EventArgs) Handles CheckedMenuItem.Click
         If Not CheckedMenuItem.Checked Then
             ' Both branches move the header and resize the list by the same 93 pixels, so the
             ' list's height change undoes itself over a collapse and expand.
             HeaderGroupTwo.Size = New Size(HeaderGroupTwo.Size.Width, 28)
             HeaderGroupTwo.Location = New Point(HeaderGroupTwo.Location.X, HeaderGroupTwo.Location.Y + 93)
             FileList.Size = New Size(FileList.Size.Width, FileList.Size.Height + 93)
-            searchButton.Visible = False
-            ScanToggleButton.Type = PaletteButtonSpecStyle.RibbonMinimize
+            HeaderGroupButtonTwo.Visible = False
+            ButtonSpecEight.Type = PaletteButtonSpecStyle.RibbonMinimize
         Else
             FileList.Size = New Size(FileList.Size.Width, FileList.Size.Height - 93)
             HeaderGroupTwo.Location = New Point(HeaderGroupTwo.Location.X, HeaderGroupTwo.Location.Y - 93)
@@ -205,14 +205,14 @@ Partial Public Class FrmMain
 
             ' The search button comes back only when there are items to search.
             If FileList.Items.Count <> 0 Then
-                searchButton.Visible = True
+                HeaderGroupButtonTwo.Visible = True
             End If
 
-            ScanToggleButton.Type = PaletteButtonSpecStyle.RibbonExpand
+            ButtonSpecEight.Type = PaletteButtonSpecStyle.RibbonExpand
         End If
     End Sub
 
-    Private Sub ToggleScanPanelOnClick(sender As Object, e As EventArgs)
+    Private Sub ToggleScanPanelOnClick(sender As Object, e As EventArgs) Handles ButtonSpecEight.Click
         ' This routes through the menu item's click so that its handlers run.
         CheckedMenuItem.PerformClick()
     End Sub
@@ -233,18 +233,18 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "Context Menu Events"
-    Private Sub OpenProjectLink(sender As Object, e As EventArgs) Handles supportMenuItem.Click
+    Private Sub OpenProjectLink(sender As Object, e As EventArgs) Handles LinkMenuItem.Click
         Try
             Process.Start(StringLookup.GetString(-684248256))
         Catch win32Ex As Win32Exception
         End Try
     End Sub
 
-    Private Sub ShowAboutDialog(sender As Object, e As EventArgs) Handles upgradeMenuItem.Click
-        My.Forms.FrmAbout.ShowDialog(Me)
+    Private Sub ShowAboutDialog(sender As Object, e As EventArgs) Handles FilterMenuItem.Click
+        My.Forms.FrmUpgrade.ShowDialog(Me)
     End Sub
 
-    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles updateMenuItem.Click
+    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles WebsiteMenuItem.Click
         Try
             Process.Start(StringLookup.GetString(-684248195))
         Catch win32Ex As Win32Exception
@@ -252,9 +252,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub OpenFilterDialog(sender As Object, e As EventArgs) Handles aboutMenuItem.Click
-        My.Forms.FrmOptions.OptionsTabs.SelectedIndex = 2
+        My.Forms.FrmSettings.TabMain.SelectedIndex = 2
 
-        If My.Forms.FrmOptions.ShowDialog(Me) = DialogResult.OK Then
+        If My.Forms.FrmSettings.ShowDialog(Me) = DialogResult.OK Then
             MenuItemTwo.PerformClick()
         End If
     End Sub

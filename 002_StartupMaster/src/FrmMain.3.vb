@@ -8,9 +8,7 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class FrmMain
     Inherits Form
 
-    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As Integer) As Integer
-
-    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileList.SelectedIndexChanged
         Dim location, targetPath As String
         Dim shellInfo As ShellFileInfo = New ShellFileInfo()
         ' Passes the structure size so the API knows how much it may fill.
@@ -60,9 +58,9 @@ Partial Public Class FrmMain
             ' the handle is zero and Icon.FromHandle throws ArgumentException. Only that exception
             ' is caught.
             SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, flags)
-            Me.FileIconBox.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.Code)).ToBitmap()
+            Me.LogoPicture.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.Code)).ToBitmap()
         Catch ex As ArgumentException
-            Me.FileIconBox.Image = StringResources.DefaultIcon
+            Me.LogoPicture.Image = StringResources.DefaultIcon
         End Try
         ' Files, directories and missing targets are checked in that order. Only the first two
         ' enable ButtonSpecTwo and the three menu items.
@@ -80,7 +78,7 @@ Partial Public Class FrmMain
                 Me.InfoLabel.Text = StringLookup.GetText(-684248761)
             End If
             Me.MenuItemNineteen.Enabled = True
-            Me.GetReportMenuItem.Enabled = True
+            Me.ReportMenuItem.Enabled = True
             Me.MenuItemTwenty.Enabled = True
         ElseIf System.IO.Directory.Exists(targetPath) Then
             Me.ButtonSpecTwo.Enabled = ButtonEnabled.True
@@ -88,7 +86,7 @@ Partial Public Class FrmMain
             Me.TitleLabel.Text = StringLookup.GetText(-684248807)
             Me.InfoLabel.Text = StringLookup.GetText(-684248761)
             Me.MenuItemNineteen.Enabled = True
-            Me.GetReportMenuItem.Enabled = True
+            Me.ReportMenuItem.Enabled = True
             Me.MenuItemTwenty.Enabled = True
         Else
             Me.ButtonSpecTwo.Enabled = ButtonEnabled.False
@@ -96,7 +94,7 @@ Partial Public Class FrmMain
             Me.TitleLabel.Text = StringLookup.GetText(-684248807)
             Me.InfoLabel.Text = StringLookup.GetText(-684248761)
             Me.MenuItemNineteen.Enabled = False
-            Me.GetReportMenuItem.Enabled = False
+            Me.ReportMenuItem.Enabled = False
             Me.MenuItemTwenty.Enabled = False
         End If
         ' When scanning is off, NoteLabel is not touched and keeps whatever the previous selection
@@ -221,34 +219,32 @@ Partial Public Class FrmMain
                 SelectionState.FolderPath = SelectionState.DisabledCommonFolder
         End Select
         ' Only the two kinds handled by the first branches of OnActionButtonClick enable
-        ' ButtonSpecOne and EntryMenuItem.
+        ' ButtonSpecOne and MenuItemThirteen.
         If SelectionState.EntryKind = StringLookup.GetText(-684252115) OrElse SelectionState.EntryKind = StringLookup.GetText(-684252167) Then
             Me.ButtonSpecOne.Enabled = ButtonEnabled.True
-            Me.EntryMenuItem.Enabled = True
+            Me.MenuItemThirteen.Enabled = True
         Else
             Me.ButtonSpecOne.Enabled = ButtonEnabled.False
-            Me.EntryMenuItem.Enabled = False
+            Me.MenuItemThirteen.Enabled = False
         End If
         ' The scan controls follow a different set of kinds: both registry-based ones and the two
         ' subkey kinds, but not folder entries.
         If SelectionState.EntryKind = StringLookup.GetText(-684252115) OrElse SelectionState.EntryKind = StringLookup.GetText(-684245853) OrElse SelectionState.EntryKind = StringLookup.GetText(-684245999) Then
-            Me.GetScanHeaderButton.Enabled = ButtonEnabled.True
+            Me.ScanHeaderButton.Enabled = ButtonEnabled.True
             Me.ScanMenuItem.Enabled = True
-            Me.GetSelectAllMenuItem.Enabled = True
-            Me.GetDeselectMenuItem.Enabled = True
+            Me.SelectAllMenuItem.Enabled = True
+            Me.DeselectMenuItem.Enabled = True
         Else
-            Me.GetScanHeaderButton.Enabled = ButtonEnabled.False
+            Me.ScanHeaderButton.Enabled = ButtonEnabled.False
             Me.ScanMenuItem.Enabled = False
-            Me.GetSelectAllMenuItem.Enabled = False
-            Me.GetDeselectMenuItem.Enabled = False
+            Me.SelectAllMenuItem.Enabled = False
+            Me.DeselectMenuItem.Enabled = False
         End If
         ' The status bar shows the raw command of the selected entry.
-        Me.GetStatusLabel.Text = SelectionState.EntryCommand
+        Me.StatusTextLabel.Text = SelectionState.EntryCommand
     End Sub
 
-    Private Declare Function SendMessageA Lib "user32" (ByVal hWnd As IntPtr, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-
-    Private Sub OnColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub OnColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles FileList.ColumnClick
         Dim clickedColumn As ColumnHeader = Me.FileList.Columns(e.Column)
         Dim order As SortOrder
         If _extraColumn Is Nothing Then
@@ -282,41 +278,32 @@ Partial Public Class FrmMain
         SelectionState.SelectedIndex = 0
     End Sub
 
-    ''' <summary>
-    ''' ANSI entry point, so the path is marshaled as ANSI text.
-    ''' </summary>
-    Private Declare Function SHGetFileInfoA Lib "shell32.dll" (ByVal path As String, ByVal fileAttributes As Integer, ByRef fileInfo As FrmMain.ShellFileInfo, ByVal infoSize As Integer, ByVal flags As Integer) As Integer
-
-    <DllImport("shell32.dll", EntryPoint:="ShellExecuteEx")>
-    Private Shared Function ShellExecuteEx(ByRef info As FrmMain.ShellExecuteInfo) As Integer
-    End Function
-
-    Private Sub OnLargeIconsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLargeIconsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToggleMenuItem.Click
         ' These three items act as a radio group. The guard skips re-setting a view that is
         ' already active.
-        If Not Me.LargeIconsMenuItem.Checked Then
+        If Not Me.ToggleMenuItem.Checked Then
             Me.FileList.View = View.LargeIcon
-            Me.LargeIconsMenuItem.Checked = True
-            Me.GetRunNowMenuItem.Checked = False
-            Me.GetShowOnStartMenuItem.Checked = False
+            Me.ToggleMenuItem.Checked = True
+            Me.RunNowMenuItem.Checked = False
+            Me.ShowOnStartMenuItem.Checked = False
         End If
     End Sub
 
-    Private Sub OnDetailsClick(ByVal sender As Object, ByVal e As EventArgs)
-        If Not Me.GetRunNowMenuItem.Checked Then
+    Private Sub OnDetailsClick(ByVal sender As Object, ByVal e As EventArgs) Handles RunNowMenuItem.Click
+        If Not Me.RunNowMenuItem.Checked Then
             Me.FileList.View = View.Details
-            Me.GetRunNowMenuItem.Checked = True
-            Me.LargeIconsMenuItem.Checked = False
-            Me.GetShowOnStartMenuItem.Checked = False
+            Me.RunNowMenuItem.Checked = True
+            Me.ToggleMenuItem.Checked = False
+            Me.ShowOnStartMenuItem.Checked = False
         End If
     End Sub
 
-    Private Sub OnTilesClick(ByVal sender As Object, ByVal e As EventArgs)
-        If Not Me.GetShowOnStartMenuItem.Checked Then
+    Private Sub OnTilesClick(ByVal sender As Object, ByVal e As EventArgs) Handles ShowOnStartMenuItem.Click
+        If Not Me.ShowOnStartMenuItem.Checked Then
             Me.FileList.View = View.Tile
-            Me.GetShowOnStartMenuItem.Checked = True
-            Me.LargeIconsMenuItem.Checked = False
-            Me.GetRunNowMenuItem.Checked = False
+            Me.ShowOnStartMenuItem.Checked = True
+            Me.ToggleMenuItem.Checked = False
+            Me.RunNowMenuItem.Checked = False
         End If
     End Sub
 
@@ -330,7 +317,7 @@ Partial Public Class FrmMain
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining Or MethodImplOptions.NoOptimization)>
-    Private Sub OnActionButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSpecFive.Click, MenuItemSixteen.Click
         ' A negative index, as set by OnSettingsClick, falls back to the first row.
         If SelectionState.SelectedIndex < 0 Then
             SelectionState.SelectedIndex = 0

@@ -12,16 +12,16 @@ Partial Public Class FrmMain
 #Region " Registry - Delete a entry "
 
     ''' <summary>
-    ''' Removes the selected entry after a Yes answer. The store touched depends on ListOrigin:
-    ''' OriginList(0) deletes a value under UserRootKey\RegSubKey, OriginList(2) deletes a file or
-    ''' folder at ListType\ListName, and any other origin deletes a subkey tree under
-    ''' HKEY_LOCAL_MACHINE\RegSubKey.
+    ''' Removes the selected entry after a Yes answer. The store touched depends on SelectionState.EntryKind:
+    ''' OriginList(0) deletes a value under SelectionState.RootKey\SelectionState.KeyPath, OriginList(2) deletes a file or
+    ''' folder at SelectionState.FolderPath\SelectionState.EntryName, and any other origin deletes a subkey tree under
+    ''' HKEY_LOCAL_MACHINE\SelectionState.KeyPath.
     ''' </summary>
-    Private Sub DeleteEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
-        If ListItem < 0 Then ListItem = 0
+    Private Sub DeleteEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ButtonSpecFour.Click, MenuItemSeventeen.Click
+        If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         Dim result As DialogResult = MessageBox.Show( _
-            Language.MsgQuestion & ListName, _
+            Language.MsgQuestion & SelectionState.EntryName, _
             My.Application.Info.Description, _
             MessageBoxButtons.YesNo, _
             MessageBoxIcon.Exclamation, _
@@ -31,23 +31,23 @@ Partial Public Class FrmMain
             Try
                 Dim key As RegistryKey
 
-                If ListOrigin = Language.OriginList(0) Then
+                If SelectionState.EntryKind = Language.OriginList(0) Then
 
-                    key = UserRootKey.OpenSubKey(RegSubKey, True)
+                    key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                     ' With throwOnMissingValue False, a value that is already gone is not an
                     ' error. If the key itself is absent, OpenSubKey returns Nothing and the next
                     ' call throws into the catch.
-                    key.DeleteValue(ListName, False)
+                    key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()
 
-                ElseIf ListOrigin = Language.OriginList(2) Then
+                ElseIf SelectionState.EntryKind = Language.OriginList(2) Then
 
-                    If IO.File.Exists(ListType & "\" & ListName) Then
-                        IO.File.Delete(ListType & "\" & ListName)
-                    ElseIf IO.Directory.Exists(ListType & "\" & ListName) Then
+                    If IO.File.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
+                        IO.File.Delete(SelectionState.FolderPath & "\" & SelectionState.EntryName)
+                    ElseIf IO.Directory.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
                         ' Without the recursive flag only an empty folder is removed; a non-empty
                         ' one throws and is reported by the catch.
-                        IO.Directory.Delete(ListType & "\" & ListName)
+                        IO.Directory.Delete(SelectionState.FolderPath & "\" & SelectionState.EntryName)
                     Else
                         MessageBox.Show( _
                             Language.MsgBadPath, _
@@ -59,11 +59,11 @@ Partial Public Class FrmMain
 
                 Else
 
-                    key = Registry.LocalMachine.OpenSubKey(RegSubKey, True)
+                    key = Registry.LocalMachine.OpenSubKey(SelectionState.KeyPath, True)
                     ' Needs write access to HKEY_LOCAL_MACHINE, so without elevation the open or
                     ' the delete fails and MsgBadPath is shown. A missing subkey is not an error
                     ' here.
-                    key.DeleteSubKeyTree(ListName, False)
+                    key.DeleteSubKeyTree(SelectionState.EntryName, False)
                     key.Close()
 
                 End If
@@ -83,10 +83,10 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' While the button text reads MsgAction1 the entry is disabled, otherwise it is re-enabled.
     ''' Registry values of OriginList(0) go to RegStrName on disable and to RegSubKey1 on enable.
-    ''' Files and folders move between the Startup folders and StartupOff or CommonStartupOff.
+    ''' Files and folders move between the Startup folders and SelectionState.DisabledUserFolder or SelectionState.DisabledCommonFolder.
     ''' </summary>
     Private Sub ToggleStartupEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
-        If ListItem < 0 Then ListItem = 0
+        If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         If ButtonSpecSeven.Text = Language.MsgAction1 Then
 
@@ -96,47 +96,47 @@ Partial Public Class FrmMain
 
                 Try
 
-                    If ListOrigin = Language.OriginList(0) Then
+                    If SelectionState.EntryKind = Language.OriginList(0) Then
 
                         ' The copy is written before the original is deleted, so a failure between
                         ' the two steps leaves the entry in both places rather than in neither.
-                        Dim key As RegistryKey = UserRootKey.CreateSubKey(RegStrName, RegistryKeyPermissionCheck.ReadWriteSubTree)
-                        key.SetValue(ListName, ListPath, Microsoft.Win32.RegistryValueKind.String)
-                        key = UserRootKey.OpenSubKey(RegSubKey, True)
-                        key.DeleteValue(ListName, False)
+                        Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RegStrName, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                        key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
+                        key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
+                        key.DeleteValue(SelectionState.EntryName, False)
                         key.Close()
 
                     Else
 
-                        If IO.File.Exists(ListType & "\" & ListName) Then
+                        If IO.File.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
                             ' Only the per-user and common Startup folders are handled; an item in
                             ' any other folder matches neither branch and is left as it is.
-                            If ListType = Environment.GetFolderPath(Environment.SpecialFolder.Startup) Then
+                            If SelectionState.FolderPath = Environment.GetFolderPath(Environment.SpecialFolder.Startup) Then
                                 ' The folder for disabled items is created on first use, because
                                 ' File.Move needs an existing target directory.
-                                If Not IO.Directory.Exists(StartupOff) Then
-                                    IO.Directory.CreateDirectory(StartupOff)
+                                If Not IO.Directory.Exists(SelectionState.DisabledUserFolder) Then
+                                    IO.Directory.CreateDirectory(SelectionState.DisabledUserFolder)
                                 End If
                                 ' File.Move throws if a file of that name already exists in
-                                ' StartupOff; the catch then shows MsgBadPath.
-                                File.Move(ListType & "\" & ListName, StartupOff & "\" & ListName)
-                            ElseIf ListType = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) Then
-                                If Not Directory.Exists(CommonStartupOff) Then
-                                    Directory.CreateDirectory(CommonStartupOff)
+                                ' SelectionState.DisabledUserFolder; the catch then shows MsgBadPath.
+                                File.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, SelectionState.DisabledUserFolder & "\" & SelectionState.EntryName)
+                            ElseIf SelectionState.FolderPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) Then
+                                If Not Directory.Exists(SelectionState.DisabledCommonFolder) Then
+                                    Directory.CreateDirectory(SelectionState.DisabledCommonFolder)
                                 End If
-                                File.Move(ListType & "\" & ListName, CommonStartupOff & "\" & ListName)
+                                File.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, SelectionState.DisabledCommonFolder & "\" & SelectionState.EntryName)
                             End If
-                        ElseIf IO.Directory.Exists(ListType & "\" & ListName) Then
-                            If ListType = Environment.GetFolderPath(Environment.SpecialFolder.Startup) Then
-                                If Not IO.Directory.Exists(StartupOff) Then
-                                    IO.Directory.CreateDirectory(StartupOff)
+                        ElseIf IO.Directory.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
+                            If SelectionState.FolderPath = Environment.GetFolderPath(Environment.SpecialFolder.Startup) Then
+                                If Not IO.Directory.Exists(SelectionState.DisabledUserFolder) Then
+                                    IO.Directory.CreateDirectory(SelectionState.DisabledUserFolder)
                                 End If
-                                IO.Directory.Move(ListType & "\" & ListName, StartupOff & "\" & ListName)
-                            ElseIf ListType = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) Then
-                                If Not IO.Directory.Exists(CommonStartupOff) Then
-                                    IO.Directory.CreateDirectory(CommonStartupOff)
+                                IO.Directory.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, SelectionState.DisabledUserFolder & "\" & SelectionState.EntryName)
+                            ElseIf SelectionState.FolderPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) Then
+                                If Not IO.Directory.Exists(SelectionState.DisabledCommonFolder) Then
+                                    IO.Directory.CreateDirectory(SelectionState.DisabledCommonFolder)
                                 End If
-                                IO.Directory.Move(ListType & "\" & ListName, CommonStartupOff & "\" & ListName)
+                                IO.Directory.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, SelectionState.DisabledCommonFolder & "\" & SelectionState.EntryName)
                             End If
                         Else
                             MessageBox.Show( _
@@ -161,31 +161,31 @@ Partial Public Class FrmMain
 
             Try
 
-                If ListOrigin = Language.OriginList(0) Then
+                If SelectionState.EntryKind = Language.OriginList(0) Then
 
                     ' Re-enabling writes the value under RegSubKey1 and then removes it from
                     ' RegStrName.
-                    Dim key As RegistryKey = UserRootKey.CreateSubKey(RegSubKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
-                    key.SetValue(ListName, ListPath, Microsoft.Win32.RegistryValueKind.String)
-                    key = UserRootKey.OpenSubKey(RegStrName, True)
-                    key.DeleteValue(ListName, False)
+                    Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RegSubKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                    key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
+                    key = SelectionState.RootKey.OpenSubKey(RegStrName, True)
+                    key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()
 
-                ElseIf IO.File.Exists(ListType & "\" & ListName) Then
+                ElseIf IO.File.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
 
-                    ' Only items that sit in StartupOff or CommonStartupOff are moved back.
-                    If ListType = StartupOff Then
-                        File.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & ListName)
-                    ElseIf ListType = CommonStartupOff Then
-                        File.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\" & ListName)
+                    ' Only items that sit in SelectionState.DisabledUserFolder or SelectionState.DisabledCommonFolder are moved back.
+                    If SelectionState.FolderPath = SelectionState.DisabledUserFolder Then
+                        File.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & SelectionState.EntryName)
+                    ElseIf SelectionState.FolderPath = SelectionState.DisabledCommonFolder Then
+                        File.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\" & SelectionState.EntryName)
                     End If
 
-                ElseIf IO.Directory.Exists(ListType & "\" & ListName) Then
+                ElseIf IO.Directory.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
 
-                    If ListType = StartupOff Then
-                        IO.Directory.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & ListName)
-                    ElseIf ListType = CommonStartupOff Then
-                        IO.Directory.Move(ListType & "\" & ListName, Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\" & ListName)
+                    If SelectionState.FolderPath = SelectionState.DisabledUserFolder Then
+                        IO.Directory.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & SelectionState.EntryName)
+                    ElseIf SelectionState.FolderPath = SelectionState.DisabledCommonFolder Then
+                        IO.Directory.Move(SelectionState.FolderPath & "\" & SelectionState.EntryName, Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup) & "\" & SelectionState.EntryName)
                     End If
 
                 Else
@@ -211,19 +211,19 @@ Partial Public Class FrmMain
 #Region " Registry - Run a entry "
 
     ''' <summary>
-    ''' Shell runs ListPath as a command line. If that fails, the path in subitem 7 is opened with
+    ''' Shell runs SelectionState.EntryCommand as a command line. If that fails, the path in subitem 7 is opened with
     ''' Process.Start, which goes through the shell's file associations.
     ''' </summary>
-    Private Sub RunEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
-        ' A negative ListItem becomes 0, so the first row is used when nothing is selected.
-        If ListItem < 0 Then ListItem = 0
+    Private Sub RunEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ButtonSpecTwo.Click, MenuItemNineteen.Click
+        ' A negative SelectionState.SelectedIndex becomes 0, so the first row is used when nothing is selected.
+        If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         Try
             ' Wait is False, so the call returns at once and the -1 timeout has no effect.
-            Shell(ListPath, AppWinStyle.NormalFocus, False, -1)
+            Shell(SelectionState.EntryCommand, AppWinStyle.NormalFocus, False, -1)
         Catch ex As Exception
             Try
-                Process.Start(FileList.Items(ListItem).SubItems(7).Text)
+                Process.Start(FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text)
             Catch ex2 As Exception
                 MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End Try
@@ -235,11 +235,11 @@ Partial Public Class FrmMain
 
 #Region " Registry - Add a new entry "
 
-    Private Sub ShowAddDialog(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ShowAddDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ButtonSpecOne.Click, MenuItemThirteen.Click
         ' Adding works only while ButtonSpecOne is enabled; otherwise this handler does nothing.
         If ButtonSpecOne.Enabled = ButtonEnabled.[True] Then
 
-            If ListItem < 0 Then ListItem = 0
+            If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
             If FrmAdd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 MenuItemTwo.PerformClick()
             End If
@@ -253,25 +253,25 @@ Partial Public Class FrmMain
 #Region " Registry - Backup a entry "
 
     ''' <summary>
-    ''' Writes BackupDir\ListName.reg and replaces any earlier backup with the same name. For
+    ''' Writes BackupDir\SelectionState.EntryName.reg and replaces any earlier backup with the same name. For
     ''' OriginList(0) the file is written here; for OriginList(1) and OriginList(4) regedit exports
     ''' the key.
     ''' </summary>
-    Private Sub ExportScript(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ExportScript(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ScanHeaderButton.Click, ScanMenuItem.Click
         If Not Directory.Exists(BackupDir) Then Directory.CreateDirectory(BackupDir)
-        ' ListName becomes the file name unchanged, so characters that are invalid in file names
+        ' SelectionState.EntryName becomes the file name unchanged, so characters that are invalid in file names
         ' make the write throw and MsgBackupError is shown.
-        Dim path As String = BackupDir & "\" & ListName & ".reg"
+        Dim path As String = BackupDir & "\" & SelectionState.EntryName & ".reg"
         If File.Exists(path) Then File.Delete(path)
 
         Try
-            If ListOrigin = Language.OriginList(0) Then
+            If SelectionState.EntryKind = Language.OriginList(0) Then
 
                 ' In .reg string data, backslash and double quote are escaped with a backslash.
                 ' For example, "C:\App\a.exe" /s becomes \"C:\\App\\a.exe\" /s. Backslashes are
                 ' doubled first; otherwise the backslashes added before the quotes would be
                 ' doubled as well.
-                Dim line1 As String = ListPath.Replace("\", "\\").Replace("""", "\""")
+                Dim line1 As String = SelectionState.EntryCommand.Replace("\", "\\").Replace("""", "\""")
 
                 Dim sw As New StreamWriter(path)
                 With sw
@@ -280,15 +280,15 @@ Partial Public Class FrmMain
                     .WriteLine("")
                     ' ToString on a RegistryKey gives its full name, for example
                     ' HKEY_CURRENT_USER, followed here by the subkey path.
-                    .WriteLine("[" & UserRootKey.ToString & "\" & RegSubKey & "]")
-                    .WriteLine("""" & ListName & """=" & _
+                    .WriteLine("[" & SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath & "]")
+                    .WriteLine("""" & SelectionState.EntryName & """=" & _
                                     """" & line1 & """")
                     .Close()
                 End With
 
-            ElseIf ListOrigin = Language.OriginList(1) OrElse ListOrigin = Language.OriginList(4) Then
+            ElseIf SelectionState.EntryKind = Language.OriginList(1) OrElse SelectionState.EntryKind = Language.OriginList(4) Then
 
-                Dim line2 As String = UserRootKey.ToString & "\" & RegSubKey & "\" & ListName
+                Dim line2 As String = SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath & "\" & SelectionState.EntryName
                 ' Quotes are stripped from the file path and the key name before each is wrapped
                 ' in quotes, so neither can split the arguments. Shell does not wait, so the
                 ' message below appears before regedit finishes writing the file.
@@ -307,11 +307,11 @@ Partial Public Class FrmMain
 
 #Region " Open settings "
 
-    Private Sub OpenSettingsDialog(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OpenSettingsDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles StartupMenuItem.Click
 
         ' The second item of cmbRegistry is preselected every time the dialog opens.
-        FormRegedit.cmbRegistry.SelectedIndex = 1
-        If FormRegedit.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        FrmAdd.cmbRegistry.SelectedIndex = 1
+        If FrmAdd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             MenuItemTwo.PerformClick()
         End If
 
@@ -321,12 +321,12 @@ Partial Public Class FrmMain
 
 #Region " Open selected item "
 
-    Private Sub OpenSelectedItem(ByVal e As Object, ByVal [as] As System.EventArgs)
-        If ListItem < 0 Then ListItem = 0
+    Private Sub OpenSelectedItem(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ReportMenuItem.Click, DeleteMenuItem.Click
+        If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         Try
             ' Errors are ignored; a path that cannot be opened does nothing.
-            RunShellExecute(FileList.Items(ListItem).SubItems(7).Text)
+            RunShellExecute(FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text)
         Catch ex As Exception
 
         End Try
@@ -335,10 +335,10 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub OpenHomepage(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OpenHomepage(ByVal e As Object, ByVal [as] As System.EventArgs) Handles DeselectMenuItem.Click, SelectAllMenuItem.Click
 
         Try
-            My.Computer.Registry.SetValue("", "", "" & UserRootKey.ToString & "\" & RegSubKey, Microsoft.Win32.RegistryValueKind.String)
+            My.Computer.Registry.SetValue("", "", "" & SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath, Microsoft.Win32.RegistryValueKind.String)
             Process.Start("")
         Catch ex As System.ComponentModel.Win32Exception
             MessageBox.Show("", My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -348,13 +348,13 @@ Partial Public Class FrmMain
 
 #Region " Open browser with a search "
 
-    Private Sub SearchOnline(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub SearchOnline(ByVal e As Object, ByVal [as] As System.EventArgs) Handles HeaderGroupButtonTwo.Click, MenuItemEighteen.Click
 
         Try
             ' The entry name is appended in quotes directly after SearchEngine, so SearchEngine
             ' must end where a query term can follow. A prefix ending in q= with the name Foo
             ' gives q="Foo".
-            Process.Start(SearchEngine & """" & ListName & """")
+            Process.Start(SearchEngine & """" & SelectionState.EntryName & """")
         Catch ex As System.ComponentModel.Win32Exception
             MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
@@ -369,10 +369,10 @@ Partial Public Class FrmMain
     ''' For a file, its parent folder opens; for a folder, the folder itself opens. A path that is
     ''' neither does nothing and shows no message.
     ''' </summary>
-    Private Sub OpenContainingFolder(ByVal e As Object, ByVal [as] As System.EventArgs)
-        If ListItem < 0 Then ListItem = 0
+    Private Sub OpenContainingFolder(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemTwenty.Click
+        If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
-        Dim subitemText As String = FileList.Items(ListItem).SubItems(7).Text
+        Dim subitemText As String = FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text
 
         Try
             If File.Exists(subitemText) Then
@@ -390,7 +390,7 @@ Partial Public Class FrmMain
 #Region " Export "
 
     ' Export style
-    Private Sub ExportReport(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ExportReport(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemFourteen.Click, ButtonSpecSix.Click
         ' Layout: a header, then one block per row with columns 1 to 6 as "Name: value.", a line
         ' holding "." after each item, and finally the row count.
         Dim ParsedReport As New StringBuilder("StartupMaster Report")
@@ -441,7 +441,7 @@ Partial Public Class FrmMain
     ''' item is unchecked, so this reloads the same view. When nothing is checked, the full list is
     ''' loaded.
     ''' </summary>
-    Private Sub ResetFilterSelection(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ResetFilterSelection(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemTwo.Click
         If MenuItemTwelve.Checked Then
             MenuItemTwelve.Checked = False
             MenuItemTwelve.PerformClick()
@@ -457,9 +457,9 @@ Partial Public Class FrmMain
         ElseIf MenuItemNine.Checked Then
             MenuItemNine.Checked = False
             MenuItemNine.PerformClick()
-        ElseIf MenuSelectionCU.Checked Then
-            MenuSelectionCU.Checked = False
-            MenuSelectionCU.PerformClick()
+        ElseIf MenuItemSeven.Checked Then
+            MenuItemSeven.Checked = False
+            MenuItemSeven.PerformClick()
         ElseIf MenuItemEight.Checked Then
             MenuItemEight.Checked = False
             MenuItemEight.PerformClick()
@@ -479,7 +479,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Does nothing if MenuItemTwelve is already checked; to force a reload, clear Checked first.
     ''' </summary>
-    Private Sub LoadAllEntries(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub LoadAllEntries(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemTwelve.Click
 
         If Not MenuItemTwelve.Checked Then
 
@@ -522,11 +522,11 @@ Partial Public Class FrmMain
             AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
             AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
 
-            AddDirectoryItems(StartupOff, StartupUserOFF, Language.MsgLoaded)
-            AddDirectoryItems(CommonStartupOff, StartupUserOFFCommon, Language.MsgLoaded)
+            AddDirectoryItems(SelectionState.DisabledUserFolder, StartupUserOFF, Language.MsgLoaded)
+            AddDirectoryItems(SelectionState.DisabledCommonFolder, StartupUserOFFCommon, Language.MsgLoaded)
 
-            AddDirectoryItems(RunOnce64, RunOnceWin, Language.MsgLoadedW)
-            AddDirectoryItems(RunOnce, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(SelectionState.UserStartupFolder, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(SelectionState.CommonStartupFolder, RunOnceWin, Language.MsgLoadedW)
 
             FileList.ResumeLayout()
 
@@ -539,7 +539,7 @@ Partial Public Class FrmMain
             MenuItemFour.Checked = False
             MenuItemFive.Checked = False
             MenuItemNine.Checked = False
-            MenuSelectionCU.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemEight.Checked = False
             MenuItemFifteen.Checked = False
 
@@ -548,10 +548,10 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Loads only the folder-based items: the enabled and disabled startup folders plus RunOnce64
-    ''' and RunOnce. It runs only while MenuItemSix is unchecked.
+    ''' Loads only the folder-based items: the enabled and disabled startup folders plus SelectionState.UserStartupFolder
+    ''' and SelectionState.CommonStartupFolder. It runs only while MenuItemSix is unchecked.
     ''' </summary>
-    Private Sub LoadStartupEntries(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub LoadStartupEntries(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemSix.Click
 
         If Not MenuItemSix.Checked Then
 
@@ -561,11 +561,11 @@ Partial Public Class FrmMain
             AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
             AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
 
-            AddDirectoryItems(StartupOff, StartupUserOFF, Language.MsgLoaded)
-            AddDirectoryItems(CommonStartupOff, StartupUserOFFCommon, Language.MsgLoaded)
+            AddDirectoryItems(SelectionState.DisabledUserFolder, StartupUserOFF, Language.MsgLoaded)
+            AddDirectoryItems(SelectionState.DisabledCommonFolder, StartupUserOFFCommon, Language.MsgLoaded)
 
-            AddDirectoryItems(RunOnce64, RunOnceWin, Language.MsgLoadedW)
-            AddDirectoryItems(RunOnce, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(SelectionState.UserStartupFolder, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(SelectionState.CommonStartupFolder, RunOnceWin, Language.MsgLoadedW)
 
             FileList.ResumeLayout()
 
@@ -576,7 +576,7 @@ Partial Public Class FrmMain
             MenuItemFour.Checked = False
             MenuItemFive.Checked = False
             MenuItemNine.Checked = False
-            MenuSelectionCU.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemEight.Checked = False
             MenuItemFifteen.Checked = False
 

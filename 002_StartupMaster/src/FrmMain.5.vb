@@ -12,31 +12,13 @@ Imports System.Security.Cryptography
 Partial Public Class FrmMain
     Inherits Form
 
-#Region "DLLs"
-
-    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal p0 As Integer) As Integer
-
-    Private Declare Function SendMessageA Lib "user32" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer, ByVal p3 As Integer) As Integer
-
-    ''' <summary>
-    ''' Declare marshals String as ANSI for this entry, so path characters outside the system code
-    ''' page are not passed through unchanged.
-    ''' </summary>
-    Private Declare Function SHGetFileInfoA Lib "shell32.dll" (ByVal p0 As String, ByVal p1 As Integer, ByRef p2 As ShellFileInfo, ByVal p3 As Integer, ByVal p4 As Integer) As Integer
-
-    <DllImport("shell32.dll")> _
-    Private Shared Function ShellExecuteEx(ByRef p0 As ShellExecuteInfo) As Integer
-    End Function
-
-#End Region
-
 #Region "Variables"
 #End Region
 
     ''' <summary>
     ''' Lists the entries of the current user's startup folders.
     ''' </summary>
-    Private Sub OnStartupFolderChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnStartupFolderChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemFour.Click
         ' The handler does nothing when its view is already selected, so reselecting the same menu
         ' item never reloads. Switching views is the only way to refresh.
         If Not MenuItemFour.Checked Then
@@ -46,8 +28,8 @@ Partial Public Class FrmMain
             FileList.Items.Clear()
 
             Me.AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StringLookup.GetString(-684252613), StringLookup.GetString(-684259913))
-            Me.AddDirectoryItems(SelectionState.UserStartupPath, StringLookup.GetString(-684252692), StringLookup.GetString(-684259913))
-            Me.AddDirectoryItems(SelectionState.UserExtraPath, StringLookup.GetString(-684245898), StringLookup.GetString(-684248398))
+            Me.AddDirectoryItems(SelectionState.UserStartupFolder, StringLookup.GetString(-684252692), StringLookup.GetString(-684259913))
+            Me.AddDirectoryItems(SelectionState.DisabledUserFolder, StringLookup.GetString(-684245898), StringLookup.GetString(-684248398))
 
             FileList.ResumeLayout()
             RefreshSelection()
@@ -59,7 +41,7 @@ Partial Public Class FrmMain
             MenuItemSix.Checked = False
             MenuItemFive.Checked = False
             MenuItemNine.Checked = False
-            CurrentUserRunMenuItem.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemEight.Checked = False
             MenuItemFifteen.Checked = False
         End If
@@ -68,14 +50,14 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Lists the entries of the all-users startup folders.
     ''' </summary>
-    Private Sub OnCommonStartupChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCommonStartupChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemFive.Click
         If Not MenuItemFive.Checked Then
             FileList.SuspendLayout()
             FileList.Items.Clear()
 
             Me.AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StringLookup.GetString(-684252724), StringLookup.GetString(-684259913))
-            Me.AddDirectoryItems(SelectionState.CommonStartupPath, StringLookup.GetString(-684252897), StringLookup.GetString(-684259913))
-            Me.AddDirectoryItems(SelectionState.CommonExtraPath, StringLookup.GetString(-684246120), StringLookup.GetString(-684248398))
+            Me.AddDirectoryItems(SelectionState.CommonStartupFolder, StringLookup.GetString(-684252897), StringLookup.GetString(-684259913))
+            Me.AddDirectoryItems(SelectionState.DisabledCommonFolder, StringLookup.GetString(-684246120), StringLookup.GetString(-684248398))
 
             FileList.ResumeLayout()
             RefreshSelection()
@@ -85,7 +67,7 @@ Partial Public Class FrmMain
             MenuItemSix.Checked = False
             MenuItemFour.Checked = False
             MenuItemNine.Checked = False
-            CurrentUserRunMenuItem.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemEight.Checked = False
             MenuItemFifteen.Checked = False
         End If
@@ -94,7 +76,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Lists the entries of all registry startup keys.
     ''' </summary>
-    Private Sub OnAllRunKeysChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAllRunKeysChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemNine.Click
         If Not MenuItemNine.Checked Then
             FileList.SuspendLayout()
             FileList.Items.Clear()
@@ -137,7 +119,7 @@ Partial Public Class FrmMain
             MenuItemSix.Checked = False
             MenuItemFour.Checked = False
             MenuItemFive.Checked = False
-            CurrentUserRunMenuItem.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemEight.Checked = False
             MenuItemFifteen.Checked = False
         End If
@@ -146,8 +128,8 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Lists the current user registry startup entries.
     ''' </summary>
-    Private Sub OnCurrentUserRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not CurrentUserRunMenuItem.Checked Then
+    Private Sub OnCurrentUserRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSeven.Click
+        If Not MenuItemSeven.Checked Then
             FileList.SuspendLayout()
             FileList.Items.Clear()
 
@@ -164,7 +146,7 @@ Partial Public Class FrmMain
             FileList.ResumeLayout()
             RefreshSelection()
 
-            CurrentUserRunMenuItem.Checked = True
+            MenuItemSeven.Checked = True
             MenuItemTwelve.Checked = False
             MenuItemSix.Checked = False
             MenuItemFour.Checked = False
@@ -178,7 +160,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Lists the local machine registry startup entries.
     ''' </summary>
-    Private Sub OnLocalMachineRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnLocalMachineRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemEight.Click
         If Not MenuItemEight.Checked Then
             FileList.SuspendLayout()
             FileList.Items.Clear()
@@ -202,7 +184,7 @@ Partial Public Class FrmMain
             MenuItemFour.Checked = False
             MenuItemFive.Checked = False
             MenuItemNine.Checked = False
-            CurrentUserRunMenuItem.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemFifteen.Checked = False
         End If
     End Sub
@@ -210,7 +192,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Lists the Winlogon entries.
     ''' </summary>
-    Private Sub OnWinlogonChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnWinlogonChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemFifteen.Click
         If Not MenuItemFifteen.Checked Then
             FileList.SuspendLayout()
             FileList.Items.Clear()
@@ -219,8 +201,8 @@ Partial Public Class FrmMain
             Me.AddRegistryItems(Registry.LocalMachine, StringLookup.GetString(-684252230), StringLookup.GetString(-684252944), StringLookup.GetString(-684259913))
             ' This view reuses the user and common folder sources with the same labels as the
             ' folder views, so those rows appear in both.
-            Me.AddDirectoryItems(SelectionState.UserStartupPath, StringLookup.GetString(-684252692), StringLookup.GetString(-684259913))
-            Me.AddDirectoryItems(SelectionState.CommonStartupPath, StringLookup.GetString(-684252897), StringLookup.GetString(-684259913))
+            Me.AddDirectoryItems(SelectionState.UserStartupFolder, StringLookup.GetString(-684252692), StringLookup.GetString(-684259913))
+            Me.AddDirectoryItems(SelectionState.CommonStartupFolder, StringLookup.GetString(-684252897), StringLookup.GetString(-684259913))
 
             FileList.ResumeLayout()
             RefreshSelection()
@@ -231,12 +213,12 @@ Partial Public Class FrmMain
             MenuItemFour.Checked = False
             MenuItemFive.Checked = False
             MenuItemNine.Checked = False
-            CurrentUserRunMenuItem.Checked = False
+            MenuItemSeven.Checked = False
             MenuItemEight.Checked = False
         End If
     End Sub
 
-    Private Sub OnOpenHomepageClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenHomepageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemTen.Click
         ' If the key is absent GetValue returns Nothing and & treats it as empty. Only the suffix
         ' is then tested for existence.
         Dim toolPath As String = CStr(My.Computer.Registry.GetValue(StringLookup.GetString(-684259911), StringLookup.GetString(-684260095), String.Empty)) & StringLookup.GetString(-684260074)
@@ -257,7 +239,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnOpenSystemFolderClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnOpenSystemFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
         Try
             ' Only Win32Exception is caught, the error Process.Start raises when the file cannot
             ' be started. Other exceptions propagate.

@@ -11,23 +11,23 @@ Partial Public Class FrmMain
     ''' menu and selection state. Every path ends by updating the count label.
     ''' </summary>
     Private Sub RefreshSelection()
-        If SelectionState.SelectedItemIndex <> -1 Then
+        If SelectionState.SelectedIndex <> -1 Then
             Try
                 ' A stale index throws ArgumentOutOfRangeException. The catch is empty so control
                 ' falls through to selecting the first entry.
-                FileList.Items(SelectionState.SelectedItemIndex).Selected = True
+                FileList.Items(SelectionState.SelectedIndex).Selected = True
                 ButtonSpecFive.Enabled = ButtonEnabled.True
                 ButtonSpecFour.Enabled = ButtonEnabled.True
 
-                GetDeleteMenuItem.Enabled = True
+                DeleteMenuItem.Enabled = True
                 MenuItemSixteen.Enabled = True
                 MenuItemSeventeen.Enabled = True
 
-                GetReportMenuItem.Enabled = True
-                GetStartupMenuItem.Enabled = True
-                MNU_Delete.Enabled = True
+                ReportMenuItem.Enabled = True
+                StartupMenuItem.Enabled = True
+                MenuItemSeventeen.Enabled = True
 
-                GetHeaderGroupTwo.Visible = True
+                HeaderGroupTwo.Visible = True
 
                 If FileList.Items.Count <> 0 Then
                     StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count & StringLookup.GetString(-684260589)
@@ -48,15 +48,15 @@ Partial Public Class FrmMain
             ButtonSpecFive.Enabled = ButtonEnabled.True
             ButtonSpecFour.Enabled = ButtonEnabled.True
 
-            GetDeleteMenuItem.Enabled = True
+            DeleteMenuItem.Enabled = True
             MenuItemSixteen.Enabled = True
             MenuItemSeventeen.Enabled = True
 
-            GetReportMenuItem.Enabled = True
-            GetStartupMenuItem.Enabled = True
-            MNU_Delete.Enabled = True
+            ReportMenuItem.Enabled = True
+            StartupMenuItem.Enabled = True
+            MenuItemSeventeen.Enabled = True
 
-            GetHeaderGroupTwo.Visible = True
+            HeaderGroupTwo.Visible = True
         Catch ex As ArgumentOutOfRangeException
             ButtonSpecFive.Image = StringResources.Registry_24x24
             ButtonSpecFive.Text = StringLookup.GetString(-684247254)
@@ -71,14 +71,14 @@ Partial Public Class FrmMain
 
             ButtonSpecTwo.Enabled = ButtonEnabled.False
             ButtonSpecOne.Enabled = ButtonEnabled.False
-            GetScanHeaderButton.Enabled = ButtonEnabled.False
+            ScanHeaderButton.Enabled = ButtonEnabled.False
 
-            GetDeleteMenuItem.Enabled = False
-            GetSelectAllMenuItem.Enabled = False
+            DeleteMenuItem.Enabled = False
+            SelectAllMenuItem.Enabled = False
 
-            GetHeaderGroupTwo.Visible = False
+            HeaderGroupTwo.Visible = False
 
-            PCT_ItemIcon.Image = Nothing
+            LogoPicture.Image = Nothing
             DetailLabel.Text = String.Empty
             TitleLabel.Text = String.Empty
 
@@ -96,15 +96,15 @@ Partial Public Class FrmMain
                 TrayContextMenu.Items(i).Enabled = False
             Next
 
-            GetStatusLabel.Text = String.Empty
+            StatusTextLabel.Text = String.Empty
             ' The value -1 means no selection, matching the check at the top.
-            SelectionState.SelectedItemIndex = -1
-            SelectionState.SelectedItem = Nothing
-            SelectionState.ItemName = String.Empty
-            SelectionState.ItemLocation = String.Empty
-            SelectionState.ItemValue = String.Empty
-            SelectionState.ItemCommand = String.Empty
-            SelectionState.ItemRegistryPath = String.Empty
+            SelectionState.SelectedIndex = -1
+            SelectionState.RootKey = Nothing
+            SelectionState.EntryName = String.Empty
+            SelectionState.FolderPath = String.Empty
+            SelectionState.EntryKind = String.Empty
+            SelectionState.EntryCommand = String.Empty
+            SelectionState.KeyPath = String.Empty
         End Try
 
         If FileList.Items.Count <> 0 Then

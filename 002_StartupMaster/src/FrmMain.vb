@@ -14,7 +14,6 @@ Partial Public Class FrmMain
     Private _components As System.ComponentModel.IContainer
     Friend WithEvents _kryptonManager As KryptonManager
     Friend WithEvents _toolSeparator2 As ToolStripSeparator
-    Friend WithEvents _statusBar As StatusStrip
     Friend WithEvents _itemsCountLabel As ToolStripStatusLabel
     Friend WithEvents _mainHeader As KryptonHeader
     Friend WithEvents _startupHeaderGroup As KryptonHeaderGroup
@@ -61,7 +60,6 @@ Partial Public Class FrmMain
     Friend WithEvents _saveFileDialog As SaveFileDialog
     Friend WithEvents _delayedStartupMenuItem As ToolStripMenuItem
     Friend WithEvents _viewButton As ButtonSpecHeaderGroup
-    Friend WithEvents _helpButton As ButtonSpecAny
     Friend WithEvents _trustedLabel As Label
     Friend WithEvents _viewMenuFirstSeparator As ToolStripSeparator
     Friend WithEvents _viewMenuSecondSeparator As ToolStripSeparator
@@ -69,41 +67,9 @@ Partial Public Class FrmMain
     Friend WithEvents _viewMenuFourthSeparator As ToolStripSeparator
     Friend WithEvents _startupMenu As ContextMenuStrip
     Friend WithEvents _enableMenuItem As ToolStripMenuItem
-    Friend WithEvents _deleteMenuItem As ToolStripMenuItem
     Friend WithEvents _editMenuItem As ToolStripMenuItem
     Friend WithEvents _runMenuItem As ToolStripMenuItem
     Friend WithEvents _openLocationMenuItem As ToolStripMenuItem
-    Friend WithEvents _searchMenuItem As ToolStripMenuItem
-    Friend WithEvents _settingsButton As ButtonSpecAny
-    Friend WithEvents _helpMenu As ContextMenuStrip
-    Friend WithEvents _supportMenuItem As ToolStripMenuItem
-    Friend WithEvents _helpMenuFirstSeparator As ToolStripSeparator
-    Friend WithEvents _updateMenuItem As ToolStripMenuItem
-    Friend WithEvents _aboutMenuItem As ToolStripMenuItem
-    Friend WithEvents _propertiesMenuItem As ToolStripMenuItem
-    Friend WithEvents _thirdSeparator As ToolStripSeparator
-    Friend WithEvents _targetLabel As ToolStripStatusLabel
-    Friend WithEvents _upgradeMenuItem As ToolStripMenuItem
-    Friend WithEvents _helpMenuSecondSeparator As ToolStripSeparator
-    Friend WithEvents _viewMenuFifthSeparator As ToolStripSeparator
-    Friend WithEvents _largeIconsMenuItem As ToolStripMenuItem
-    Friend WithEvents _tileMenuItem As ToolStripMenuItem
-    Friend WithEvents _viewDetailsMenuItem As ToolStripMenuItem
-    Friend WithEvents _viewMenuSixthSeparator As ToolStripSeparator
-    Friend WithEvents _backupButton As ButtonSpecHeaderGroup
-    Friend WithEvents _guardButton As ButtonSpecHeaderGroup
-    Friend WithEvents _fourthSeparatorButton As ButtonSpecHeaderGroup
-    Friend WithEvents _searchButton As ButtonSpecHeaderGroup
-    Friend WithEvents _moreToolsButton As ButtonSpecHeaderGroup
-    Friend WithEvents _moreToolsMenu As ContextMenuStrip
-    Friend WithEvents _propertiesButton As ToolStripMenuItem
-    Friend WithEvents _firstSeparatorButton As ButtonSpecHeaderGroup
-    Friend WithEvents _fadeTimer As System.Windows.Forms.Timer
-    Friend WithEvents _backupMenuItem As ToolStripMenuItem
-    Friend WithEvents _adButton As ButtonSpecAny
-    Friend WithEvents _openRegButton As ToolStripMenuItem
-    Friend WithEvents _openRegMenuItem As ToolStripMenuItem
-    Friend WithEvents _separatorButton As ButtonSpecHeaderGroup
     Private _extraColumn As ColumnHeader
     Private _itemIndex As Integer
     ''' <summary>
@@ -129,6 +95,8 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' cbFileInfo must be the byte size of the ShellFileInfo passed in psfi. The A entry point
     ''' marshals pszPath as an ANSI string.
+    ''' Declare marshals String as ANSI for this entry, so path characters outside the system code
+    ''' page are not passed through unchanged.
     ''' </summary>
     Private Declare Function SHGetFileInfoA Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As ShellFileInfo, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As Integer
 

@@ -205,6 +205,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Inherits Label
 
         Public ReadOnly Property Values As New ContentValues(Sub(v) Text = v.Text)
+        Public ReadOnly Property StateNormal As New PaletteValues
         Public Property PaletteMode As PaletteMode
     End Class
 

@@ -430,7 +430,7 @@ Namespace ComponentFactory.Krypton.Toolkit
                                                 End Sub)
         End Sub
 
-        Public ReadOnly Property Panel As New Panel With {.Dock = DockStyle.Fill, .BackColor = Color.White}
+        Public ReadOnly Property Panel As New Panel With {.BackColor = Color.White}
         Public ReadOnly Property ButtonSpecs As ButtonSpecCollection(Of ButtonSpecHeaderGroup)
         Public ReadOnly Property ValuesPrimary As ContentValues
         Public ReadOnly Property ValuesSecondary As ContentValues
@@ -439,6 +439,15 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property HeaderVisibleSecondary As Boolean
         Public Property AllowButtonSpecToolTips As Boolean
         Public Property AutoCollapseArrow As Boolean
+
+        ''' <summary>
+        ''' The panel takes the room below the header as soon as the size is set, so the child
+        ''' controls placed after that anchor to their real room.
+        ''' </summary>
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            Panel.SetBounds(0, _strip.Height, Width, Math.Max(0, Height - _strip.Height))
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -23,6 +23,10 @@ Public Class FrmMain
         ' host the tray icon, the menu and the timer.
         Me.Visible = False
 
+        ' Mono's NotifyIcon(container) does not join the container, so the form's Dispose would
+        ' leave the tray icon to its finalizer, which fails once the X11 connection is gone.
+        components.Add(NIcon)
+
         ' The options saved by StartupMaster's settings set the guard, its icon and its menu.
         AppState.al = AppState.SavedOption("Guard Items")
         AppState.am = AppState.SavedOption("Guard Start")

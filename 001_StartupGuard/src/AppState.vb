@@ -37,7 +37,9 @@ Friend Module AppState
 
     Friend History As New StringBuilder
 
-    Private ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "StartupGuard")
+    ' The guard's own files stay outside the watched folders, or its first save would show up as
+    ' a new entry on the next tick.
+    Private ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".StartupGuard")
 
     ' The activity log.
     Friend ay As String = Path.Combine(DataFolder, "Activity.txt")

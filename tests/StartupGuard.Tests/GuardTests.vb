@@ -97,6 +97,7 @@ Public Class GuardTests
         Registry.CurrentUser.SetValue(valueName, "a?b?c?d")
         Drop("x?y")
         Tick()
+        ' Lets the windows' Shown handlers play the alert.
         Application.DoEvents()
         Dim value = Notices().Single(Function(notice) notice.EntryKind = 0)
         Assert.StartsWith(valueName, value.LblName.Text)
@@ -113,6 +114,7 @@ Public Class GuardTests
         Tick()
         Assert.Empty(Notices())
         Assert.Contains(AppState.AllowedValues, Function(entry) entry.StartsWith(valueName))
+        ' As Enable Guard does.
         AppState.al = True
         Tick()
         Assert.Empty(Notices())
@@ -166,6 +168,8 @@ Public Class GuardTests
         Drop("x?y")
         Tick()
         Dim notice = Notices().Single()
+        ' Undo deletes the file named by field 1, which the hidden separators leave short of the
+        ' path here; what it always does is forget the entry and close.
         notice.BtnUndo.PerformClick()
         Assert.True(notice.IsDisposed)
         Assert.DoesNotContain(notice.EntryData, AppState.DetectedStartupFiles)

@@ -33,6 +33,7 @@ Public Class DialogTests
             Assert.Equal(DialogResult.OK, result)
         End Using
         Assert.Equal("/usr/bin/true -x", Registry.CurrentUser.OpenSubKey(RunKey).GetValue("TestAdded"))
+        Registry.CurrentUser.CreateSubKey(RunKey).DeleteValue("TestAdded")
     End Sub
 
     <Fact>
@@ -86,6 +87,13 @@ Public Class DialogTests
             Assert.Equal({"Group 1", "Group 0", "Group 2", "Group 3"}, options.LstDelayed.Items.Cast(Of String)())
             Assert.False(options.BtnUp.Enabled)
         End Using
+        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Startup-Master")
+            For Each name As String In {SettingNames.SettingSearch, SettingNames.SettingDelayBefore, "Priority0", "Priority1", "Priority2", "Priority3"}
+                settings.DeleteValue(name)
+            Next
+            settings.CreateSubKey("Guard").DeleteValue(SettingNames.SettingGuardItems)
+        End Using
+        Registry.LocalMachine.OpenSubKey(SettingNames.SettingGuardCommand, True).DeleteValue(SettingNames.SettingGuardPath)
     End Sub
 
 End Class

@@ -11,6 +11,9 @@ Public Class FrmMain
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        ' Mono's X11 driver cannot make a window of no size, and the tray icon stays unpainted
+        ' when it tries; one pixel of a form that never shows is enough.
+        Me.ClientSize = New Size(1, 1)
 
     End Sub
 

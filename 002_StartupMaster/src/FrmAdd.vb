@@ -7,11 +7,6 @@ Imports Microsoft.Win32
 ''' </summary>
 Public Class FrmAdd
 
-    ''' <summary>
-    ''' The run key the views read, under both hives.
-    ''' </summary>
-    Private ReadOnly RunKey As String = StringLookup.GetString(-684252074)
-
     Private Sub FrmAdd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         If cmbRegistry.SelectedIndex < 0 Then cmbRegistry.SelectedIndex = 0
     End Sub
@@ -20,9 +15,9 @@ Public Class FrmAdd
         Try
             Select Case cmbRegistry.SelectedIndex
                 Case 0
-                    Registry.CurrentUser.CreateSubKey(RunKey).SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
+                    Registry.CurrentUser.CreateSubKey(RegSubKey1).SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
                 Case 1
-                    Registry.LocalMachine.CreateSubKey(RunKey).SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
+                    Registry.LocalMachine.CreateSubKey(RegSubKey1).SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
                 Case Else
                     ' A folder entry is a shortcut to the command.
                     Dim folder As String = {Environment.GetFolderPath(Environment.SpecialFolder.Startup), Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), SelectionState.UserStartupFolder, SelectionState.CommonStartupFolder}(cmbRegistry.SelectedIndex - 2)

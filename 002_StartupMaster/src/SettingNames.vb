@@ -24,7 +24,7 @@ Friend Module SettingNames
     Friend ReadOnly SettingGuardLogging As String = "Guard Logging"
 
     ' The guard's run entry: the run key the main window lists, with and without its hive.
-    Friend ReadOnly SettingGuardCommand As String = StringLookup.GetString(-684252074)
+    Friend ReadOnly SettingGuardCommand As String = RegSubKey1
     Friend ReadOnly SettingGuardRunKey As String = "HKEY_LOCAL_MACHINE\" & SettingGuardCommand
     Friend ReadOnly SettingGuardPath As String = "StartupGuard"
 

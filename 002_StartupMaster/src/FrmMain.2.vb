@@ -59,7 +59,7 @@ Partial Public Class FrmMain
         ' The loop index is OR'ed into the flags and also passed as the list kind, so pass 0 and
         ' pass 1 each fetch and attach a matching pair.
         For index As Integer = 0 To 1
-            _stateCounts(index) = SHGetFileInfoA(Nothing, 0, fileInfo, Marshal.SizeOf(fileInfo), &H4000 Or index)
+            _stateCounts(index) = SHGetFileInfoA(String.Empty, 0, fileInfo, Marshal.SizeOf(fileInfo), &H4000 Or index)
             SendMessageA(FileList.Handle, &H1003, index, _stateCounts(index))
         Next
 

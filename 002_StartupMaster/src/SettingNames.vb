@@ -4,8 +4,8 @@
 ''' </summary>
 Friend Module SettingNames
 
-    Friend ReadOnly Setting As String = "HKEY_CURRENT_USER\Software\Startup-Master"
-    ' The main window reads these two options under the same value names.
+    ' The main window reads these two options under the same key and value names.
+    Friend ReadOnly Setting As String = StringLookup.GetString(-684247682)
     Friend ReadOnly SettingGard As String = StringLookup.GetString(-684247878)
     Friend ReadOnly SettingSearch As String = StringLookup.GetString(-684247864)
     Friend ReadOnly SettingDelayBefore As String = "Delay Before"
@@ -17,7 +17,10 @@ Friend Module SettingNames
     Friend ReadOnly SettingAsk As String = "https://www.ask.com/web?q="
     Friend ReadOnly SettingBing As String = "https://www.bing.com/search?q="
 
-    Friend ReadOnly SettingGuardLocation As String = Setting & "\Guard"
+    ''' <summary>
+    ''' StartupGuard reads its options under this same key.
+    ''' </summary>
+    Friend ReadOnly SettingGuardLocation As String = "HKEY_CURRENT_USER\Software\Startup-Master\Guard"
     Friend ReadOnly SettingGuardItems As String = "Guard Items"
     Friend ReadOnly SettingGuardStart As String = "Guard Start"
     Friend ReadOnly SettingGuardAlert As String = "Guard Alert"

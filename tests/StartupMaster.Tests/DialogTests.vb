@@ -87,12 +87,12 @@ Public Class DialogTests
             Assert.Equal({"Group 1", "Group 0", "Group 2", "Group 3"}, options.LstDelayed.Items.Cast(Of String)())
             Assert.False(options.BtnUp.Enabled)
         End Using
-        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Startup-Master")
+        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(SettingNames.Setting.Substring(18))
             For Each name As String In {SettingNames.SettingSearch, SettingNames.SettingDelayBefore, "Priority0", "Priority1", "Priority2", "Priority3"}
                 settings.DeleteValue(name)
             Next
-            settings.CreateSubKey("Guard").DeleteValue(SettingNames.SettingGuardItems)
         End Using
+        Registry.CurrentUser.CreateSubKey(SettingNames.SettingGuardLocation.Substring(18)).DeleteValue(SettingNames.SettingGuardItems)
         Registry.LocalMachine.OpenSubKey(SettingNames.SettingGuardCommand, True).DeleteValue(SettingNames.SettingGuardPath)
     End Sub
 

@@ -42,12 +42,12 @@ Partial Public Class FrmMain
 
                 ElseIf SelectionState.EntryKind = Language.OriginList(2) Then
 
-                    If IO.File.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
-                        IO.File.Delete(SelectionState.FolderPath & "\" & SelectionState.EntryName)
-                    ElseIf IO.Directory.Exists(SelectionState.FolderPath & "\" & SelectionState.EntryName) Then
+                    If IO.File.Exists(SelectionState.FolderPath & IO.Path.DirectorySeparatorChar & SelectionState.EntryName) Then
+                        IO.File.Delete(SelectionState.FolderPath & IO.Path.DirectorySeparatorChar & SelectionState.EntryName)
+                    ElseIf IO.Directory.Exists(SelectionState.FolderPath & IO.Path.DirectorySeparatorChar & SelectionState.EntryName) Then
                         ' Without the recursive flag only an empty folder is removed; a non-empty
                         ' one throws and is reported by the catch.
-                        IO.Directory.Delete(SelectionState.FolderPath & "\" & SelectionState.EntryName)
+                        IO.Directory.Delete(SelectionState.FolderPath & IO.Path.DirectorySeparatorChar & SelectionState.EntryName)
                     Else
                         MessageBox.Show( _
                             Language.MsgBadPath, _
@@ -261,7 +261,7 @@ Partial Public Class FrmMain
         If Not Directory.Exists(BackupDir) Then Directory.CreateDirectory(BackupDir)
         ' SelectionState.EntryName becomes the file name unchanged, so characters that are invalid in file names
         ' make the write throw and MsgBackupError is shown.
-        Dim path As String = BackupDir & "\" & SelectionState.EntryName & ".reg"
+        Dim path As String = BackupDir & IO.Path.DirectorySeparatorChar & SelectionState.EntryName & ".reg"
         If File.Exists(path) Then File.Delete(path)
 
         Try
@@ -422,11 +422,15 @@ Partial Public Class FrmMain
 
         If SaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Encoding.Default is the system ANSI code page, so characters outside it do not
-            ' survive. The saved file is then opened with its associated program.
+            ' survive. The saved file is then opened with its associated program; as with the
+            ' links, a failure to open it, such as no associated program, is ignored.
             Dim sw As New StreamWriter(SaveDialog.FileName, False, System.Text.Encoding.Default)
             sw.Write(ParsedReport.ToString)
             sw.Close()
-            Diagnostics.Process.Start(SaveDialog.FileName)
+            Try
+                Diagnostics.Process.Start(SaveDialog.FileName)
+            Catch ex As Win32Exception
+            End Try
         End If
 
         ParsedReport = Nothing

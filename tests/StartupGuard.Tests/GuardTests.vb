@@ -246,7 +246,11 @@ Public Class GuardTests
     Public Sub CloseArgumentEndsRunningGuardAndShowsNothing()
         Dim guard = StartGuard("")
         Try
-            Threading.Thread.Sleep(3000)
+            ' A second start reaches the guard once it listens on its single-instance pipe.
+            Dim deadline = DateTime.Now.AddSeconds(20)
+            While Directory.GetFiles(Path.GetTempPath(), "CoreFxPipe_*").Length = 0 AndAlso DateTime.Now < deadline
+                Threading.Thread.Sleep(100)
+            End While
             Assert.False(guard.HasExited)
             Dim closer = StartGuard("/close")
             Assert.True(closer.WaitForExit(10000))

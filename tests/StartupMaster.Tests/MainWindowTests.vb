@@ -501,9 +501,8 @@ Public Class MainWindowTests
             Assert.Equal(SettingNames.SettingBing, Registry.CurrentUser.OpenSubKey(OptionsKey).GetValue(SettingNames.SettingSearch))
             Assert.Equal(1, Registry.CurrentUser.OpenSubKey(guardKey).GetValue(SettingNames.SettingGuardAlert))
             Assert.Contains("StartupGuard=" & Application.StartupPath & SettingNames.GuardFile, Rows())
-            Assert.True(WaitFor(Function() Guards().Any(), 15))
-            ' The guard answers a second start only once it is up.
-            Threading.Thread.Sleep(3000)
+            ' The guard answers a second start once it listens on its single-instance pipe.
+            Assert.True(WaitFor(Function() Guards().Any() AndAlso Directory.GetFiles(Path.GetTempPath(), "CoreFxPipe_*").Any(), 20))
             Assert.True(WhenShown(Function(open) TypeOf open Is FrmSettings, Sub(dialog)
                                                                                  CType(dialog, FrmSettings).ChkEnableGuard.Checked = False
                                                                                  CType(dialog, FrmSettings).BtnOK.PerformClick()

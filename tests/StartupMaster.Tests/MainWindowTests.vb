@@ -18,8 +18,8 @@ Public Class MainWindowTests
     Implements IDisposable, IClassFixture(Of MainWindowTests.MadeKeys)
 
     ''' <summary>
-    ''' Removes after the last test the keys that the tests and the window made. Mono keeps deleted
-    ''' keys open within a process, so a key is removed once, not between tests.
+    ''' Removes after the last test the keys that the tests and the window made. Mono's registry
+    ''' refuses a key deleted and made again within one process, so a key goes once, at the end.
     ''' </summary>
     Public Class MadeKeys
         Implements IDisposable
@@ -73,12 +73,14 @@ Public Class MainWindowTests
     ''' Notes the values' present state to put them back after; the keys go after the last test.
     ''' </summary>
     Private Sub Track(hive As RegistryKey, path As String, ParamArray names As String())
-        Dim key As RegistryKey = hive.CreateSubKey(path)
         For Each name As String In names
-            Dim old As Object = key.GetValue(name)
+            Dim old As Object
+            Using key As RegistryKey = hive.CreateSubKey(path)
+                old = key.GetValue(name)
+            End Using
             restores.Add(Sub()
-                             Using current As RegistryKey = hive.CreateSubKey(path)
-                                 If old Is Nothing Then current.DeleteValue(name, False) Else current.SetValue(name, old)
+                             Using key As RegistryKey = hive.CreateSubKey(path)
+                                 If old Is Nothing Then key.DeleteValue(name, False) Else key.SetValue(name, old)
                              End Using
                          End Sub)
         Next
@@ -86,7 +88,9 @@ Public Class MainWindowTests
 
     Private Sub PutValue(hive As RegistryKey, path As String, name As String, value As Object)
         Track(hive, path, name)
-        hive.OpenSubKey(path, True).SetValue(name, value)
+        Using key As RegistryKey = hive.CreateSubKey(path)
+            key.SetValue(name, value)
+        End Using
     End Sub
 
     ''' <summary>

@@ -330,10 +330,11 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
 
         ''' <summary>
-        ''' Clicks the button as a user does; a disabled or hidden button does nothing.
+        ''' Clicks the button as a user does; a disabled or hidden button does nothing (Mono's tool
+        ''' strip button would click anyway).
         ''' </summary>
         Public Sub PerformClick()
-            Item.PerformClick()
+            If Item.Enabled AndAlso Item.Available Then Item.PerformClick()
         End Sub
 
         ''' <summary>

@@ -361,6 +361,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub WithNoEntryTheActionsAndTheDeleteKeyDoNothing()
+        Open()
+        form.MenuItemFive.PerformClick()
+        Assert.Empty(form.FileList.Items)
+        Assert.Equal((-1, ButtonEnabled.False), (SelectionState.SelectedIndex, form.ButtonSpecFour.Enabled))
+        Assert.False(Answer("No", Sub() Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Delete))))
+        Assert.False(Answer("OK", Sub() form.ButtonSpecFive.PerformClick()))
+    End Sub
+
+    <Fact>
     Public Sub RunHandsTheCommandToTheShell()
         Dim marker As String = Path.Combine(scratch, "ran")
         Dim script As String = PutFile(scratch, "run.sh", "#!/bin/sh" & vbLf & "echo ran > '" & marker & "'" & vbLf)

@@ -45,6 +45,7 @@ Public Class MainWindowTests
     Private Shared ReadOnly OptionsKey As String = StringLookup.GetString(-684247682).Substring(18)
     Private Shared ReadOnly ViewMode As String = StringLookup.GetString(-684248034)
     Private Shared ReadOnly NoticeKey As String = StringLookup.GetString(-684248133).Substring(18)
+    Private Shared ReadOnly GuardKey As String = SettingNames.SettingGuardLocation.Substring(18)
     ''' <summary>
     ''' The folder views list the files that their search pattern, a hidden string, asks for; under
     ''' the stand-in only a file of exactly that name fits.
@@ -379,11 +380,7 @@ Public Class MainWindowTests
         Open()
         SelectRow("MWRun")
         form.ButtonSpecTwo.PerformClick()
-        Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
-        While Not IO.File.Exists(marker) AndAlso DateTime.Now < deadline
-            Threading.Thread.Sleep(100)
-        End While
-        Assert.True(IO.File.Exists(marker))
+        Assert.True(WaitFor(Function() IO.File.Exists(marker), 10))
     End Sub
 
     <Fact>
@@ -496,8 +493,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub OptionsOKSavesStartsAndStopsTheGuardAndReloadsTheList()
         Track(Registry.CurrentUser, OptionsKey, SettingNames.SettingSearch, SettingNames.SettingDelayBefore, SettingNames.SettingDelayBetween, "Priority0", "Priority1", "Priority2", "Priority3")
-        Dim guardKey As String = SettingNames.SettingGuardLocation.Substring(18)
-        Track(Registry.CurrentUser, guardKey, SettingNames.SettingGuardItems, SettingNames.SettingGuardStart, SettingNames.SettingGuardAlert, SettingNames.SettingGuardLogging)
+        Track(Registry.CurrentUser, GuardKey, SettingNames.SettingGuardItems, SettingNames.SettingGuardStart, SettingNames.SettingGuardAlert, SettingNames.SettingGuardLogging)
         Track(Registry.LocalMachine, SettingNames.SettingGuardCommand, SettingNames.SettingGuardPath)
         ' The guard keeps its baseline in its data folder.
         Keep(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".StartupGuard"))
@@ -513,7 +509,7 @@ Public Class MainWindowTests
                                                                              End Sub, Sub() form.OptionsButton.PerformClick()))
             Assert.Equal(SettingNames.SettingBing, form.SearchEngine)
             Assert.Equal(SettingNames.SettingBing, Registry.CurrentUser.OpenSubKey(OptionsKey).GetValue(SettingNames.SettingSearch))
-            Assert.Equal(1, Registry.CurrentUser.OpenSubKey(guardKey).GetValue(SettingNames.SettingGuardAlert))
+            Assert.Equal(1, Registry.CurrentUser.OpenSubKey(GuardKey).GetValue(SettingNames.SettingGuardAlert))
             Assert.Contains("StartupGuard=" & Application.StartupPath & SettingNames.GuardFile, Rows())
             ' The guard answers a second start once it listens on its single-instance pipe.
             Assert.True(WaitFor(Function() Guards().Any() AndAlso Directory.GetFiles(Path.GetTempPath(), "CoreFxPipe_*").Any(), 20))
@@ -521,7 +517,7 @@ Public Class MainWindowTests
                                                                                  CType(dialog, FrmSettings).ChkEnableGuard.Checked = False
                                                                                  CType(dialog, FrmSettings).BtnOK.PerformClick()
                                                                              End Sub, Sub() form.AboutMenuItem.PerformClick()))
-            Assert.Equal(0, Registry.CurrentUser.OpenSubKey(guardKey).GetValue(SettingNames.SettingGuardItems))
+            Assert.Equal(0, Registry.CurrentUser.OpenSubKey(GuardKey).GetValue(SettingNames.SettingGuardItems))
             Assert.DoesNotContain("StartupGuard=" & Application.StartupPath & SettingNames.GuardFile, Rows())
             Assert.True(WaitFor(Function() Not Guards().Any(), 15))
         Finally
@@ -536,7 +532,7 @@ Public Class MainWindowTests
         For x As Integer = 0 To 3
             PutValue(Registry.CurrentUser, OptionsKey, SettingNames.SettingPriority & x, "Group " & x)
         Next
-        PutValue(Registry.CurrentUser, SettingNames.SettingGuardLocation.Substring(18), SettingNames.SettingGuardItems, 1)
+        PutValue(Registry.CurrentUser, GuardKey, SettingNames.SettingGuardItems, 1)
         PutValue(Registry.LocalMachine, SettingNames.SettingGuardCommand, SettingNames.SettingGuardPath, Application.StartupPath & SettingNames.GuardFile)
         Using options As New FrmSettings
             WhenShown(Function(open) open Is options, Sub()

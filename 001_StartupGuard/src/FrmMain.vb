@@ -478,16 +478,18 @@ Public Class FrmMain
     Private Sub ScanRegistryKey(ByVal root As RegistryKey, ByVal subKey As String, ByVal category As String)
 
         ' Every exception is swallowed. This covers a missing key, where OpenSubKey returns
-        ' Nothing and GetValueNames throws, and a value that CStr cannot convert. Either one ends
-        ' the scan of that key without a report.
+        ' Nothing and GetValueNames throws, which ends the scan of that key without a report. A
+        ' value that is not text, such as a binary one, is recorded by its type name, so a change
+        ' of its data alone goes unseen. The key is closed in either case.
+        Dim key As RegistryKey = Nothing
         Try
 
             ' The key is opened read-only.
-            Dim key As RegistryKey = root.OpenSubKey(subKey, False)
+            key = root.OpenSubKey(subKey, False)
 
             For Each valueName As String In key.GetValueNames()
 
-                Dim record As String = valueName + Chr(0) & Chr(32) & Chr(92) & Chr(92) & Chr(32) & CStr(key.GetValue(valueName, String.Empty)) + Chr(0) + Chr(61) + Chr(36) + Chr(62) + Chr(0) + Chr(32) & category + Chr(0) & Chr(32) & Chr(92) & Chr(92) & Chr(32) & root.ToString() & Chr(0) & Chr(32) & Chr(92) & Chr(92) & Chr(32) & subKey
+                Dim record As String = valueName + Chr(0) & Chr(32) & Chr(92) & Chr(92) & Chr(32) & Convert.ToString(key.GetValue(valueName, String.Empty)) + Chr(0) + Chr(61) + Chr(36) + Chr(62) + Chr(0) + Chr(32) & category + Chr(0) & Chr(32) & Chr(92) & Chr(92) & Chr(32) & root.ToString() & Chr(0) & Chr(32) & Chr(92) & Chr(92) & Chr(32) & subKey
 
                 ' Contains guards keep each record at most once per set, so the same value seen
                 ' twice in one scan is stored once.
@@ -511,9 +513,11 @@ Public Class FrmMain
 
             Next
 
-            key.Close()
-
         Catch ex As Exception
+
+        Finally
+
+            If key IsNot Nothing Then key.Close()
 
         End Try
 

@@ -49,8 +49,9 @@ Partial Public Class FrmMain
         IsScanEnabled = CBool(My.Computer.Registry.GetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684247878), 0))
         SearchEngine = CStr(My.Computer.Registry.GetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684247864), String.Empty))
         ' Any stored value without the expected prefix, including the empty default, is replaced
-        ' by the built-in one.
-        If Not SearchEngine.StartsWith(StringLookup.GetString(-684247835)) Then
+        ' by the built-in one. So is the Nothing that GetValue gives while the settings key
+        ' does not exist yet.
+        If SearchEngine Is Nothing OrElse Not SearchEngine.StartsWith(StringLookup.GetString(-684247835)) Then
             SearchEngine = StringLookup.GetString(-684247820)
         End If
 

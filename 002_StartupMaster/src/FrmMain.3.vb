@@ -56,9 +56,10 @@ Partial Public Class FrmMain
         Try
             ' With the Icon flag, shellInfo.Code receives an icon handle. When no icon is found,
             ' the handle is zero and Icon.FromHandle throws ArgumentException. Only that exception
-            ' is caught.
+            ' is caught. The bitmap is a copy, so the handle is destroyed once it is made.
             SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, flags)
             Me.LogoPicture.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.Code)).ToBitmap()
+            DestroyIcon(shellInfo.Code)
         Catch ex As ArgumentException
             Me.LogoPicture.Image = StringResources.DefaultIcon
         End Try
@@ -274,8 +275,12 @@ Partial Public Class FrmMain
         End If
         Me.FileList.ListViewItemSorter = New ListViewColumnSorter(e.Column, order)
         Me.FileList.Sort()
-        ' Sorting reorders the rows, so the stored index no longer points at the same entry.
+        ' Sorting reorders the rows, so the stored index is taken again from the selected row,
+        ' as OnItemSelected takes it.
         SelectionState.SelectedIndex = 0
+        For index As Integer = 0 To Me.FileList.SelectedIndices.Count - 1
+            SelectionState.SelectedIndex = Me.FileList.SelectedIndices(index)
+        Next
     End Sub
 
     Private Sub OnLargeIconsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToggleMenuItem.Click
@@ -340,6 +345,7 @@ Partial Public Class FrmMain
                     ' command.
                     Dim key As Microsoft.Win32.RegistryKey = SelectionState.RootKey.CreateSubKey(StringLookup.GetText(-684252074), RegistryKeyPermissionCheck.ReadWriteSubTree)
                     key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, RegistryValueKind.[String])
+                    key.Close()
                     key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                     ' Passing False means an already-missing value does not throw.
                     key.DeleteValue(SelectionState.EntryName, False)
@@ -369,6 +375,7 @@ Partial Public Class FrmMain
                     ' location mapped to. Only the removal uses RootKey.
                     Dim key As Microsoft.Win32.RegistryKey = Registry.CurrentUser.CreateSubKey(StringLookup.GetText(-684252074), RegistryKeyPermissionCheck.ReadWriteSubTree)
                     key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, RegistryValueKind.[String])
+                    key.Close()
                     key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                     ' Passing False makes a missing subkey a no-op instead of an exception.
                     key.DeleteSubKeyTree(SelectionState.EntryName, False)
@@ -379,6 +386,7 @@ Partial Public Class FrmMain
                     Dim key As Microsoft.Win32.RegistryKey = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath + StringLookup.GetText(-684252332) + SelectionState.EntryName, False)
                     ' The shortcut is always created in the user Startup folder.
                     FrmAdd.Set_Shortcut(GetFolderPath(SpecialFolder.Startup), key.GetValue(StringLookup.GetText(-684246152), String.Empty).ToString, SelectionState.EntryCommand)
+                    key.Close()
                     key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                     key.DeleteSubKeyTree(SelectionState.EntryName, False)
                     key.Close()
@@ -394,6 +402,7 @@ Partial Public Class FrmMain
                     ' appears there after the list reloads.
                     Dim key As Microsoft.Win32.RegistryKey = SelectionState.RootKey.CreateSubKey(StringLookup.GetText(-684245261), RegistryKeyPermissionCheck.ReadWriteSubTree)
                     key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, RegistryValueKind.[String])
+                    key.Close()
                     key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                     key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()

@@ -102,6 +102,7 @@ Partial Public Class FrmMain
                         ' the two steps leaves the entry in both places rather than in neither.
                         Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RegStrName, RegistryKeyPermissionCheck.ReadWriteSubTree)
                         key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
+                        key.Close()
                         key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                         key.DeleteValue(SelectionState.EntryName, False)
                         key.Close()
@@ -167,6 +168,7 @@ Partial Public Class FrmMain
                     ' RegStrName.
                     Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RegSubKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
                     key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
+                    key.Close()
                     key = SelectionState.RootKey.OpenSubKey(RegStrName, True)
                     key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()

@@ -257,11 +257,10 @@ Partial Public Class FrmMain
     ''' <param name="label"></param>
     ''' <param name="sourceType"></param>
     Private Sub AddRegistryItems(ByVal hive As RegistryKey, ByVal subKeyName As String, ByVal label As String, ByVal sourceType As String)
+        Dim runKey As RegistryKey = Nothing
         Try
             Dim targetPath As String
             Dim valueData As String
-
-            Dim runKey As RegistryKey
 
             Dim shellInfo As New ShellFileInfo
             Dim infoSize As Integer = Marshal.SizeOf(shellInfo)
@@ -270,11 +269,14 @@ Partial Public Class FrmMain
 
             ' A missing key makes OpenSubKey return Nothing. The loop then throws and the empty
             ' Catch adds nothing for that key. An error partway through keeps the rows already
-            ' added.
+            ' added. The key is closed in either case.
             runKey = hive.OpenSubKey(subKeyName, False)
             ' Values are read-only and each is shown as one row named after the trimmed value
             ' name.
             For Each valueName As String In runKey.GetValueNames
+                ' A value that is not text, such as a binary one, is no command and CStr cannot
+                ' convert it, so it is passed over and the key's other values are still listed.
+                If TypeOf runKey.GetValue(valueName) Is Array Then Continue For
                 valueData = CStr(runKey.GetValue(valueName, String.Empty))
 
                 ' The value is skipped when its whole data, ignoring case, equals the application
@@ -282,9 +284,10 @@ Partial Public Class FrmMain
                 ' path does not match and is listed.
                 If valueData.ToLower <> (Application.StartupPath & StringLookup.GetString(-684260458)).ToLower Then
                     targetPath = Get_TruePath(valueData)
-                    ' shellInfo is reused for every value and the return code is ignored. A call
-                    ' that fills nothing leaves the previous entry's image index in place.
-                    SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags)
+                    ' shellInfo is reused for every value. A call that fills nothing leaves the
+                    ' previous entry's image index in place; one that succeeds also returns an
+                    ' icon handle, which only the index is wanted from, so it is destroyed.
+                    If SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
 
                     ' shellInfo.Count is passed as the image index into the list's image list.
                     Dim item As New ListViewItem(valueName.Trim, shellInfo.Count)
@@ -328,8 +331,9 @@ Partial Public Class FrmMain
                 End If
             Next valueName
 
-            runKey.Close()
         Catch ex As Exception
+        Finally
+            If runKey IsNot Nothing Then runKey.Close()
         End Try
     End Sub
 
@@ -358,7 +362,7 @@ Partial Public Class FrmMain
                 ' The test is a substring match on the lower-cased text of the attribute flags.
                 ' Any entry whose flag names contain the lookup string is hidden from the list.
                 If Not entryFile.Attributes.ToString.ToLower.Contains(StringLookup.GetString(-684260393)) Then
-                    SHGetFileInfoA(entryFile.FullName, 0, shellInfo, infoSize, infoFlags)
+                    If SHGetFileInfoA(entryFile.FullName, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
 
                     Dim fileItem As New ListViewItem(entryFile.Name, shellInfo.Count)
 
@@ -405,7 +409,7 @@ Partial Public Class FrmMain
 
             For Each entryFolder As DirectoryInfo In folder.GetDirectories(StringLookup.GetString(-684252324), SearchOption.TopDirectoryOnly)
                 If Not entryFolder.Attributes.ToString.ToLower.Contains(StringLookup.GetString(-684260393)) Then
-                    SHGetFileInfoA(entryFolder.FullName, 0, shellInfo, infoSize, infoFlags)
+                    If SHGetFileInfoA(entryFolder.FullName, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
 
                     Dim folderItem As New ListViewItem(entryFolder.Name, shellInfo.Count)
 
@@ -445,14 +449,18 @@ Partial Public Class FrmMain
             parentKey = Registry.LocalMachine.OpenSubKey(keyPath, False)
             For Each subKeyName As String In parentKey.GetSubKeyNames
                 ' Each subkey is reopened by its full path under LocalMachine, whatever hive the
-                ' caller had in mind. A subkey that cannot be opened throws and ends the whole
-                ' loop.
-                Dim entryKey As RegistryKey = Registry.LocalMachine.OpenSubKey((keyPath & StringLookup.GetString(-684252332) & subKeyName), False)
-                ' A missing value yields String.Empty. That row then falls through to the invalid
-                ' branch unless Get_TruePath turns it into an existing path.
-                rawPath = entryKey.GetValue(StringLookup.GetString(-684260390), String.Empty).ToString
+                ' caller had in mind. A subkey that cannot be opened or read is skipped.
+                Try
+                    Dim entryKey As RegistryKey = Registry.LocalMachine.OpenSubKey((keyPath & StringLookup.GetString(-684252332) & subKeyName), False)
+                    ' A missing value yields String.Empty. That row then falls through to the
+                    ' invalid branch unless Get_TruePath turns it into an existing path.
+                    rawPath = entryKey.GetValue(StringLookup.GetString(-684260390), String.Empty).ToString
+                    entryKey.Close()
+                Catch ex As Exception
+                    Continue For
+                End Try
                 targetPath = Get_TruePath(rawPath)
-                SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags)
+                If SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
 
                 Dim item As New ListViewItem(subKeyName.Trim, shellInfo.Count)
                 item.SubItems.Add(rawPath) ' 1: Path
@@ -488,6 +496,7 @@ Partial Public Class FrmMain
 
                 FileList.Items.Add(item)
             Next subKeyName
+            parentKey.Close()
 
         Catch ex As Exception
         End Try
@@ -544,9 +553,9 @@ Partial Public Class FrmMain
             ' _md5Provider and _hexBuilder are shared and reused on every call, so scans must not
             ' run concurrently. The list builders call this from the menu handlers on the UI
             ' thread.
-            Dim fileStream As New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.Read) ' Open a new Stream for the target file
-            _md5Provider.ComputeHash(fileStream) ' Get the file's Hash
-            fileStream.Close() ' Close the file stream
+            Using fileStream As New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.Read) ' Open a new Stream for the target file
+                _md5Provider.ComputeHash(fileStream) ' Get the file's Hash
+            End Using ' Close the file stream, also when the read fails
 
             ' Hash holds the result of the last ComputeHash call, 16 bytes for MD5, so it must be
             ' read before the provider is used again.

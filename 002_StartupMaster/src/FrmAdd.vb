@@ -14,10 +14,10 @@ Public Class FrmAdd
     Private Sub BtnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOK.Click
         Try
             Select Case cmbRegistry.SelectedIndex
-                Case 0
-                    Registry.CurrentUser.CreateSubKey(RegSubKey1).SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
-                Case 1
-                    Registry.LocalMachine.CreateSubKey(RegSubKey1).SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
+                Case 0, 1
+                    Using key As RegistryKey = If(cmbRegistry.SelectedIndex = 0, Registry.CurrentUser, Registry.LocalMachine).CreateSubKey(RegSubKey1)
+                        key.SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
+                    End Using
                 Case Else
                     ' A folder entry is a shortcut to the command.
                     Dim folder As String = {Environment.GetFolderPath(Environment.SpecialFolder.Startup), Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), SelectionState.UserStartupFolder, SelectionState.CommonStartupFolder}(cmbRegistry.SelectedIndex - 2)

@@ -61,7 +61,7 @@ Partial Public Class FrmMain
         ' pass 1 each fetch and attach a matching pair.
         For index As Integer = 0 To 1
             _stateCounts(index) = SHGetFileInfoA(String.Empty, 0, fileInfo, Marshal.SizeOf(fileInfo), &H4000 Or index)
-            SendMessageA(FileList.Handle, &H1003, index, _stateCounts(index))
+            SendMessageA(_startupList.Handle, &H1003, index, _stateCounts(index))
         Next
 
         ' Load the malware database
@@ -70,37 +70,37 @@ Partial Public Class FrmMain
             ' same as when scanning is disabled.
             If Not LoadMalwareDB() Then
                 IsScanEnabled = False
-                ColumnHeaderSix.Width = 0
+                _trustedColumn.Width = 0
             End If
         Else
-            ColumnHeaderSix.Width = 0
+            _trustedColumn.Width = 0
         End If
 
         ' The codes are 1, 2 and 3, the same ones written on closing; a missing value defaults to
         ' 2, the details view.
         If CInt(My.Computer.Registry.GetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 2)) = 1 Then
-            ToggleMenuItem.PerformClick()
+            largeIconsMenuItem.PerformClick()
         ElseIf CInt(My.Computer.Registry.GetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 2)) = 3 Then
-            ShowOnStartMenuItem.PerformClick()
+            tileMenuItem.PerformClick()
         Else
-            RunNowMenuItem.Checked = True
+            viewDetailsMenuItem.Checked = True
         End If
 
-        MenuItemTwelve.PerformClick()
+        _allStartupMenuItem.PerformClick()
 
         ' Hide the tile view option under Windows Xp & before
         If Environment.OSVersion.Version.Major < 6 Then
-            ShowOnStartMenuItem.Visible = False
+            tileMenuItem.Visible = False
         End If
     End Sub
 
     Private Overloads Sub OnKeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 Then
             ' F5 runs the same item that the options dialogs run after OK.
-            MenuItemTwo.PerformClick()
+            _refreshMenuItem.PerformClick()
             e.Handled = True
         ElseIf e.KeyCode = Keys.Delete Then
-            ButtonSpecFour.PerformClick()
+            _deleteButton.PerformClick()
             e.Handled = True
         ElseIf e.Alt AndAlso e.KeyCode = Keys.F4 Then
             Close()
@@ -122,16 +122,16 @@ Partial Public Class FrmMain
             ' is rounded into an Integer, growing by 300 adds 150 to each, and growing by 301 also
             ' adds 150 (150.5 rounds to even).
             delta = (newWidth - _itemIndex) / 2
-            column = ColumnHeaderOne
+            column = _nameColumn
             column.Width += delta
-            column = ColumnHeaderTwo
+            column = _targetColumn
             column.Width += delta
         Else
             ' An unchanged width lands here with a delta of 0.
             delta = (_itemIndex - newWidth) / 2
-            column = ColumnHeaderOne
+            column = _nameColumn
             column.Width -= delta
-            column = ColumnHeaderTwo
+            column = _targetColumn
             column.Width -= delta
         End If
     End Sub
@@ -140,8 +140,8 @@ Partial Public Class FrmMain
         Dim found As Boolean
         ' One match among the four values in the third column is enough, so the scan stops at the
         ' first one.
-        For index As Integer = 0 To FileList.Items.Count - 1
-            Select Case FileList.Items(index).SubItems(2).Text
+        For index As Integer = 0 To _startupList.Items.Count - 1
+            Select Case _startupList.Items(index).SubItems(2).Text
                 Case StringLookup.GetString(-684252944), StringLookup.GetString(-684253045), StringLookup.GetString(-684252692), StringLookup.GetString(-684252897)
                     found = True
                     Exit For
@@ -155,9 +155,9 @@ Partial Public Class FrmMain
         End If
 
         ' Save settings to the registry
-        If ToggleMenuItem.Checked Then
+        If largeIconsMenuItem.Checked Then
             My.Computer.Registry.SetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 1, RegistryValueKind.DWord)
-        ElseIf RunNowMenuItem.Checked Then
+        ElseIf viewDetailsMenuItem.Checked Then
             My.Computer.Registry.SetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 2, RegistryValueKind.DWord)
         Else
             My.Computer.Registry.SetValue(StringLookup.GetString(-684247682), StringLookup.GetString(-684248034), 3, RegistryValueKind.DWord)
@@ -171,7 +171,7 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "Button Click Events"
-    Private Sub OpenHelpLink(sender As Object, e As EventArgs) Handles HelpButton.Click
+    Private Sub OpenHelpLink(sender As Object, e As EventArgs) Handles adButton.Click
         ' A failure to open the link, such as no registered handler, is ignored without a message.
         Try
             Process.Start(StringLookup.GetString(-684248297))
@@ -179,43 +179,43 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OpenOptionsDialog(sender As Object, e As EventArgs) Handles OptionsButton.Click
+    Private Sub OpenOptionsDialog(sender As Object, e As EventArgs) Handles settingsButton.Click
         ' The dialog is a shared default instance that keeps its last tab, so the tab is set
         ' before each show.
         My.Forms.FrmSettings.TabMain.SelectedIndex = 0
 
         If My.Forms.FrmSettings.ShowDialog(Me) = DialogResult.OK Then
-            MenuItemTwo.PerformClick()
+            _refreshMenuItem.PerformClick()
         End If
     End Sub
 
 
-    Private Sub ToggleScanPanel(sender As Object, e As EventArgs) Handles CheckedMenuItem.Click
-        If Not CheckedMenuItem.Checked Then
+    Private Sub ToggleScanPanel(sender As Object, e As EventArgs) Handles _showDetailsMenuItem.Click
+        If Not _showDetailsMenuItem.Checked Then
             ' Both branches move the header and resize the list by the same 93 pixels, so the
             ' list's height change undoes itself over a collapse and expand.
-            HeaderGroupTwo.Size = New Size(HeaderGroupTwo.Size.Width, 28)
-            HeaderGroupTwo.Location = New Point(HeaderGroupTwo.Location.X, HeaderGroupTwo.Location.Y + 93)
-            FileList.Size = New Size(FileList.Size.Width, FileList.Size.Height + 93)
-            HeaderGroupButtonTwo.Visible = False
-            ButtonSpecEight.Type = PaletteButtonSpecStyle.RibbonMinimize
+            _detailsHeaderGroup.Size = New Size(_detailsHeaderGroup.Size.Width, 28)
+            _detailsHeaderGroup.Location = New Point(_detailsHeaderGroup.Location.X, _detailsHeaderGroup.Location.Y + 93)
+            _startupList.Size = New Size(_startupList.Size.Width, _startupList.Size.Height + 93)
+            searchButton.Visible = False
+            _collapseButton.Type = PaletteButtonSpecStyle.RibbonMinimize
         Else
-            FileList.Size = New Size(FileList.Size.Width, FileList.Size.Height - 93)
-            HeaderGroupTwo.Location = New Point(HeaderGroupTwo.Location.X, HeaderGroupTwo.Location.Y - 93)
-            HeaderGroupTwo.Size = New Size(HeaderGroupTwo.Size.Width, 120)
+            _startupList.Size = New Size(_startupList.Size.Width, _startupList.Size.Height - 93)
+            _detailsHeaderGroup.Location = New Point(_detailsHeaderGroup.Location.X, _detailsHeaderGroup.Location.Y - 93)
+            _detailsHeaderGroup.Size = New Size(_detailsHeaderGroup.Size.Width, 120)
 
             ' The search button comes back only when there are items to search.
-            If FileList.Items.Count <> 0 Then
-                HeaderGroupButtonTwo.Visible = True
+            If _startupList.Items.Count <> 0 Then
+                searchButton.Visible = True
             End If
 
-            ButtonSpecEight.Type = PaletteButtonSpecStyle.RibbonExpand
+            _collapseButton.Type = PaletteButtonSpecStyle.RibbonExpand
         End If
     End Sub
 
-    Private Sub ToggleScanPanelOnClick(sender As Object, e As EventArgs) Handles ButtonSpecEight.Click
+    Private Sub ToggleScanPanelOnClick(sender As Object, e As EventArgs) Handles _collapseButton.Click
         ' This routes through the menu item's click so that its handlers run.
-        CheckedMenuItem.PerformClick()
+        _showDetailsMenuItem.PerformClick()
     End Sub
 
 #End Region
@@ -234,18 +234,18 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "Context Menu Events"
-    Private Sub OpenProjectLink(sender As Object, e As EventArgs) Handles LinkMenuItem.Click
+    Private Sub OpenProjectLink(sender As Object, e As EventArgs) Handles supportMenuItem.Click
         Try
             Process.Start(StringLookup.GetString(-684248256))
         Catch win32Ex As Win32Exception
         End Try
     End Sub
 
-    Private Sub ShowAboutDialog(sender As Object, e As EventArgs) Handles FilterMenuItem.Click
+    Private Sub ShowAboutDialog(sender As Object, e As EventArgs) Handles upgradeMenuItem.Click
         My.Forms.FrmUpgrade.ShowDialog(Me)
     End Sub
 
-    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles WebsiteMenuItem.Click
+    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles updateMenuItem.Click
         Try
             Process.Start(StringLookup.GetString(-684248195))
         Catch win32Ex As Win32Exception
@@ -256,7 +256,7 @@ Partial Public Class FrmMain
         My.Forms.FrmSettings.TabMain.SelectedIndex = 2
 
         If My.Forms.FrmSettings.ShowDialog(Me) = DialogResult.OK Then
-            MenuItemTwo.PerformClick()
+            _refreshMenuItem.PerformClick()
         End If
     End Sub
 #End Region

@@ -8,7 +8,7 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class FrmMain
     Inherits Form
 
-    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileList.SelectedIndexChanged
+    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles _startupList.SelectedIndexChanged
         Dim location, targetPath As String
         Dim shellInfo As ShellFileInfo = New ShellFileInfo()
         ' Passes the structure size so the API knows how much it may fill.
@@ -17,99 +17,99 @@ Partial Public Class FrmMain
         SelectionState.SelectedIndex = 0
         ' With several rows selected, the last index in SelectedIndices wins. With none selected,
         ' the index stays 0 and the first row is used.
-        For index As Integer = 0 To Me.FileList.SelectedIndices.Count - 1
-            SelectionState.SelectedIndex = Me.FileList.SelectedIndices(index)
+        For index As Integer = 0 To Me._startupList.SelectedIndices.Count - 1
+            SelectionState.SelectedIndex = Me._startupList.SelectedIndices(index)
         Next
-        SelectionState.EntryName = Me.FileList.Items(SelectionState.SelectedIndex).Text
-        SelectionState.EntryCommand = Me.FileList.Items(SelectionState.SelectedIndex).SubItems(1).Text
+        SelectionState.EntryName = Me._startupList.Items(SelectionState.SelectedIndex).Text
+        SelectionState.EntryCommand = Me._startupList.Items(SelectionState.SelectedIndex).SubItems(1).Text
         ' Column 3 decides whether the action button offers enable or disable. The texts set here
         ' are read back in OnActionButtonClick.
-        If Me.FileList.Items(SelectionState.SelectedIndex).SubItems(3).Text = StringLookup.GetText(-684248398) Then
-            Me.ButtonSpecFive.Image = StringResources.EnableImage
-            Me.ButtonSpecFive.Text = StringLookup.GetText(-684247254)
-            Me.ButtonSpecFive.ToolTipBody = StringLookup.GetText(-684247237)
-            ' ButtonSpecSeven and MenuItemOne are disabled in this branch and enabled in the
+        If Me._startupList.Items(SelectionState.SelectedIndex).SubItems(3).Text = StringLookup.GetText(-684248398) Then
+            Me._enableButton.Image = StringResources.EnableImage
+            Me._enableButton.Text = StringLookup.GetText(-684247254)
+            Me._enableButton.ToolTipBody = StringLookup.GetText(-684247237)
+            ' _delayButton and _delayMenuItem are disabled in this branch and enabled in the
             ' other.
-            Me.ButtonSpecSeven.Enabled = ButtonEnabled.False
-            Me.MenuItemSixteen.Text = StringLookup.GetText(-684249200)
-            Me.MenuItemOne.Enabled = False
+            Me._delayButton.Enabled = ButtonEnabled.False
+            Me._enableMenuItem.Text = StringLookup.GetText(-684249200)
+            Me._delayMenuItem.Enabled = False
         Else
-            Me.ButtonSpecFive.Image = StringResources.DisableImage
-            Me.ButtonSpecFive.Text = StringLookup.GetText(-684248381)
-            Me.ButtonSpecFive.ToolTipBody = StringLookup.GetText(-684248365)
-            Me.ButtonSpecSeven.Enabled = ButtonEnabled.True
-            Me.MenuItemSixteen.Text = StringLookup.GetText(-684248552)
-            Me.MenuItemOne.Enabled = True
+            Me._enableButton.Image = StringResources.DisableImage
+            Me._enableButton.Text = StringLookup.GetText(-684248381)
+            Me._enableButton.ToolTipBody = StringLookup.GetText(-684248365)
+            Me._delayButton.Enabled = ButtonEnabled.True
+            Me._enableMenuItem.Text = StringLookup.GetText(-684248552)
+            Me._delayMenuItem.Enabled = True
         End If
-        location = Me.FileList.Items(SelectionState.SelectedIndex).SubItems(2).Text
-        targetPath = Me.FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text
-        ' For these four locations, ButtonSpecSeven and MenuItemOne get their alternate texts.
+        location = Me._startupList.Items(SelectionState.SelectedIndex).SubItems(2).Text
+        targetPath = Me._startupList.Items(SelectionState.SelectedIndex).SubItems(7).Text
+        ' For these four locations, _delayButton and _delayMenuItem get their alternate texts.
         If location = StringLookup.GetText(-684253045) OrElse location = StringLookup.GetText(-684252944) OrElse location = StringLookup.GetText(-684252692) OrElse location = StringLookup.GetText(-684252897) Then
-            Me.ButtonSpecSeven.Text = StringLookup.GetText(-684248535)
-            Me.ButtonSpecSeven.ToolTipBody = StringLookup.GetText(-684248519)
-            Me.MenuItemOne.Text = StringLookup.GetText(-684248701)
+            Me._delayButton.Text = StringLookup.GetText(-684248535)
+            Me._delayButton.ToolTipBody = StringLookup.GetText(-684248519)
+            Me._delayMenuItem.Text = StringLookup.GetText(-684248701)
         Else
-            Me.ButtonSpecSeven.Text = StringLookup.GetText(-684251015)
-            Me.ButtonSpecSeven.ToolTipBody = StringLookup.GetText(-684248684)
-            Me.MenuItemOne.Text = StringLookup.GetText(-684249130)
+            Me._delayButton.Text = StringLookup.GetText(-684251015)
+            Me._delayButton.ToolTipBody = StringLookup.GetText(-684248684)
+            Me._delayMenuItem.Text = StringLookup.GetText(-684249130)
         End If
         Try
             ' With the Icon flag, shellInfo.Code receives an icon handle. When no icon is found,
             ' the handle is zero and Icon.FromHandle throws ArgumentException. Only that exception
             ' is caught. The bitmap is a copy, so the handle is destroyed once it is made.
             SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, flags)
-            Me.LogoPicture.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.Code)).ToBitmap()
+            Me._detailsPictureBox.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.Code)).ToBitmap()
             DestroyIcon(shellInfo.Code)
         Catch ex As ArgumentException
-            Me.LogoPicture.Image = StringResources.DefaultIcon
+            Me._detailsPictureBox.Image = StringResources.DefaultIcon
         End Try
         ' Files, directories and missing targets are checked in that order. Only the first two
-        ' enable ButtonSpecTwo and the three menu items.
+        ' enable _runButton and the three menu items.
         If System.IO.File.Exists(targetPath) Then
-            Me.ButtonSpecTwo.Enabled = ButtonEnabled.True
+            Me._runButton.Enabled = ButtonEnabled.True
             Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(targetPath)
             ' A blank product name shows the same placeholder texts as a missing target.
             If Not String.IsNullOrWhiteSpace(versionInfo.ProductName) Then
-                Me.DetailLabel.Text = versionInfo.ProductName & StringLookup.GetText(-684248640) & versionInfo.ProductVersion
-                Me.TitleLabel.Text = StringLookup.GetText(-684248619) & versionInfo.FileDescription
-                Me.InfoLabel.Text = StringLookup.GetText(-684248607) & versionInfo.CompanyName & StringLookup.GetText(-684248591) & versionInfo.LegalCopyright
+                Me._productLabel.Text = versionInfo.ProductName & StringLookup.GetText(-684248640) & versionInfo.ProductVersion
+                Me._descriptionLabel.Text = StringLookup.GetText(-684248619) & versionInfo.FileDescription
+                Me._companyLabel.Text = StringLookup.GetText(-684248607) & versionInfo.CompanyName & StringLookup.GetText(-684248591) & versionInfo.LegalCopyright
             Else
-                Me.DetailLabel.Text = StringLookup.GetText(-684248825)
-                Me.TitleLabel.Text = StringLookup.GetText(-684248807)
-                Me.InfoLabel.Text = StringLookup.GetText(-684248761)
+                Me._productLabel.Text = StringLookup.GetText(-684248825)
+                Me._descriptionLabel.Text = StringLookup.GetText(-684248807)
+                Me._companyLabel.Text = StringLookup.GetText(-684248761)
             End If
-            Me.MenuItemNineteen.Enabled = True
-            Me.ReportMenuItem.Enabled = True
-            Me.MenuItemTwenty.Enabled = True
+            Me._runMenuItem.Enabled = True
+            Me.propertiesMenuItem.Enabled = True
+            Me._openLocationMenuItem.Enabled = True
         ElseIf System.IO.Directory.Exists(targetPath) Then
-            Me.ButtonSpecTwo.Enabled = ButtonEnabled.True
-            Me.DetailLabel.Text = StringLookup.GetText(-684248743)
-            Me.TitleLabel.Text = StringLookup.GetText(-684248807)
-            Me.InfoLabel.Text = StringLookup.GetText(-684248761)
-            Me.MenuItemNineteen.Enabled = True
-            Me.ReportMenuItem.Enabled = True
-            Me.MenuItemTwenty.Enabled = True
+            Me._runButton.Enabled = ButtonEnabled.True
+            Me._productLabel.Text = StringLookup.GetText(-684248743)
+            Me._descriptionLabel.Text = StringLookup.GetText(-684248807)
+            Me._companyLabel.Text = StringLookup.GetText(-684248761)
+            Me._runMenuItem.Enabled = True
+            Me.propertiesMenuItem.Enabled = True
+            Me._openLocationMenuItem.Enabled = True
         Else
-            Me.ButtonSpecTwo.Enabled = ButtonEnabled.False
-            Me.DetailLabel.Text = StringLookup.GetText(-684248825)
-            Me.TitleLabel.Text = StringLookup.GetText(-684248807)
-            Me.InfoLabel.Text = StringLookup.GetText(-684248761)
-            Me.MenuItemNineteen.Enabled = False
-            Me.ReportMenuItem.Enabled = False
-            Me.MenuItemTwenty.Enabled = False
+            Me._runButton.Enabled = ButtonEnabled.False
+            Me._productLabel.Text = StringLookup.GetText(-684248825)
+            Me._descriptionLabel.Text = StringLookup.GetText(-684248807)
+            Me._companyLabel.Text = StringLookup.GetText(-684248761)
+            Me._runMenuItem.Enabled = False
+            Me.propertiesMenuItem.Enabled = False
+            Me._openLocationMenuItem.Enabled = False
         End If
-        ' When scanning is off, NoteLabel is not touched and keeps whatever the previous selection
+        ' When scanning is off, _trustedLabel is not touched and keeps whatever the previous selection
         ' left.
         If IsScanEnabled Then
-            If Me.FileList.Items(SelectionState.SelectedIndex).SubItems(6).Text = StringLookup.GetText(-684248713) Then
-                Me.NoteLabel.Image = StringResources.OkImage
-                Me.NoteLabel.Text = StringLookup.GetText(-684248707)
-            ElseIf Me.FileList.Items(SelectionState.SelectedIndex).SubItems(6).Text = StringLookup.GetText(-684248943) Then
-                Me.NoteLabel.Image = StringResources.WarningImage
-                Me.NoteLabel.Text = StringLookup.GetText(-684248936)
+            If Me._startupList.Items(SelectionState.SelectedIndex).SubItems(6).Text = StringLookup.GetText(-684248713) Then
+                Me._trustedLabel.Image = StringResources.OkImage
+                Me._trustedLabel.Text = StringLookup.GetText(-684248707)
+            ElseIf Me._startupList.Items(SelectionState.SelectedIndex).SubItems(6).Text = StringLookup.GetText(-684248943) Then
+                Me._trustedLabel.Image = StringResources.WarningImage
+                Me._trustedLabel.Text = StringLookup.GetText(-684248936)
             Else
-                Me.NoteLabel.Image = Nothing
-                Me.NoteLabel.Text = String.Empty
+                Me._trustedLabel.Image = Nothing
+                Me._trustedLabel.Text = String.Empty
             End If
         End If
         ' Maps the location column to EntryKind plus RootKey and KeyPath, or FolderPath. Fields a
@@ -220,33 +220,33 @@ Partial Public Class FrmMain
                 SelectionState.FolderPath = SelectionState.DisabledCommonFolder
         End Select
         ' Only the two kinds handled by the first branches of OnActionButtonClick enable
-        ' ButtonSpecOne and MenuItemThirteen.
+        ' _addButton and _addMenuItem.
         If SelectionState.EntryKind = StringLookup.GetText(-684252115) OrElse SelectionState.EntryKind = StringLookup.GetText(-684252167) Then
-            Me.ButtonSpecOne.Enabled = ButtonEnabled.True
-            Me.MenuItemThirteen.Enabled = True
+            Me._addButton.Enabled = ButtonEnabled.True
+            Me._addMenuItem.Enabled = True
         Else
-            Me.ButtonSpecOne.Enabled = ButtonEnabled.False
-            Me.MenuItemThirteen.Enabled = False
+            Me._addButton.Enabled = ButtonEnabled.False
+            Me._addMenuItem.Enabled = False
         End If
         ' The scan controls follow a different set of kinds: both registry-based ones and the two
         ' subkey kinds, but not folder entries.
         If SelectionState.EntryKind = StringLookup.GetText(-684252115) OrElse SelectionState.EntryKind = StringLookup.GetText(-684245853) OrElse SelectionState.EntryKind = StringLookup.GetText(-684245999) Then
-            Me.ScanHeaderButton.Enabled = ButtonEnabled.True
-            Me.ScanMenuItem.Enabled = True
-            Me.SelectAllMenuItem.Enabled = True
-            Me.DeselectMenuItem.Enabled = True
+            Me.backupButton.Enabled = ButtonEnabled.True
+            Me.backupMenuItem.Enabled = True
+            Me.openRegButton.Enabled = True
+            Me.openRegMenuItem.Enabled = True
         Else
-            Me.ScanHeaderButton.Enabled = ButtonEnabled.False
-            Me.ScanMenuItem.Enabled = False
-            Me.SelectAllMenuItem.Enabled = False
-            Me.DeselectMenuItem.Enabled = False
+            Me.backupButton.Enabled = ButtonEnabled.False
+            Me.backupMenuItem.Enabled = False
+            Me.openRegButton.Enabled = False
+            Me.openRegMenuItem.Enabled = False
         End If
         ' The status bar shows the raw command of the selected entry.
-        Me.StatusTextLabel.Text = SelectionState.EntryCommand
+        Me.targetLabel.Text = SelectionState.EntryCommand
     End Sub
 
-    Private Sub OnColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles FileList.ColumnClick
-        Dim clickedColumn As ColumnHeader = Me.FileList.Columns(e.Column)
+    Private Sub OnColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles _startupList.ColumnClick
+        Dim clickedColumn As ColumnHeader = Me._startupList.Columns(e.Column)
         Dim order As SortOrder
         If _extraColumn Is Nothing Then
             order = SortOrder.Ascending
@@ -273,42 +273,42 @@ Partial Public Class FrmMain
         Else
             _extraColumn.Text = StringLookup.GetText(-684246062) + _extraColumn.Text
         End If
-        Me.FileList.ListViewItemSorter = New ListViewColumnSorter(e.Column, order)
-        Me.FileList.Sort()
+        Me._startupList.ListViewItemSorter = New ListViewColumnSorter(e.Column, order)
+        Me._startupList.Sort()
         ' Sorting reorders the rows, so the stored index is taken again from the selected row,
         ' as OnItemSelected takes it.
         SelectionState.SelectedIndex = 0
-        For index As Integer = 0 To Me.FileList.SelectedIndices.Count - 1
-            SelectionState.SelectedIndex = Me.FileList.SelectedIndices(index)
+        For index As Integer = 0 To Me._startupList.SelectedIndices.Count - 1
+            SelectionState.SelectedIndex = Me._startupList.SelectedIndices(index)
         Next
     End Sub
 
-    Private Sub OnLargeIconsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToggleMenuItem.Click
+    Private Sub OnLargeIconsClick(ByVal sender As Object, ByVal e As EventArgs) Handles largeIconsMenuItem.Click
         ' These three items act as a radio group. The guard skips re-setting a view that is
         ' already active.
-        If Not Me.ToggleMenuItem.Checked Then
-            Me.FileList.View = View.LargeIcon
-            Me.ToggleMenuItem.Checked = True
-            Me.RunNowMenuItem.Checked = False
-            Me.ShowOnStartMenuItem.Checked = False
+        If Not Me.largeIconsMenuItem.Checked Then
+            Me._startupList.View = View.LargeIcon
+            Me.largeIconsMenuItem.Checked = True
+            Me.viewDetailsMenuItem.Checked = False
+            Me.tileMenuItem.Checked = False
         End If
     End Sub
 
-    Private Sub OnDetailsClick(ByVal sender As Object, ByVal e As EventArgs) Handles RunNowMenuItem.Click
-        If Not Me.RunNowMenuItem.Checked Then
-            Me.FileList.View = View.Details
-            Me.RunNowMenuItem.Checked = True
-            Me.ToggleMenuItem.Checked = False
-            Me.ShowOnStartMenuItem.Checked = False
+    Private Sub OnDetailsClick(ByVal sender As Object, ByVal e As EventArgs) Handles viewDetailsMenuItem.Click
+        If Not Me.viewDetailsMenuItem.Checked Then
+            Me._startupList.View = View.Details
+            Me.viewDetailsMenuItem.Checked = True
+            Me.largeIconsMenuItem.Checked = False
+            Me.tileMenuItem.Checked = False
         End If
     End Sub
 
-    Private Sub OnTilesClick(ByVal sender As Object, ByVal e As EventArgs) Handles ShowOnStartMenuItem.Click
-        If Not Me.ShowOnStartMenuItem.Checked Then
-            Me.FileList.View = View.Tile
-            Me.ShowOnStartMenuItem.Checked = True
-            Me.ToggleMenuItem.Checked = False
-            Me.RunNowMenuItem.Checked = False
+    Private Sub OnTilesClick(ByVal sender As Object, ByVal e As EventArgs) Handles tileMenuItem.Click
+        If Not Me.tileMenuItem.Checked Then
+            Me._startupList.View = View.Tile
+            Me.tileMenuItem.Checked = True
+            Me.largeIconsMenuItem.Checked = False
+            Me.viewDetailsMenuItem.Checked = False
         End If
     End Sub
 
@@ -316,22 +316,22 @@ Partial Public Class FrmMain
         ' -1 marks that no row is selected while FrmAdd is open.
         SelectionState.SelectedIndex = -1
         If My.Forms.FrmAdd.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-            ' Triggers MenuItemTwo's click, the same step that ends OnActionButtonClick.
-            Me.MenuItemTwo.PerformClick()
+            ' Triggers _refreshMenuItem's click, the same step that ends OnActionButtonClick.
+            Me._refreshMenuItem.PerformClick()
         End If
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining Or MethodImplOptions.NoOptimization)>
-    Private Sub OnActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSpecFive.Click, MenuItemSixteen.Click
+    Private Sub OnActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles _enableButton.Click, _enableMenuItem.Click
         ' A negative index, as set by OnSettingsClick, falls back to the first row.
         If SelectionState.SelectedIndex < 0 Then
             SelectionState.SelectedIndex = 0
         End If
-        ' This text comparison picks enable or disable. OnItemSelected sets ButtonSpecFive.Text to
+        ' This text comparison picks enable or disable. OnItemSelected sets _enableButton.Text to
         ' this same lookup value only when column 3 matches, so the two lookup IDs must stay in
         ' step.
-        If Me.ButtonSpecFive.Text = StringLookup.GetText(-684247254) Then
-            If Me.FileList.Items(SelectionState.SelectedIndex).SubItems(6).Text = StringLookup.GetText(-684248943) Then
+        If Me._enableButton.Text = StringLookup.GetText(-684247254) Then
+            If Me._startupList.Items(SelectionState.SelectedIndex).SubItems(6).Text = StringLookup.GetText(-684248943) Then
                 ' Button2 is the default, so pressing Enter answers No and leaves the flagged
                 ' entry disabled.
                 If MessageBox.Show(StringLookup.GetText(-684246041), My.Application.Info.Description, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2, 0, False) = System.Windows.Forms.DialogResult.No Then
@@ -439,7 +439,7 @@ Partial Public Class FrmMain
         End If
         ' Runs after success and after an error message. It is skipped only when the confirmation
         ' above is answered No.
-        Me.MenuItemTwo.PerformClick()
+        Me._refreshMenuItem.PerformClick()
     End Sub
 
 End Class

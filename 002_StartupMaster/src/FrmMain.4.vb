@@ -17,7 +17,7 @@ Partial Public Class FrmMain
     ''' folder at SelectionState.FolderPath\SelectionState.EntryName, and any other origin deletes a subkey tree under
     ''' HKEY_LOCAL_MACHINE\SelectionState.KeyPath.
     ''' </summary>
-    Private Sub DeleteEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ButtonSpecFour.Click, MenuItemSeventeen.Click
+    Private Sub DeleteEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _deleteButton.Click, _deleteMenuItem.Click
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         Dim result As DialogResult = MessageBox.Show( _
@@ -72,7 +72,7 @@ Partial Public Class FrmMain
                 MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End Try
             ' The list is reloaded whether the delete worked or failed.
-            MenuItemTwo.PerformClick()
+            _refreshMenuItem.PerformClick()
         End If
     End Sub
 
@@ -88,7 +88,7 @@ Partial Public Class FrmMain
     Private Sub ToggleStartupEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
-        If ButtonSpecSeven.Text = Language.MsgAction1 Then
+        If _delayButton.Text = Language.MsgAction1 Then
 
             ' Disabling needs StartupMaster.dll beside the executable. Without it nothing moves,
             ' MsgBadCore is shown, and Exit Sub skips the reload.
@@ -205,7 +205,7 @@ Partial Public Class FrmMain
 
         End If
 
-        MenuItemTwo.PerformClick()
+        _refreshMenuItem.PerformClick()
     End Sub
 
 #End Region
@@ -216,7 +216,7 @@ Partial Public Class FrmMain
     ''' Shell runs SelectionState.EntryCommand as a command line. If that fails, the path in subitem 7 is opened with
     ''' Process.Start, which goes through the shell's file associations.
     ''' </summary>
-    Private Sub RunEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ButtonSpecTwo.Click, MenuItemNineteen.Click
+    Private Sub RunEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _runButton.Click, _runMenuItem.Click
         ' A negative SelectionState.SelectedIndex becomes 0, so the first row is used when nothing is selected.
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
@@ -225,7 +225,7 @@ Partial Public Class FrmMain
             Shell(SelectionState.EntryCommand, AppWinStyle.NormalFocus, False, -1)
         Catch ex As Exception
             Try
-                Process.Start(FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text)
+                Process.Start(_startupList.Items(SelectionState.SelectedIndex).SubItems(7).Text)
             Catch ex2 As Exception
                 MessageBox.Show(Language.MsgBadPath, My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End Try
@@ -237,13 +237,13 @@ Partial Public Class FrmMain
 
 #Region " Registry - Add a new entry "
 
-    Private Sub ShowAddDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ButtonSpecOne.Click, MenuItemThirteen.Click
-        ' Adding works only while ButtonSpecOne is enabled; otherwise this handler does nothing.
-        If ButtonSpecOne.Enabled = ButtonEnabled.[True] Then
+    Private Sub ShowAddDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _addButton.Click, _addMenuItem.Click
+        ' Adding works only while _addButton is enabled; otherwise this handler does nothing.
+        If _addButton.Enabled = ButtonEnabled.[True] Then
 
             If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
             If FrmAdd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                MenuItemTwo.PerformClick()
+                _refreshMenuItem.PerformClick()
             End If
 
         End If
@@ -259,7 +259,7 @@ Partial Public Class FrmMain
     ''' OriginList(0) the file is written here; for OriginList(1) and OriginList(4) regedit exports
     ''' the key.
     ''' </summary>
-    Private Sub ExportScript(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ScanHeaderButton.Click, ScanMenuItem.Click
+    Private Sub ExportScript(ByVal e As Object, ByVal [as] As System.EventArgs) Handles backupButton.Click, backupMenuItem.Click
         If Not Directory.Exists(BackupDir) Then Directory.CreateDirectory(BackupDir)
         ' SelectionState.EntryName becomes the file name unchanged, so characters that are invalid in file names
         ' make the write throw and MsgBackupError is shown.
@@ -309,12 +309,12 @@ Partial Public Class FrmMain
 
 #Region " Open settings "
 
-    Private Sub OpenSettingsDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles StartupMenuItem.Click
+    Private Sub OpenSettingsDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _editMenuItem.Click
 
         ' The second item of cmbRegistry is preselected every time the dialog opens.
         FrmAdd.cmbRegistry.SelectedIndex = 1
         If FrmAdd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            MenuItemTwo.PerformClick()
+            _refreshMenuItem.PerformClick()
         End If
 
     End Sub
@@ -323,12 +323,12 @@ Partial Public Class FrmMain
 
 #Region " Open selected item "
 
-    Private Sub OpenSelectedItem(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ReportMenuItem.Click, DeleteMenuItem.Click
+    Private Sub OpenSelectedItem(ByVal e As Object, ByVal [as] As System.EventArgs) Handles propertiesMenuItem.Click, propertiesButton.Click
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         Try
             ' Errors are ignored; a path that cannot be opened does nothing.
-            RunShellExecute(FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text)
+            RunShellExecute(_startupList.Items(SelectionState.SelectedIndex).SubItems(7).Text)
         Catch ex As Exception
 
         End Try
@@ -337,7 +337,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub OpenHomepage(ByVal e As Object, ByVal [as] As System.EventArgs) Handles DeselectMenuItem.Click, SelectAllMenuItem.Click
+    Private Sub OpenHomepage(ByVal e As Object, ByVal [as] As System.EventArgs) Handles openRegMenuItem.Click, openRegButton.Click
 
         Try
             My.Computer.Registry.SetValue("", "", "" & SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath, Microsoft.Win32.RegistryValueKind.String)
@@ -350,7 +350,7 @@ Partial Public Class FrmMain
 
 #Region " Open browser with a search "
 
-    Private Sub SearchOnline(ByVal e As Object, ByVal [as] As System.EventArgs) Handles HeaderGroupButtonTwo.Click, MenuItemEighteen.Click
+    Private Sub SearchOnline(ByVal e As Object, ByVal [as] As System.EventArgs) Handles searchButton.Click, searchMenuItem.Click
 
         Try
             ' The entry name is appended in quotes directly after SearchEngine, so SearchEngine
@@ -371,10 +371,10 @@ Partial Public Class FrmMain
     ''' For a file, its parent folder opens; for a folder, the folder itself opens. A path that is
     ''' neither does nothing and shows no message.
     ''' </summary>
-    Private Sub OpenContainingFolder(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemTwenty.Click
+    Private Sub OpenContainingFolder(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _openLocationMenuItem.Click
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
-        Dim subitemText As String = FileList.Items(SelectionState.SelectedIndex).SubItems(7).Text
+        Dim subitemText As String = _startupList.Items(SelectionState.SelectedIndex).SubItems(7).Text
 
         Try
             If File.Exists(subitemText) Then
@@ -392,7 +392,7 @@ Partial Public Class FrmMain
 #Region " Export "
 
     ' Export style
-    Private Sub ExportReport(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemFourteen.Click, ButtonSpecSix.Click
+    Private Sub ExportReport(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _exportMenuItem.Click, _exportButton.Click
         ' Layout: a header, then one block per row with columns 1 to 6 as "Name: value.", a line
         ' holding "." after each item, and finally the row count.
         Dim ParsedReport As New StringBuilder("StartupMaster Report")
@@ -405,32 +405,32 @@ Partial Public Class FrmMain
             .AppendLine("Report: " & My.Application.Info.ProductName & " on " & DateTime.Now.ToShortDateString & ".")
         End With
 
-        For i As Integer = 0 To FileList.Items.Count - 1
-            ParsedReport.AppendLine(vbTab & "Item: " & FileList.Items(i).Text & ".")
+        For i As Integer = 0 To _startupList.Items.Count - 1
+            ParsedReport.AppendLine(vbTab & "Item: " & _startupList.Items(i).Text & ".")
 
             ' Column 0 is already printed as the item text, and column 7 is not included.
             For i2 As Integer = 1 To 6
                 With ParsedReport
-                    .AppendLine(vbTab & vbTab & FileList.Columns(i2).Text & ": " & FileList.Items(i).SubItems(i2).Text & ".")
+                    .AppendLine(vbTab & vbTab & _startupList.Columns(i2).Text & ": " & _startupList.Items(i).SubItems(i2).Text & ".")
                 End With
             Next
             ParsedReport.AppendLine(".")
         Next
 
         ' For twelve rows this line reads ",12".
-        ParsedReport.AppendLine("," & FileList.Items.Count)
+        ParsedReport.AppendLine("," & _startupList.Items.Count)
         ParsedReport.AppendLine("############################################################################")
         ParsedReport.AppendLine("############################################################################")
 
-        If SaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If _saveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Encoding.Default is the system ANSI code page, so characters outside it do not
             ' survive. The saved file is then opened with its associated program; as with the
             ' links, a failure to open it, such as no associated program, is ignored.
-            Dim sw As New StreamWriter(SaveDialog.FileName, False, System.Text.Encoding.Default)
+            Dim sw As New StreamWriter(_saveFileDialog.FileName, False, System.Text.Encoding.Default)
             sw.Write(ParsedReport.ToString)
             sw.Close()
             Try
-                Diagnostics.Process.Start(SaveDialog.FileName)
+                Diagnostics.Process.Start(_saveFileDialog.FileName)
             Catch ex As Win32Exception
             End Try
         End If
@@ -447,34 +447,34 @@ Partial Public Class FrmMain
     ''' item is unchecked, so this reloads the same view. When nothing is checked, the full list is
     ''' loaded.
     ''' </summary>
-    Private Sub ResetFilterSelection(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemTwo.Click
-        If MenuItemTwelve.Checked Then
-            MenuItemTwelve.Checked = False
-            MenuItemTwelve.PerformClick()
-        ElseIf MenuItemSix.Checked Then
-            MenuItemSix.Checked = False
-            MenuItemSix.PerformClick()
-        ElseIf MenuItemFour.Checked Then
-            MenuItemFour.Checked = False
-            MenuItemFour.PerformClick()
-        ElseIf MenuItemFive.Checked Then
-            MenuItemFive.Checked = False
-            MenuItemFive.PerformClick()
-        ElseIf MenuItemNine.Checked Then
-            MenuItemNine.Checked = False
-            MenuItemNine.PerformClick()
-        ElseIf MenuItemSeven.Checked Then
-            MenuItemSeven.Checked = False
-            MenuItemSeven.PerformClick()
-        ElseIf MenuItemEight.Checked Then
-            MenuItemEight.Checked = False
-            MenuItemEight.PerformClick()
-        ElseIf MenuItemFifteen.Checked Then
-            MenuItemFifteen.Checked = False
-            MenuItemFifteen.PerformClick()
+    Private Sub ResetFilterSelection(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _refreshMenuItem.Click
+        If _allStartupMenuItem.Checked Then
+            _allStartupMenuItem.Checked = False
+            _allStartupMenuItem.PerformClick()
+        ElseIf _startupDirMenuItem.Checked Then
+            _startupDirMenuItem.Checked = False
+            _startupDirMenuItem.PerformClick()
+        ElseIf _startupDirUserMenuItem.Checked Then
+            _startupDirUserMenuItem.Checked = False
+            _startupDirUserMenuItem.PerformClick()
+        ElseIf _startupDirAllUsersMenuItem.Checked Then
+            _startupDirAllUsersMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.PerformClick()
+        ElseIf _registryMenuItem.Checked Then
+            _registryMenuItem.Checked = False
+            _registryMenuItem.PerformClick()
+        ElseIf _registryUserMenuItem.Checked Then
+            _registryUserMenuItem.Checked = False
+            _registryUserMenuItem.PerformClick()
+        ElseIf _registryAllUsersMenuItem.Checked Then
+            _registryAllUsersMenuItem.Checked = False
+            _registryAllUsersMenuItem.PerformClick()
+        ElseIf _delayedStartupMenuItem.Checked Then
+            _delayedStartupMenuItem.Checked = False
+            _delayedStartupMenuItem.PerformClick()
         Else
-            MenuItemTwelve.Checked = False
-            MenuItemTwelve.PerformClick()
+            _allStartupMenuItem.Checked = False
+            _allStartupMenuItem.PerformClick()
         End If
     End Sub
 
@@ -483,14 +483,14 @@ Partial Public Class FrmMain
 #Region " Load entries "
 
     ''' <summary>
-    ''' Does nothing if MenuItemTwelve is already checked; to force a reload, clear Checked first.
+    ''' Does nothing if _allStartupMenuItem is already checked; to force a reload, clear Checked first.
     ''' </summary>
-    Private Sub LoadAllEntries(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemTwelve.Click
+    Private Sub LoadAllEntries(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _allStartupMenuItem.Click
 
-        If Not MenuItemTwelve.Checked Then
+        If Not _allStartupMenuItem.Checked Then
 
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             AddRegistryItems(Registry.CurrentUser, RegSubKey1, StartMenu1, Language.MsgLoaded)
             AddRegistryItems(Registry.CurrentUser, RegSubKey3, StartMenu1, Language.MsgLoaded)
@@ -534,20 +534,20 @@ Partial Public Class FrmMain
             AddDirectoryItems(SelectionState.UserStartupFolder, RunOnceWin, Language.MsgLoadedW)
             AddDirectoryItems(SelectionState.CommonStartupFolder, RunOnceWin, Language.MsgLoadedW)
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
 
             RefreshSelection()
 
             ' Exactly one filter item is left checked to mark the current view. The others are
             ' cleared so that their next click reloads.
-            MenuItemTwelve.Checked = True
-            MenuItemSix.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemEight.Checked = False
-            MenuItemFifteen.Checked = False
+            _allStartupMenuItem.Checked = True
+            _startupDirMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
 
         End If
 
@@ -555,14 +555,14 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Loads only the folder-based items: the enabled and disabled startup folders plus SelectionState.UserStartupFolder
-    ''' and SelectionState.CommonStartupFolder. It runs only while MenuItemSix is unchecked.
+    ''' and SelectionState.CommonStartupFolder. It runs only while _startupDirMenuItem is unchecked.
     ''' </summary>
-    Private Sub LoadStartupEntries(ByVal e As Object, ByVal [as] As System.EventArgs) Handles MenuItemSix.Click
+    Private Sub LoadStartupEntries(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _startupDirMenuItem.Click
 
-        If Not MenuItemSix.Checked Then
+        If Not _startupDirMenuItem.Checked Then
 
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
             AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
@@ -573,18 +573,18 @@ Partial Public Class FrmMain
             AddDirectoryItems(SelectionState.UserStartupFolder, RunOnceWin, Language.MsgLoadedW)
             AddDirectoryItems(SelectionState.CommonStartupFolder, RunOnceWin, Language.MsgLoadedW)
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
 
             RefreshSelection()
 
-            MenuItemSix.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemEight.Checked = False
-            MenuItemFifteen.Checked = False
+            _startupDirMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
 
         End If
 

@@ -18,68 +18,68 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Lists the entries of the current user's startup folders.
     ''' </summary>
-    Private Sub OnStartupFolderChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemFour.Click
+    Private Sub OnStartupFolderChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _startupDirUserMenuItem.Click
         ' The handler does nothing when its view is already selected, so reselecting the same menu
         ' item never reloads. Switching views is the only way to refresh.
-        If Not MenuItemFour.Checked Then
+        If Not _startupDirUserMenuItem.Checked Then
             ' Layout is suspended while many rows are added and resumed before RefreshSelection,
             ' so the refresh sees the finished list.
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             Me.AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StringLookup.GetString(-684252613), StringLookup.GetString(-684259913))
             Me.AddDirectoryItems(SelectionState.UserStartupFolder, StringLookup.GetString(-684252692), StringLookup.GetString(-684259913))
             Me.AddDirectoryItems(SelectionState.DisabledUserFolder, StringLookup.GetString(-684245898), StringLookup.GetString(-684248398))
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
             RefreshSelection()
 
             ' The check marks are set only after loading, and every other view item is cleared,
             ' keeping exactly one view checked.
-            MenuItemFour.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemSix.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemEight.Checked = False
-            MenuItemFifteen.Checked = False
+            _startupDirUserMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
         End If
     End Sub
 
     ''' <summary>
     ''' Lists the entries of the all-users startup folders.
     ''' </summary>
-    Private Sub OnCommonStartupChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemFive.Click
-        If Not MenuItemFive.Checked Then
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+    Private Sub OnCommonStartupChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _startupDirAllUsersMenuItem.Click
+        If Not _startupDirAllUsersMenuItem.Checked Then
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             Me.AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StringLookup.GetString(-684252724), StringLookup.GetString(-684259913))
             Me.AddDirectoryItems(SelectionState.CommonStartupFolder, StringLookup.GetString(-684252897), StringLookup.GetString(-684259913))
             Me.AddDirectoryItems(SelectionState.DisabledCommonFolder, StringLookup.GetString(-684246120), StringLookup.GetString(-684248398))
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
             RefreshSelection()
 
-            MenuItemFive.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemSix.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemEight.Checked = False
-            MenuItemFifteen.Checked = False
+            _startupDirAllUsersMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
         End If
     End Sub
 
     ''' <summary>
     ''' Lists the entries of all registry startup keys.
     ''' </summary>
-    Private Sub OnAllRunKeysChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemNine.Click
-        If Not MenuItemNine.Checked Then
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+    Private Sub OnAllRunKeysChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _registryMenuItem.Click
+        If Not _registryMenuItem.Checked Then
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684252074), StringLookup.GetString(-684252859), StringLookup.GetString(-684259913))
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684252286), StringLookup.GetString(-684252830), StringLookup.GetString(-684259913))
@@ -111,27 +111,27 @@ Partial Public Class FrmMain
             Me.AddInstalledProgramItems(StringLookup.GetString(-684245829), StringLookup.GetString(-684245875))
             Me.AddInstalledProgramItems(StringLookup.GetString(-684245965), StringLookup.GetString(-684245775))
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
             RefreshSelection()
 
-            MenuItemNine.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemSix.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemEight.Checked = False
-            MenuItemFifteen.Checked = False
+            _registryMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
         End If
     End Sub
 
     ''' <summary>
     ''' Lists the current user registry startup entries.
     ''' </summary>
-    Private Sub OnCurrentUserRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSeven.Click
-        If Not MenuItemSeven.Checked Then
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+    Private Sub OnCurrentUserRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _registryUserMenuItem.Click
+        If Not _registryUserMenuItem.Checked Then
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684252074), StringLookup.GetString(-684252859), StringLookup.GetString(-684259913))
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684252286), StringLookup.GetString(-684252830), StringLookup.GetString(-684259913))
@@ -143,27 +143,27 @@ Partial Public Class FrmMain
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684245422), StringLookup.GetString(-684245458), StringLookup.GetString(-684248398))
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684245564), StringLookup.GetString(-684245611), StringLookup.GetString(-684248398))
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
             RefreshSelection()
 
-            MenuItemSeven.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemSix.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemEight.Checked = False
-            MenuItemFifteen.Checked = False
+            _registryUserMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
         End If
     End Sub
 
     ''' <summary>
     ''' Lists the local machine registry startup entries.
     ''' </summary>
-    Private Sub OnLocalMachineRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemEight.Click
-        If Not MenuItemEight.Checked Then
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+    Private Sub OnLocalMachineRunChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _registryAllUsersMenuItem.Click
+        If Not _registryAllUsersMenuItem.Checked Then
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             Me.AddRegistryItems(Registry.LocalMachine, StringLookup.GetString(-684252074), StringLookup.GetString(-684253004), StringLookup.GetString(-684259913))
             Me.AddRegistryItems(Registry.LocalMachine, StringLookup.GetString(-684252286), StringLookup.GetString(-684252972), StringLookup.GetString(-684259913))
@@ -175,27 +175,27 @@ Partial Public Class FrmMain
             Me.AddRegistryItems(Registry.LocalMachine, StringLookup.GetString(-684245422), StringLookup.GetString(-684245708), StringLookup.GetString(-684248398))
             Me.AddRegistryItems(Registry.LocalMachine, StringLookup.GetString(-684245564), StringLookup.GetString(-684245669), StringLookup.GetString(-684248398))
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
             RefreshSelection()
 
-            MenuItemEight.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemSix.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemFifteen.Checked = False
+            _registryAllUsersMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _delayedStartupMenuItem.Checked = False
         End If
     End Sub
 
     ''' <summary>
     ''' Lists the Winlogon entries.
     ''' </summary>
-    Private Sub OnWinlogonChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemFifteen.Click
-        If Not MenuItemFifteen.Checked Then
-            FileList.SuspendLayout()
-            FileList.Items.Clear()
+    Private Sub OnWinlogonChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _delayedStartupMenuItem.Click
+        If Not _delayedStartupMenuItem.Checked Then
+            _startupList.SuspendLayout()
+            _startupList.Items.Clear()
 
             Me.AddRegistryItems(Registry.CurrentUser, StringLookup.GetString(-684252230), StringLookup.GetString(-684253045), StringLookup.GetString(-684259913))
             Me.AddRegistryItems(Registry.LocalMachine, StringLookup.GetString(-684252230), StringLookup.GetString(-684252944), StringLookup.GetString(-684259913))
@@ -204,21 +204,21 @@ Partial Public Class FrmMain
             Me.AddDirectoryItems(SelectionState.UserStartupFolder, StringLookup.GetString(-684252692), StringLookup.GetString(-684259913))
             Me.AddDirectoryItems(SelectionState.CommonStartupFolder, StringLookup.GetString(-684252897), StringLookup.GetString(-684259913))
 
-            FileList.ResumeLayout()
+            _startupList.ResumeLayout()
             RefreshSelection()
 
-            MenuItemFifteen.Checked = True
-            MenuItemTwelve.Checked = False
-            MenuItemSix.Checked = False
-            MenuItemFour.Checked = False
-            MenuItemFive.Checked = False
-            MenuItemNine.Checked = False
-            MenuItemSeven.Checked = False
-            MenuItemEight.Checked = False
+            _delayedStartupMenuItem.Checked = True
+            _allStartupMenuItem.Checked = False
+            _startupDirMenuItem.Checked = False
+            _startupDirUserMenuItem.Checked = False
+            _startupDirAllUsersMenuItem.Checked = False
+            _registryMenuItem.Checked = False
+            _registryUserMenuItem.Checked = False
+            _registryAllUsersMenuItem.Checked = False
         End If
     End Sub
 
-    Private Sub OnOpenHomepageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemTen.Click
+    Private Sub OnOpenHomepageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _servicesMenuItem.Click
         ' If the key is absent GetValue returns Nothing and & treats it as empty. Only the suffix
         ' is then tested for existence.
         Dim toolPath As String = CStr(My.Computer.Registry.GetValue(StringLookup.GetString(-684259911), StringLookup.GetString(-684260095), String.Empty)) & StringLookup.GetString(-684260074)
@@ -239,7 +239,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnOpenSystemFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
+    Private Sub OnOpenSystemFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles _tasksMenuItem.Click
         Try
             ' Only Win32Exception is caught, the error Process.Start raises when the file cannot
             ' be started. Other exceptions propagate.
@@ -327,7 +327,7 @@ Partial Public Class FrmMain
 
                     item.SubItems.Add(targetPath)
 
-                    FileList.Items.Add(item)
+                    _startupList.Items.Add(item)
                 End If
             Next valueName
 
@@ -403,7 +403,7 @@ Partial Public Class FrmMain
 
                     fileItem.SubItems.Add(targetPath)
 
-                    FileList.Items.Add(fileItem)
+                    _startupList.Items.Add(fileItem)
                 End If
             Next entryFile
 
@@ -423,7 +423,7 @@ Partial Public Class FrmMain
                     folderItem.SubItems.Add(StringLookup.GetString(-684260427))
                     folderItem.SubItems.Add(entryFolder.FullName)
 
-                    FileList.Items.Add(folderItem)
+                    _startupList.Items.Add(folderItem)
                 End If
             Next entryFolder
         End If
@@ -494,7 +494,7 @@ Partial Public Class FrmMain
 
                 item.SubItems.Add(targetPath)
 
-                FileList.Items.Add(item)
+                _startupList.Items.Add(item)
             Next subKeyName
             parentKey.Close()
 
@@ -535,8 +535,8 @@ Partial Public Class FrmMain
             _loadedItems.AddRange(_entryNames)
             ' The width, note and flag change only after the file has been read and added. A
             ' failed load leaves the UI and IsDBLoaded untouched.
-            ColumnHeaderSix.Width = 70
-            NoteLabel.Visible = True
+            _trustedColumn.Width = 70
+            _trustedLabel.Visible = True
             IsDBLoaded = True
             Return True
         Catch ex As Exception

@@ -15,24 +15,24 @@ Partial Public Class FrmMain
             Try
                 ' A stale index throws ArgumentOutOfRangeException. The catch is empty so control
                 ' falls through to selecting the first entry.
-                FileList.Items(SelectionState.SelectedIndex).Selected = True
-                ButtonSpecFive.Enabled = ButtonEnabled.True
-                ButtonSpecFour.Enabled = ButtonEnabled.True
+                _startupList.Items(SelectionState.SelectedIndex).Selected = True
+                _enableButton.Enabled = ButtonEnabled.True
+                _deleteButton.Enabled = ButtonEnabled.True
 
-                DeleteMenuItem.Enabled = True
-                MenuItemSixteen.Enabled = True
-                MenuItemSeventeen.Enabled = True
+                propertiesButton.Enabled = True
+                _enableMenuItem.Enabled = True
+                _deleteMenuItem.Enabled = True
 
-                ReportMenuItem.Enabled = True
-                StartupMenuItem.Enabled = True
-                MenuItemSeventeen.Enabled = True
+                propertiesMenuItem.Enabled = True
+                _editMenuItem.Enabled = True
+                _deleteMenuItem.Enabled = True
 
-                HeaderGroupTwo.Visible = True
+                _detailsHeaderGroup.Visible = True
 
-                If FileList.Items.Count <> 0 Then
-                    StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count & StringLookup.GetString(-684260589)
+                If _startupList.Items.Count <> 0 Then
+                    _itemsCountLabel.Text = StringLookup.GetString(-684259719) & _startupList.Items.Count & StringLookup.GetString(-684260589)
                 Else
-                    StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count
+                    _itemsCountLabel.Text = StringLookup.GetString(-684259719) & _startupList.Items.Count
                 End If
                 ' Returning skips the fallback and the count update below, so the count is set
                 ' here as well.
@@ -44,59 +44,59 @@ Partial Public Class FrmMain
         ' This is reached when no index is stored or the stored index is past the end. An empty
         ' list throws here, and the catch block resets everything.
         Try
-            FileList.Items(0).Selected = True
-            ButtonSpecFive.Enabled = ButtonEnabled.True
-            ButtonSpecFour.Enabled = ButtonEnabled.True
+            _startupList.Items(0).Selected = True
+            _enableButton.Enabled = ButtonEnabled.True
+            _deleteButton.Enabled = ButtonEnabled.True
 
-            DeleteMenuItem.Enabled = True
-            MenuItemSixteen.Enabled = True
-            MenuItemSeventeen.Enabled = True
+            propertiesButton.Enabled = True
+            _enableMenuItem.Enabled = True
+            _deleteMenuItem.Enabled = True
 
-            ReportMenuItem.Enabled = True
-            StartupMenuItem.Enabled = True
-            MenuItemSeventeen.Enabled = True
+            propertiesMenuItem.Enabled = True
+            _editMenuItem.Enabled = True
+            _deleteMenuItem.Enabled = True
 
-            HeaderGroupTwo.Visible = True
+            _detailsHeaderGroup.Visible = True
         Catch ex As ArgumentOutOfRangeException
-            ButtonSpecFive.Image = StringResources.Registry_24x24
-            ButtonSpecFive.Text = StringLookup.GetString(-684247254)
-            ButtonSpecFive.ToolTipBody = StringLookup.GetString(-684247237)
-            ButtonSpecFive.Enabled = ButtonEnabled.False
+            _enableButton.Image = StringResources.Registry_24x24
+            _enableButton.Text = StringLookup.GetString(-684247254)
+            _enableButton.ToolTipBody = StringLookup.GetString(-684247237)
+            _enableButton.Enabled = ButtonEnabled.False
 
-            ButtonSpecFour.Enabled = ButtonEnabled.False
+            _deleteButton.Enabled = ButtonEnabled.False
 
-            ButtonSpecSeven.Text = StringLookup.GetString(-684251015)
-            ButtonSpecSeven.ToolTipBody = StringLookup.GetString(-684248684)
-            ButtonSpecSeven.Enabled = ButtonEnabled.False
+            _delayButton.Text = StringLookup.GetString(-684251015)
+            _delayButton.ToolTipBody = StringLookup.GetString(-684248684)
+            _delayButton.Enabled = ButtonEnabled.False
 
-            ButtonSpecTwo.Enabled = ButtonEnabled.False
-            ButtonSpecOne.Enabled = ButtonEnabled.False
-            ScanHeaderButton.Enabled = ButtonEnabled.False
+            _runButton.Enabled = ButtonEnabled.False
+            _addButton.Enabled = ButtonEnabled.False
+            backupButton.Enabled = ButtonEnabled.False
 
-            DeleteMenuItem.Enabled = False
-            SelectAllMenuItem.Enabled = False
+            propertiesButton.Enabled = False
+            openRegButton.Enabled = False
 
-            HeaderGroupTwo.Visible = False
+            _detailsHeaderGroup.Visible = False
 
-            LogoPicture.Image = Nothing
-            DetailLabel.Text = String.Empty
-            TitleLabel.Text = String.Empty
+            _detailsPictureBox.Image = Nothing
+            _productLabel.Text = String.Empty
+            _descriptionLabel.Text = String.Empty
 
-            InfoLabel.Text = String.Empty
+            _companyLabel.Text = String.Empty
 
-            NoteLabel.Image = Nothing
-            NoteLabel.Text = String.Empty
+            _trustedLabel.Image = Nothing
+            _trustedLabel.Text = String.Empty
 
-            MenuItemSixteen.Text = StringLookup.GetString(-684249200)
-            MenuItemOne.Text = StringLookup.GetString(-684249130)
+            _enableMenuItem.Text = StringLookup.GetString(-684249200)
+            _delayMenuItem.Text = StringLookup.GetString(-684249130)
 
             ' This leaves the first and last tray items enabled. With fewer than three items the
             ' loop does not run.
-            For i As Integer = 1 To TrayContextMenu.Items.Count - 2
-                TrayContextMenu.Items(i).Enabled = False
+            For i As Integer = 1 To _startupMenu.Items.Count - 2
+                _startupMenu.Items(i).Enabled = False
             Next
 
-            StatusTextLabel.Text = String.Empty
+            targetLabel.Text = String.Empty
             ' The value -1 means no selection, matching the check at the top.
             SelectionState.SelectedIndex = -1
             SelectionState.RootKey = Nothing
@@ -107,10 +107,10 @@ Partial Public Class FrmMain
             SelectionState.KeyPath = String.Empty
         End Try
 
-        If FileList.Items.Count <> 0 Then
-            StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count & StringLookup.GetString(-684260589)
+        If _startupList.Items.Count <> 0 Then
+            _itemsCountLabel.Text = StringLookup.GetString(-684259719) & _startupList.Items.Count & StringLookup.GetString(-684260589)
         Else
-            StatusLabel.Text = StringLookup.GetString(-684259719) & FileList.Items.Count
+            _itemsCountLabel.Text = StringLookup.GetString(-684259719) & _startupList.Items.Count
         End If
     End Sub
 

@@ -8,794 +8,794 @@ Partial Class FrmMain
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmMain))
-        Me.KitManager = New ComponentFactory.Krypton.Toolkit.KryptonManager(Me._components)
-        Me.TrayContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.MenuItemThirteen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuSeparatorOne = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemSixteen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemSeventeen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemOne = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HeaderSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemNineteen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemEighteen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ScanMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ReportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DeselectMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SeparatorTwo = New System.Windows.Forms.ToolStripSeparator()
-        Me.StartupMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemTwenty = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuSeparatorTwo = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemFourteen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemTwo = New System.Windows.Forms.ToolStripMenuItem()
+        Me._kryptonManager = New ComponentFactory.Krypton.Toolkit.KryptonManager(Me._components)
+        Me._startupMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me._addMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._firstSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._enableMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._deleteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._delayMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._secondSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._runMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.searchMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.backupMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.propertiesMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.openRegMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.thirdSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._editMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._openLocationMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._fourthSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._exportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._refreshMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusBar = New System.Windows.Forms.StatusStrip()
-        Me.StatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.StatusTextLabel = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.HeaderPanel = New ComponentFactory.Krypton.Toolkit.KryptonHeader()
-        Me.HelpButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny()
-        Me.OptionsButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny()
-        Me.AnyButtonSpec = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny()
-        Me.TrayMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.LinkMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SeparatorOne = New System.Windows.Forms.ToolStripSeparator()
-        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SeparatorThree = New System.Windows.Forms.ToolStripSeparator()
-        Me.WebsiteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FilterMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DeleteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.CheckedMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SeparatorFour = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToggleMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RunNowMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ShowOnStartMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SeparatorFive = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemThree = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemTwelve = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuSeparatorThree = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemSix = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemFour = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemFive = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuSeparatorFour = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemNine = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemSeven = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemEight = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuSeparatorFive = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemFifteen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuSeparatorSix = New System.Windows.Forms.ToolStripSeparator()
-        Me.MenuItemTen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemEleven = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HeaderGroupOne = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.HeaderGroupButtonThree = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ListMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.SelectAllMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ProtectHeaderButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.HeaderGroupButtonOne = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecTen = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecNine = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ScanHeaderButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecOne = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecTwo = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecThree = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecSeven = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecFour = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecFive = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.FooterHeaderGroup = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecSix = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.HeaderGroupTwo = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.HeaderGroupButtonTwo = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.ButtonSpecEight = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.NoteLabel = New System.Windows.Forms.Label()
-        Me.InfoLabel = New System.Windows.Forms.Label()
-        Me.DetailLabel = New System.Windows.Forms.Label()
-        Me.TitleLabel = New System.Windows.Forms.Label()
-        Me.LogoPicture = New System.Windows.Forms.PictureBox()
-        Me.FileList = New System.Windows.Forms.ListView()
-        Me.ColumnHeaderOne = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeaderTwo = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeaderSeven = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeaderThree = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeaderFive = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeaderFour = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeaderSix = New System.Windows.Forms.ColumnHeader()
-        Me.SaveDialog = New System.Windows.Forms.SaveFileDialog()
-        Me.FadeTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.ResultsHeaderGroup = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.TrayContextMenu.SuspendLayout()
+        Me._itemsCountLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.targetLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me._mainHeader = New ComponentFactory.Krypton.Toolkit.KryptonHeader()
+        Me.adButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny()
+        Me.settingsButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny()
+        Me._helpButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny()
+        Me.helpMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.supportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.helpMenuFirstSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me.aboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.helpMenuSecondSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me.updateMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.upgradeMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.propertiesButton = New System.Windows.Forms.ToolStripMenuItem()
+        Me._viewMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me._showDetailsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.viewMenuFifthSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me.largeIconsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.viewDetailsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.viewMenuSixthSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._startupLocationsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._allStartupMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._viewMenuFirstSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._startupDirMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._startupDirUserMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._startupDirAllUsersMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._viewMenuSecondSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._registryMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._registryUserMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._registryAllUsersMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._viewMenuThirdSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._delayedStartupMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._viewMenuFourthSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me._servicesMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._tasksMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._startupHeaderGroup = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
+        Me.moreToolsButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me.moreToolsMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.openRegButton = New System.Windows.Forms.ToolStripMenuItem()
+        Me.guardButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me.firstSeparatorButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._viewButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._secondSeparatorButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me.backupButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._addButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._runButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._thirdSeparatorButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._delayButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._deleteButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._enableButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me.fourthSeparatorButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._exportButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._detailsHeaderGroup = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
+        Me.searchButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._collapseButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._trustedLabel = New System.Windows.Forms.Label()
+        Me._companyLabel = New System.Windows.Forms.Label()
+        Me._productLabel = New System.Windows.Forms.Label()
+        Me._descriptionLabel = New System.Windows.Forms.Label()
+        Me._detailsPictureBox = New System.Windows.Forms.PictureBox()
+        Me._startupList = New System.Windows.Forms.ListView()
+        Me._nameColumn = New System.Windows.Forms.ColumnHeader()
+        Me._targetColumn = New System.Windows.Forms.ColumnHeader()
+        Me._categoryColumn = New System.Windows.Forms.ColumnHeader()
+        Me._statusColumn = New System.Windows.Forms.ColumnHeader()
+        Me._typeColumn = New System.Windows.Forms.ColumnHeader()
+        Me._existsColumn = New System.Windows.Forms.ColumnHeader()
+        Me._trustedColumn = New System.Windows.Forms.ColumnHeader()
+        Me._saveFileDialog = New System.Windows.Forms.SaveFileDialog()
+        Me.fadeTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.separatorButton = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
+        Me._startupMenu.SuspendLayout()
         Me.StatusBar.SuspendLayout()
-        Me.TrayMenu.SuspendLayout()
-        Me.ContextMenu.SuspendLayout()
-        CType(Me.HeaderGroupOne, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.HeaderGroupOne.Panel.SuspendLayout()
-        Me.HeaderGroupOne.SuspendLayout()
-        Me.ListMenu.SuspendLayout()
-        CType(Me.HeaderGroupTwo, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.HeaderGroupTwo.Panel.SuspendLayout()
-        Me.HeaderGroupTwo.SuspendLayout()
-        CType(Me.LogoPicture, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.helpMenu.SuspendLayout()
+        Me._viewMenu.SuspendLayout()
+        CType(Me._startupHeaderGroup, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me._startupHeaderGroup.Panel.SuspendLayout()
+        Me._startupHeaderGroup.SuspendLayout()
+        Me.moreToolsMenu.SuspendLayout()
+        CType(Me._detailsHeaderGroup, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me._detailsHeaderGroup.Panel.SuspendLayout()
+        Me._detailsHeaderGroup.SuspendLayout()
+        CType(Me._detailsPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'KitManager
+        '_kryptonManager
         '
-        Me.KitManager.GlobalPaletteMode = ComponentFactory.Krypton.Toolkit.PaletteModeManager.Office2010Silver
+        Me._kryptonManager.GlobalPaletteMode = ComponentFactory.Krypton.Toolkit.PaletteModeManager.Office2010Silver
         '
-        'TrayContextMenu
+        '_startupMenu
         '
-        Me.TrayContextMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
-        Me.TrayContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemThirteen, Me.MenuSeparatorOne, Me.MenuItemSixteen, Me.MenuItemSeventeen, Me.MenuItemOne, Me.HeaderSeparator, Me.MenuItemNineteen, Me.MenuItemEighteen, Me.ScanMenuItem, Me.ReportMenuItem, Me.DeselectMenuItem, Me.SeparatorTwo, Me.StartupMenuItem, Me.MenuItemTwenty, Me.MenuSeparatorTwo, Me.MenuItemFourteen, Me.MenuItemTwo})
-        Me.TrayContextMenu.Name = StringLookup.GetString(-684253098)
-        Me.TrayContextMenu.Size = New System.Drawing.Size(162, 314)
+        Me._startupMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
+        Me._startupMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._addMenuItem, Me._firstSeparator, Me._enableMenuItem, Me._deleteMenuItem, Me._delayMenuItem, Me._secondSeparator, Me._runMenuItem, Me.searchMenuItem, Me.backupMenuItem, Me.propertiesMenuItem, Me.openRegMenuItem, Me.thirdSeparator, Me._editMenuItem, Me._openLocationMenuItem, Me._fourthSeparator, Me._exportMenuItem, Me._refreshMenuItem})
+        Me._startupMenu.Name = StringLookup.GetString(-684253098)
+        Me._startupMenu.Size = New System.Drawing.Size(162, 314)
         '
-        'MenuItemThirteen
+        '_addMenuItem
         '
-        Me.MenuItemThirteen.Name = StringLookup.GetString(-684253083)
-        Me.MenuItemThirteen.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemThirteen.Text = StringLookup.GetString(-684253080)
+        Me._addMenuItem.Name = StringLookup.GetString(-684253083)
+        Me._addMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._addMenuItem.Text = StringLookup.GetString(-684253080)
         '
-        'MenuSeparatorOne
+        '_firstSeparator
         '
-        Me.MenuSeparatorOne.Name = StringLookup.GetString(-684253059)
-        Me.MenuSeparatorOne.Size = New System.Drawing.Size(158, 6)
+        Me._firstSeparator.Name = StringLookup.GetString(-684253059)
+        Me._firstSeparator.Size = New System.Drawing.Size(158, 6)
         '
-        'MenuItemSixteen
+        '_enableMenuItem
         '
-        Me.MenuItemSixteen.Name = StringLookup.GetString(-684249216)
-        Me.MenuItemSixteen.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemSixteen.Text = StringLookup.GetString(-684249200)
+        Me._enableMenuItem.Name = StringLookup.GetString(-684249216)
+        Me._enableMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._enableMenuItem.Text = StringLookup.GetString(-684249200)
         '
-        'MenuItemSeventeen
+        '_deleteMenuItem
         '
-        Me.MenuItemSeventeen.Name = StringLookup.GetString(-684249182)
-        Me.MenuItemSeventeen.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemSeventeen.Text = StringLookup.GetString(-684249166)
+        Me._deleteMenuItem.Name = StringLookup.GetString(-684249182)
+        Me._deleteMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._deleteMenuItem.Text = StringLookup.GetString(-684249166)
         '
-        'MenuItemOne
+        '_delayMenuItem
         '
-        Me.MenuItemOne.Name = StringLookup.GetString(-684249147)
-        Me.MenuItemOne.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemOne.Text = StringLookup.GetString(-684249130)
+        Me._delayMenuItem.Name = StringLookup.GetString(-684249147)
+        Me._delayMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._delayMenuItem.Text = StringLookup.GetString(-684249130)
         '
-        'HeaderSeparator
+        '_secondSeparator
         '
-        Me.HeaderSeparator.Name = StringLookup.GetString(-684249127)
-        Me.HeaderSeparator.Size = New System.Drawing.Size(158, 6)
+        Me._secondSeparator.Name = StringLookup.GetString(-684249127)
+        Me._secondSeparator.Size = New System.Drawing.Size(158, 6)
         '
-        'MenuItemNineteen
+        '_runMenuItem
         '
-        Me.MenuItemNineteen.Name = StringLookup.GetString(-684249108)
-        Me.MenuItemNineteen.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemNineteen.Text = StringLookup.GetString(-684249089)
+        Me._runMenuItem.Name = StringLookup.GetString(-684249108)
+        Me._runMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._runMenuItem.Text = StringLookup.GetString(-684249089)
         '
-        'MenuItemEighteen
+        'searchMenuItem
         '
-        Me.MenuItemEighteen.Name = StringLookup.GetString(-684249340)
-        Me.MenuItemEighteen.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemEighteen.Text = StringLookup.GetString(-684249322)
+        Me.searchMenuItem.Name = StringLookup.GetString(-684249340)
+        Me.searchMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me.searchMenuItem.Text = StringLookup.GetString(-684249322)
         '
-        'ScanMenuItem
+        'backupMenuItem
         '
-        Me.ScanMenuItem.Name = StringLookup.GetString(-684249318)
-        Me.ScanMenuItem.Size = New System.Drawing.Size(161, 22)
-        Me.ScanMenuItem.Text = StringLookup.GetString(-684249302)
+        Me.backupMenuItem.Name = StringLookup.GetString(-684249318)
+        Me.backupMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me.backupMenuItem.Text = StringLookup.GetString(-684249302)
         '
-        'ReportMenuItem
+        'propertiesMenuItem
         '
-        Me.ReportMenuItem.Name = StringLookup.GetString(-684249284)
-        Me.ReportMenuItem.Size = New System.Drawing.Size(161, 22)
-        Me.ReportMenuItem.Text = StringLookup.GetString(-684249272)
+        Me.propertiesMenuItem.Name = StringLookup.GetString(-684249284)
+        Me.propertiesMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me.propertiesMenuItem.Text = StringLookup.GetString(-684249272)
         '
-        'DeselectMenuItem
+        'openRegMenuItem
         '
-        Me.DeselectMenuItem.Name = StringLookup.GetString(-684249242)
-        Me.DeselectMenuItem.Size = New System.Drawing.Size(161, 22)
-        Me.DeselectMenuItem.Text = StringLookup.GetString(-684249227)
+        Me.openRegMenuItem.Name = StringLookup.GetString(-684249242)
+        Me.openRegMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me.openRegMenuItem.Text = StringLookup.GetString(-684249227)
         '
-        'SeparatorTwo
+        'thirdSeparator
         '
-        Me.SeparatorTwo.Name = StringLookup.GetString(-684249459)
-        Me.SeparatorTwo.Size = New System.Drawing.Size(158, 6)
+        Me.thirdSeparator.Name = StringLookup.GetString(-684249459)
+        Me.thirdSeparator.Size = New System.Drawing.Size(158, 6)
         '
-        'StartupMenuItem
+        '_editMenuItem
         '
-        Me.StartupMenuItem.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StartupMenuItem.Name = StringLookup.GetString(-684249456)
-        Me.StartupMenuItem.Size = New System.Drawing.Size(161, 22)
-        Me.StartupMenuItem.Text = StringLookup.GetString(-684249440)
+        Me._editMenuItem.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._editMenuItem.Name = StringLookup.GetString(-684249456)
+        Me._editMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._editMenuItem.Text = StringLookup.GetString(-684249440)
         '
-        'MenuItemTwenty
+        '_openLocationMenuItem
         '
-        Me.MenuItemTwenty.Name = StringLookup.GetString(-684249415)
-        Me.MenuItemTwenty.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemTwenty.Text = StringLookup.GetString(-684249389)
+        Me._openLocationMenuItem.Name = StringLookup.GetString(-684249415)
+        Me._openLocationMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._openLocationMenuItem.Text = StringLookup.GetString(-684249389)
         '
-        'MenuSeparatorTwo
+        '_fourthSeparator
         '
-        Me.MenuSeparatorTwo.Name = StringLookup.GetString(-684249362)
-        Me.MenuSeparatorTwo.Size = New System.Drawing.Size(158, 6)
+        Me._fourthSeparator.Name = StringLookup.GetString(-684249362)
+        Me._fourthSeparator.Size = New System.Drawing.Size(158, 6)
         '
-        'MenuItemFourteen
+        '_exportMenuItem
         '
-        Me.MenuItemFourteen.Name = StringLookup.GetString(-684249359)
-        Me.MenuItemFourteen.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemFourteen.Text = StringLookup.GetString(-684249599)
+        Me._exportMenuItem.Name = StringLookup.GetString(-684249359)
+        Me._exportMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._exportMenuItem.Text = StringLookup.GetString(-684249599)
         '
-        'MenuItemTwo
+        '_refreshMenuItem
         '
-        Me.MenuItemTwo.Name = StringLookup.GetString(-684249581)
-        Me.MenuItemTwo.Size = New System.Drawing.Size(161, 22)
-        Me.MenuItemTwo.Text = StringLookup.GetString(-684249566)
+        Me._refreshMenuItem.Name = StringLookup.GetString(-684249581)
+        Me._refreshMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me._refreshMenuItem.Text = StringLookup.GetString(-684249566)
         '
         'StatusBar
         '
         Me.StatusBar.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
-        Me.StatusBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StatusLabel, Me.StatusTextLabel})
+        Me.StatusBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._itemsCountLabel, Me.targetLabel})
         Me.StatusBar.Location = New System.Drawing.Point(0, 582)
         Me.StatusBar.Name = StringLookup.GetString(-684249548)
         Me.StatusBar.Size = New System.Drawing.Size(784, 22)
         Me.StatusBar.TabIndex = 0
         '
-        'StatusLabel
+        '_itemsCountLabel
         '
-        Me.StatusLabel.Name = StringLookup.GetString(-684249532)
-        Me.StatusLabel.Size = New System.Drawing.Size(0, 17)
+        Me._itemsCountLabel.Name = StringLookup.GetString(-684249532)
+        Me._itemsCountLabel.Size = New System.Drawing.Size(0, 17)
         '
-        'StatusTextLabel
+        'targetLabel
         '
-        Me.StatusTextLabel.Name = StringLookup.GetString(-684251883)
-        Me.StatusTextLabel.Size = New System.Drawing.Size(769, 17)
-        Me.StatusTextLabel.Spring = True
-        Me.StatusTextLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.targetLabel.Name = StringLookup.GetString(-684251883)
+        Me.targetLabel.Size = New System.Drawing.Size(769, 17)
+        Me.targetLabel.Spring = True
+        Me.targetLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'HeaderPanel
+        '_mainHeader
         '
-        Me.HeaderPanel.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecAny() {Me.HelpButton, Me.OptionsButton, Me.AnyButtonSpec})
-        Me.HeaderPanel.Dock = System.Windows.Forms.DockStyle.Top
-        Me.HeaderPanel.HeaderStyle = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
-        Me.HeaderPanel.Location = New System.Drawing.Point(0, 0)
-        Me.HeaderPanel.Name = StringLookup.GetString(-684251956)
-        Me.HeaderPanel.Size = New System.Drawing.Size(784, 49)
-        Me.HeaderPanel.StateNormal.Back.ColorStyle = CType(11, ComponentFactory.Krypton.Toolkit.PaletteColorStyle)
-        Me.HeaderPanel.StateNormal.Border.DrawBorders = ComponentFactory.Krypton.Toolkit.PaletteDrawBorders.Bottom
-        Me.HeaderPanel.StateNormal.Content.Padding = New System.Windows.Forms.Padding(10, 3, -1, 3)
-        Me.HeaderPanel.StateNormal.Content.ShortText.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.HeaderPanel.TabIndex = 0
-        Me.HeaderPanel.TabStop = False
-        Me.HeaderPanel.Values.Description = ""
-        Me.HeaderPanel.Values.Heading = StringLookup.GetString(-684249518)
-        Me.HeaderPanel.Values.Image = CType(resources.GetObject(StringLookup.GetString(-684249492)), System.Drawing.Image)
+        Me._mainHeader.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecAny() {Me.adButton, Me.settingsButton, Me._helpButton})
+        Me._mainHeader.Dock = System.Windows.Forms.DockStyle.Top
+        Me._mainHeader.HeaderStyle = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
+        Me._mainHeader.Location = New System.Drawing.Point(0, 0)
+        Me._mainHeader.Name = StringLookup.GetString(-684251956)
+        Me._mainHeader.Size = New System.Drawing.Size(784, 49)
+        Me._mainHeader.StateNormal.Back.ColorStyle = CType(11, ComponentFactory.Krypton.Toolkit.PaletteColorStyle)
+        Me._mainHeader.StateNormal.Border.DrawBorders = ComponentFactory.Krypton.Toolkit.PaletteDrawBorders.Bottom
+        Me._mainHeader.StateNormal.Content.Padding = New System.Windows.Forms.Padding(10, 3, -1, 3)
+        Me._mainHeader.StateNormal.Content.ShortText.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._mainHeader.TabIndex = 0
+        Me._mainHeader.TabStop = False
+        Me._mainHeader.Values.Description = ""
+        Me._mainHeader.Values.Heading = StringLookup.GetString(-684249518)
+        Me._mainHeader.Values.Image = CType(resources.GetObject(StringLookup.GetString(-684249492)), System.Drawing.Image)
         '
-        'HelpButton
+        'adButton
         '
-        Me.HelpButton.Image = CType(resources.GetObject(StringLookup.GetString(-684249727)), System.Drawing.Image)
-        Me.HelpButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.HelpButton.Text = StringLookup.GetString(-684249697)
-        Me.HelpButton.UniqueName = ""
+        Me.adButton.Image = CType(resources.GetObject(StringLookup.GetString(-684249727)), System.Drawing.Image)
+        Me.adButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me.adButton.Text = StringLookup.GetString(-684249697)
+        Me.adButton.UniqueName = ""
         '
-        'OptionsButton
+        'settingsButton
         '
-        Me.OptionsButton.Image = CType(resources.GetObject(StringLookup.GetString(-684249685)), System.Drawing.Image)
-        Me.OptionsButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.OptionsButton.Text = StringLookup.GetString(-684249661)
-        Me.OptionsButton.UniqueName = ""
+        Me.settingsButton.Image = CType(resources.GetObject(StringLookup.GetString(-684249685)), System.Drawing.Image)
+        Me.settingsButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me.settingsButton.Text = StringLookup.GetString(-684249661)
+        Me.settingsButton.UniqueName = ""
         '
-        'AnyButtonSpec
+        '_helpButton
         '
-        Me.AnyButtonSpec.ContextMenuStrip = Me.TrayMenu
-        Me.AnyButtonSpec.Image = CType(resources.GetObject(StringLookup.GetString(-684249645)), System.Drawing.Image)
-        Me.AnyButtonSpec.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.AnyButtonSpec.Text = StringLookup.GetString(-684249617)
-        Me.AnyButtonSpec.UniqueName = ""
+        Me._helpButton.ContextMenuStrip = Me.helpMenu
+        Me._helpButton.Image = CType(resources.GetObject(StringLookup.GetString(-684249645)), System.Drawing.Image)
+        Me._helpButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._helpButton.Text = StringLookup.GetString(-684249617)
+        Me._helpButton.UniqueName = ""
         '
-        'TrayMenu
+        'helpMenu
         '
-        Me.TrayMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
-        Me.TrayMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LinkMenuItem, Me.SeparatorOne, Me.AboutMenuItem, Me.SeparatorThree, Me.WebsiteMenuItem, Me.FilterMenuItem})
-        Me.TrayMenu.Name = StringLookup.GetString(-684249616)
-        Me.TrayMenu.Size = New System.Drawing.Size(174, 126)
+        Me.helpMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
+        Me.helpMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.supportMenuItem, Me.helpMenuFirstSeparator, Me.aboutMenuItem, Me.helpMenuSecondSeparator, Me.updateMenuItem, Me.upgradeMenuItem})
+        Me.helpMenu.Name = StringLookup.GetString(-684249616)
+        Me.helpMenu.Size = New System.Drawing.Size(174, 126)
         '
-        'LinkMenuItem
+        'supportMenuItem
         '
-        Me.LinkMenuItem.Name = StringLookup.GetString(-684249854)
-        Me.LinkMenuItem.Size = New System.Drawing.Size(173, 22)
-        Me.LinkMenuItem.Text = StringLookup.GetString(-684249839)
+        Me.supportMenuItem.Name = StringLookup.GetString(-684249854)
+        Me.supportMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.supportMenuItem.Text = StringLookup.GetString(-684249839)
         '
-        'SeparatorOne
+        'helpMenuFirstSeparator
         '
-        Me.SeparatorOne.Name = StringLookup.GetString(-684249812)
-        Me.SeparatorOne.Size = New System.Drawing.Size(170, 6)
+        Me.helpMenuFirstSeparator.Name = StringLookup.GetString(-684249812)
+        Me.helpMenuFirstSeparator.Size = New System.Drawing.Size(170, 6)
         '
-        'AboutMenuItem
+        'aboutMenuItem
         '
-        Me.AboutMenuItem.Name = StringLookup.GetString(-684249800)
-        Me.AboutMenuItem.Size = New System.Drawing.Size(173, 22)
-        Me.AboutMenuItem.Text = StringLookup.GetString(-684249769)
+        Me.aboutMenuItem.Name = StringLookup.GetString(-684249800)
+        Me.aboutMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.aboutMenuItem.Text = StringLookup.GetString(-684249769)
         '
-        'SeparatorThree
+        'helpMenuSecondSeparator
         '
-        Me.SeparatorThree.Name = StringLookup.GetString(-684249746)
-        Me.SeparatorThree.Size = New System.Drawing.Size(170, 6)
+        Me.helpMenuSecondSeparator.Name = StringLookup.GetString(-684249746)
+        Me.helpMenuSecondSeparator.Size = New System.Drawing.Size(170, 6)
         '
-        'WebsiteMenuItem
+        'updateMenuItem
         '
-        Me.WebsiteMenuItem.Name = StringLookup.GetString(-684249734)
-        Me.WebsiteMenuItem.Size = New System.Drawing.Size(173, 22)
-        Me.WebsiteMenuItem.Text = StringLookup.GetString(-684249974)
+        Me.updateMenuItem.Name = StringLookup.GetString(-684249734)
+        Me.updateMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.updateMenuItem.Text = StringLookup.GetString(-684249974)
         '
-        'FilterMenuItem
+        'upgradeMenuItem
         '
-        Me.FilterMenuItem.Name = StringLookup.GetString(-684249950)
-        Me.FilterMenuItem.Size = New System.Drawing.Size(173, 22)
-        Me.FilterMenuItem.Text = StringLookup.GetString(-684249933)
+        Me.upgradeMenuItem.Name = StringLookup.GetString(-684249950)
+        Me.upgradeMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.upgradeMenuItem.Text = StringLookup.GetString(-684249933)
         '
-        'DeleteMenuItem
+        'propertiesButton
         '
-        Me.DeleteMenuItem.Name = StringLookup.GetString(-684249913)
-        Me.DeleteMenuItem.Size = New System.Drawing.Size(136, 22)
-        Me.DeleteMenuItem.Text = StringLookup.GetString(-684249272)
+        Me.propertiesButton.Name = StringLookup.GetString(-684249913)
+        Me.propertiesButton.Size = New System.Drawing.Size(136, 22)
+        Me.propertiesButton.Text = StringLookup.GetString(-684249272)
         '
-        'ContextMenu
+        '_viewMenu
         '
-        Me.ContextMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
-        Me.ContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CheckedMenuItem, Me.SeparatorFour, Me.ToggleMenuItem, Me.RunNowMenuItem, Me.ShowOnStartMenuItem, Me.SeparatorFive, Me.MenuItemThree})
-        Me.ContextMenu.Name = StringLookup.GetString(-684249901)
-        Me.ContextMenu.Size = New System.Drawing.Size(167, 126)
+        Me._viewMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
+        Me._viewMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._showDetailsMenuItem, Me.viewMenuFifthSeparator, Me.largeIconsMenuItem, Me.viewDetailsMenuItem, Me.tileMenuItem, Me.viewMenuSixthSeparator, Me._startupLocationsMenuItem})
+        Me._viewMenu.Name = StringLookup.GetString(-684249901)
+        Me._viewMenu.Size = New System.Drawing.Size(167, 126)
         '
-        'CheckedMenuItem
+        '_showDetailsMenuItem
         '
-        Me.CheckedMenuItem.Checked = True
-        Me.CheckedMenuItem.CheckOnClick = True
-        Me.CheckedMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckedMenuItem.Name = StringLookup.GetString(-684249883)
-        Me.CheckedMenuItem.Size = New System.Drawing.Size(166, 22)
-        Me.CheckedMenuItem.Text = StringLookup.GetString(-684249872)
+        Me._showDetailsMenuItem.Checked = True
+        Me._showDetailsMenuItem.CheckOnClick = True
+        Me._showDetailsMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me._showDetailsMenuItem.Name = StringLookup.GetString(-684249883)
+        Me._showDetailsMenuItem.Size = New System.Drawing.Size(166, 22)
+        Me._showDetailsMenuItem.Text = StringLookup.GetString(-684249872)
         '
-        'SeparatorFour
+        'viewMenuFifthSeparator
         '
-        Me.SeparatorFour.Name = StringLookup.GetString(-684250099)
-        Me.SeparatorFour.Size = New System.Drawing.Size(163, 6)
+        Me.viewMenuFifthSeparator.Name = StringLookup.GetString(-684250099)
+        Me.viewMenuFifthSeparator.Size = New System.Drawing.Size(163, 6)
         '
-        'ToggleMenuItem
+        'largeIconsMenuItem
         '
-        Me.ToggleMenuItem.Name = StringLookup.GetString(-684250087)
-        Me.ToggleMenuItem.Size = New System.Drawing.Size(166, 22)
-        Me.ToggleMenuItem.Text = StringLookup.GetString(-684250063)
+        Me.largeIconsMenuItem.Name = StringLookup.GetString(-684250087)
+        Me.largeIconsMenuItem.Size = New System.Drawing.Size(166, 22)
+        Me.largeIconsMenuItem.Text = StringLookup.GetString(-684250063)
         '
-        'RunNowMenuItem
+        'viewDetailsMenuItem
         '
-        Me.RunNowMenuItem.Name = StringLookup.GetString(-684250033)
-        Me.RunNowMenuItem.Size = New System.Drawing.Size(166, 22)
-        Me.RunNowMenuItem.Text = StringLookup.GetString(-684250022)
+        Me.viewDetailsMenuItem.Name = StringLookup.GetString(-684250033)
+        Me.viewDetailsMenuItem.Size = New System.Drawing.Size(166, 22)
+        Me.viewDetailsMenuItem.Text = StringLookup.GetString(-684250022)
         '
-        'ShowOnStartMenuItem
+        'tileMenuItem
         '
-        Me.ShowOnStartMenuItem.Name = StringLookup.GetString(-684250004)
-        Me.ShowOnStartMenuItem.Size = New System.Drawing.Size(166, 22)
-        Me.ShowOnStartMenuItem.Text = StringLookup.GetString(-684249990)
+        Me.tileMenuItem.Name = StringLookup.GetString(-684250004)
+        Me.tileMenuItem.Size = New System.Drawing.Size(166, 22)
+        Me.tileMenuItem.Text = StringLookup.GetString(-684249990)
         '
-        'SeparatorFive
+        'viewMenuSixthSeparator
         '
-        Me.SeparatorFive.Name = StringLookup.GetString(-684250226)
-        Me.SeparatorFive.Size = New System.Drawing.Size(163, 6)
+        Me.viewMenuSixthSeparator.Name = StringLookup.GetString(-684250226)
+        Me.viewMenuSixthSeparator.Size = New System.Drawing.Size(163, 6)
         '
-        'MenuItemThree
+        '_startupLocationsMenuItem
         '
-        Me.MenuItemThree.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemTwelve, Me.MenuSeparatorThree, Me.MenuItemSix, Me.MenuItemFour, Me.MenuItemFive, Me.MenuSeparatorFour, Me.MenuItemNine, Me.MenuItemSeven, Me.MenuItemEight, Me.MenuSeparatorFive, Me.MenuItemFifteen, Me.MenuSeparatorSix, Me.MenuItemTen, Me.MenuItemEleven})
-        Me.MenuItemThree.Name = StringLookup.GetString(-684250214)
-        Me.MenuItemThree.Size = New System.Drawing.Size(166, 22)
-        Me.MenuItemThree.Text = StringLookup.GetString(-684250192)
+        Me._startupLocationsMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me._allStartupMenuItem, Me._viewMenuFirstSeparator, Me._startupDirMenuItem, Me._startupDirUserMenuItem, Me._startupDirAllUsersMenuItem, Me._viewMenuSecondSeparator, Me._registryMenuItem, Me._registryUserMenuItem, Me._registryAllUsersMenuItem, Me._viewMenuThirdSeparator, Me._delayedStartupMenuItem, Me._viewMenuFourthSeparator, Me._servicesMenuItem, Me._tasksMenuItem})
+        Me._startupLocationsMenuItem.Name = StringLookup.GetString(-684250214)
+        Me._startupLocationsMenuItem.Size = New System.Drawing.Size(166, 22)
+        Me._startupLocationsMenuItem.Text = StringLookup.GetString(-684250192)
         '
-        'MenuItemTwelve
+        '_allStartupMenuItem
         '
-        Me.MenuItemTwelve.Name = StringLookup.GetString(-684250168)
-        Me.MenuItemTwelve.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemTwelve.Text = StringLookup.GetString(-684250140)
+        Me._allStartupMenuItem.Name = StringLookup.GetString(-684250168)
+        Me._allStartupMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._allStartupMenuItem.Text = StringLookup.GetString(-684250140)
         '
-        'MenuSeparatorThree
+        '_viewMenuFirstSeparator
         '
-        Me.MenuSeparatorThree.Name = StringLookup.GetString(-684250116)
-        Me.MenuSeparatorThree.Size = New System.Drawing.Size(217, 6)
+        Me._viewMenuFirstSeparator.Name = StringLookup.GetString(-684250116)
+        Me._viewMenuFirstSeparator.Size = New System.Drawing.Size(217, 6)
         '
-        'MenuItemSix
+        '_startupDirMenuItem
         '
-        Me.MenuItemSix.Name = StringLookup.GetString(-684250360)
-        Me.MenuItemSix.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemSix.Text = StringLookup.GetString(-684250332)
+        Me._startupDirMenuItem.Name = StringLookup.GetString(-684250360)
+        Me._startupDirMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._startupDirMenuItem.Text = StringLookup.GetString(-684250332)
         '
-        'MenuItemFour
+        '_startupDirUserMenuItem
         '
-        Me.MenuItemFour.Name = StringLookup.GetString(-684250299)
-        Me.MenuItemFour.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemFour.Text = StringLookup.GetString(-684251300)
+        Me._startupDirUserMenuItem.Name = StringLookup.GetString(-684250299)
+        Me._startupDirUserMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._startupDirUserMenuItem.Text = StringLookup.GetString(-684251300)
         '
-        'MenuItemFive
+        '_startupDirAllUsersMenuItem
         '
-        Me.MenuItemFive.Name = StringLookup.GetString(-684250273)
-        Me.MenuItemFive.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemFive.Text = StringLookup.GetString(-684251271)
+        Me._startupDirAllUsersMenuItem.Name = StringLookup.GetString(-684250273)
+        Me._startupDirAllUsersMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._startupDirAllUsersMenuItem.Text = StringLookup.GetString(-684251271)
         '
-        'MenuSeparatorFour
+        '_viewMenuSecondSeparator
         '
-        Me.MenuSeparatorFour.Name = StringLookup.GetString(-684250263)
-        Me.MenuSeparatorFour.Size = New System.Drawing.Size(217, 6)
+        Me._viewMenuSecondSeparator.Name = StringLookup.GetString(-684250263)
+        Me._viewMenuSecondSeparator.Size = New System.Drawing.Size(217, 6)
         '
-        'MenuItemNine
+        '_registryMenuItem
         '
-        Me.MenuItemNine.Name = StringLookup.GetString(-684250491)
-        Me.MenuItemNine.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemNine.Text = StringLookup.GetString(-684250477)
+        Me._registryMenuItem.Name = StringLookup.GetString(-684250491)
+        Me._registryMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._registryMenuItem.Text = StringLookup.GetString(-684250477)
         '
-        'MenuItemSeven
+        '_registryUserMenuItem
         '
-        Me.MenuItemSeven.Name = StringLookup.GetString(-684250454)
-        Me.MenuItemSeven.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemSeven.Text = StringLookup.GetString(-684250426)
+        Me._registryUserMenuItem.Name = StringLookup.GetString(-684250454)
+        Me._registryUserMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._registryUserMenuItem.Text = StringLookup.GetString(-684250426)
         '
-        'MenuItemEight
+        '_registryAllUsersMenuItem
         '
-        Me.MenuItemEight.Name = StringLookup.GetString(-684250407)
-        Me.MenuItemEight.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemEight.Text = StringLookup.GetString(-684250379)
+        Me._registryAllUsersMenuItem.Name = StringLookup.GetString(-684250407)
+        Me._registryAllUsersMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._registryAllUsersMenuItem.Text = StringLookup.GetString(-684250379)
         '
-        'MenuSeparatorFive
+        '_viewMenuThirdSeparator
         '
-        Me.MenuSeparatorFive.Name = StringLookup.GetString(-684250613)
-        Me.MenuSeparatorFive.Size = New System.Drawing.Size(217, 6)
+        Me._viewMenuThirdSeparator.Name = StringLookup.GetString(-684250613)
+        Me._viewMenuThirdSeparator.Size = New System.Drawing.Size(217, 6)
         '
-        'MenuItemFifteen
+        '_delayedStartupMenuItem
         '
-        Me.MenuItemFifteen.Name = StringLookup.GetString(-684250585)
-        Me.MenuItemFifteen.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemFifteen.Text = StringLookup.GetString(-684250561)
+        Me._delayedStartupMenuItem.Name = StringLookup.GetString(-684250585)
+        Me._delayedStartupMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._delayedStartupMenuItem.Text = StringLookup.GetString(-684250561)
         '
-        'MenuSeparatorSix
+        '_viewMenuFourthSeparator
         '
-        Me.MenuSeparatorSix.Name = StringLookup.GetString(-684250541)
-        Me.MenuSeparatorSix.Size = New System.Drawing.Size(217, 6)
+        Me._viewMenuFourthSeparator.Name = StringLookup.GetString(-684250541)
+        Me._viewMenuFourthSeparator.Size = New System.Drawing.Size(217, 6)
         '
-        'MenuItemTen
+        '_servicesMenuItem
         '
-        Me.MenuItemTen.Name = StringLookup.GetString(-684250513)
-        Me.MenuItemTen.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemTen.Text = StringLookup.GetString(-684250499)
+        Me._servicesMenuItem.Name = StringLookup.GetString(-684250513)
+        Me._servicesMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._servicesMenuItem.Text = StringLookup.GetString(-684250499)
         '
-        'MenuItemEleven
+        '_tasksMenuItem
         '
-        Me.MenuItemEleven.Name = StringLookup.GetString(-684250730)
-        Me.MenuItemEleven.Size = New System.Drawing.Size(220, 22)
-        Me.MenuItemEleven.Text = StringLookup.GetString(-684250713)
+        Me._tasksMenuItem.Name = StringLookup.GetString(-684250730)
+        Me._tasksMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me._tasksMenuItem.Text = StringLookup.GetString(-684250713)
         '
-        'HeaderGroupOne
+        '_startupHeaderGroup
         '
-        Me.HeaderGroupOne.AllowButtonSpecToolTips = True
-        Me.HeaderGroupOne.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me._startupHeaderGroup.AllowButtonSpecToolTips = True
+        Me._startupHeaderGroup.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HeaderGroupOne.AutoCollapseArrow = False
-        Me.HeaderGroupOne.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.ProtectHeaderButton, Me.HeaderGroupButtonOne, Me.ButtonSpecTen, Me.ButtonSpecNine, Me.HeaderGroupButtonThree, Me.ScanHeaderButton, Me.ButtonSpecOne, Me.ButtonSpecTwo, Me.ButtonSpecThree, Me.ButtonSpecSeven, Me.ButtonSpecFour, Me.ButtonSpecFive, Me.FooterHeaderGroup, Me.ButtonSpecSix, Me.ResultsHeaderGroup})
-        Me.HeaderGroupOne.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
-        Me.HeaderGroupOne.HeaderVisibleSecondary = False
-        Me.HeaderGroupOne.Location = New System.Drawing.Point(12, 60)
-        Me.HeaderGroupOne.Name = StringLookup.GetString(-684250703)
+        Me._startupHeaderGroup.AutoCollapseArrow = False
+        Me._startupHeaderGroup.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.guardButton, Me.firstSeparatorButton, Me._viewButton, Me._secondSeparatorButton, Me.moreToolsButton, Me.backupButton, Me._addButton, Me._runButton, Me._thirdSeparatorButton, Me._delayButton, Me._deleteButton, Me._enableButton, Me.fourthSeparatorButton, Me._exportButton, Me.separatorButton})
+        Me._startupHeaderGroup.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
+        Me._startupHeaderGroup.HeaderVisibleSecondary = False
+        Me._startupHeaderGroup.Location = New System.Drawing.Point(12, 60)
+        Me._startupHeaderGroup.Name = StringLookup.GetString(-684250703)
         '
-        'HeaderGroupOne.Panel
+        '_startupHeaderGroup.Panel
         '
-        Me.HeaderGroupOne.Panel.Controls.Add(Me.HeaderGroupTwo)
-        Me.HeaderGroupOne.Panel.Controls.Add(Me.FileList)
-        Me.HeaderGroupOne.Size = New System.Drawing.Size(760, 510)
-        Me.HeaderGroupOne.StateNormal.Border.Rounding = 2
-        Me.HeaderGroupOne.StateNormal.HeaderPrimary.Back.ColorStyle = CType(29, ComponentFactory.Krypton.Toolkit.PaletteColorStyle)
-        Me.HeaderGroupOne.StateNormal.HeaderPrimary.Border.Rounding = 2
-        Me.HeaderGroupOne.TabIndex = 1
-        Me.HeaderGroupOne.ValuesPrimary.Heading = ""
-        Me.HeaderGroupOne.ValuesPrimary.Image = Nothing
-        Me.HeaderGroupOne.ValuesSecondary.Heading = ""
+        Me._startupHeaderGroup.Panel.Controls.Add(Me._detailsHeaderGroup)
+        Me._startupHeaderGroup.Panel.Controls.Add(Me._startupList)
+        Me._startupHeaderGroup.Size = New System.Drawing.Size(760, 510)
+        Me._startupHeaderGroup.StateNormal.Border.Rounding = 2
+        Me._startupHeaderGroup.StateNormal.HeaderPrimary.Back.ColorStyle = CType(29, ComponentFactory.Krypton.Toolkit.PaletteColorStyle)
+        Me._startupHeaderGroup.StateNormal.HeaderPrimary.Border.Rounding = 2
+        Me._startupHeaderGroup.TabIndex = 1
+        Me._startupHeaderGroup.ValuesPrimary.Heading = ""
+        Me._startupHeaderGroup.ValuesPrimary.Image = Nothing
+        Me._startupHeaderGroup.ValuesSecondary.Heading = ""
         '
-        'HeaderGroupButtonThree
+        'moreToolsButton
         '
-        Me.HeaderGroupButtonThree.ContextMenuStrip = Me.ListMenu
-        Me.HeaderGroupButtonThree.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.HeaderGroupButtonThree.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.HeaderGroupButtonThree.Type = ComponentFactory.Krypton.Toolkit.PaletteButtonSpecStyle.ArrowDown
-        Me.HeaderGroupButtonThree.UniqueName = ""
+        Me.moreToolsButton.ContextMenuStrip = Me.moreToolsMenu
+        Me.moreToolsButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me.moreToolsButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me.moreToolsButton.Type = ComponentFactory.Krypton.Toolkit.PaletteButtonSpecStyle.ArrowDown
+        Me.moreToolsButton.UniqueName = ""
         '
-        'ListMenu
+        'moreToolsMenu
         '
-        Me.ListMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
-        Me.ListMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeleteMenuItem, Me.SelectAllMenuItem})
-        Me.ListMenu.Name = StringLookup.GetString(-684250688)
-        Me.ListMenu.ShowImageMargin = False
-        Me.ListMenu.Size = New System.Drawing.Size(137, 48)
+        Me.moreToolsMenu.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!)
+        Me.moreToolsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.propertiesButton, Me.openRegButton})
+        Me.moreToolsMenu.Name = StringLookup.GetString(-684250688)
+        Me.moreToolsMenu.ShowImageMargin = False
+        Me.moreToolsMenu.Size = New System.Drawing.Size(137, 48)
         '
-        'SelectAllMenuItem
+        'openRegButton
         '
-        Me.SelectAllMenuItem.Name = StringLookup.GetString(-684250659)
-        Me.SelectAllMenuItem.Size = New System.Drawing.Size(136, 22)
-        Me.SelectAllMenuItem.Text = StringLookup.GetString(-684249227)
+        Me.openRegButton.Name = StringLookup.GetString(-684250659)
+        Me.openRegButton.Size = New System.Drawing.Size(136, 22)
+        Me.openRegButton.Text = StringLookup.GetString(-684249227)
         '
-        'ProtectHeaderButton
+        'guardButton
         '
-        Me.ProtectHeaderButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ProtectHeaderButton.Image = CType(resources.GetObject(StringLookup.GetString(-684250644)), System.Drawing.Image)
-        Me.ProtectHeaderButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ProtectHeaderButton.Text = StringLookup.GetString(-684250873)
-        Me.ProtectHeaderButton.ToolTipBody = StringLookup.GetString(-684250863)
-        Me.ProtectHeaderButton.UniqueName = ""
+        Me.guardButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me.guardButton.Image = CType(resources.GetObject(StringLookup.GetString(-684250644)), System.Drawing.Image)
+        Me.guardButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me.guardButton.Text = StringLookup.GetString(-684250873)
+        Me.guardButton.ToolTipBody = StringLookup.GetString(-684250863)
+        Me.guardButton.UniqueName = ""
         '
-        'HeaderGroupButtonOne
+        'firstSeparatorButton
         '
-        Me.HeaderGroupButtonOne.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.HeaderGroupButtonOne.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
-        Me.HeaderGroupButtonOne.Text = StringLookup.GetString(-684252316)
-        Me.HeaderGroupButtonOne.UniqueName = ""
+        Me.firstSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me.firstSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me.firstSeparatorButton.Text = StringLookup.GetString(-684252316)
+        Me.firstSeparatorButton.UniqueName = ""
         '
-        'ButtonSpecTen
+        '_viewButton
         '
-        Me.ButtonSpecTen.ContextMenuStrip = Me.ContextMenu
-        Me.ButtonSpecTen.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecTen.Image = CType(resources.GetObject(StringLookup.GetString(-684250799)), System.Drawing.Image)
-        Me.ButtonSpecTen.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecTen.Text = StringLookup.GetString(-684250771)
-        Me.ButtonSpecTen.UniqueName = ""
+        Me._viewButton.ContextMenuStrip = Me._viewMenu
+        Me._viewButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._viewButton.Image = CType(resources.GetObject(StringLookup.GetString(-684250799)), System.Drawing.Image)
+        Me._viewButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._viewButton.Text = StringLookup.GetString(-684250771)
+        Me._viewButton.UniqueName = ""
         '
-        'ButtonSpecNine
+        '_secondSeparatorButton
         '
-        Me.ButtonSpecNine.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecNine.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
-        Me.ButtonSpecNine.Text = StringLookup.GetString(-684252316)
-        Me.ButtonSpecNine.UniqueName = ""
+        Me._secondSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._secondSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me._secondSeparatorButton.Text = StringLookup.GetString(-684252316)
+        Me._secondSeparatorButton.UniqueName = ""
         '
-        'ScanHeaderButton
+        'backupButton
         '
-        Me.ScanHeaderButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ScanHeaderButton.Image = CType(resources.GetObject(StringLookup.GetString(-684250767)), System.Drawing.Image)
-        Me.ScanHeaderButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ScanHeaderButton.Text = StringLookup.GetString(-684250997)
-        Me.ScanHeaderButton.ToolTipBody = StringLookup.GetString(-684250980)
-        Me.ScanHeaderButton.UniqueName = ""
+        Me.backupButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me.backupButton.Image = CType(resources.GetObject(StringLookup.GetString(-684250767)), System.Drawing.Image)
+        Me.backupButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me.backupButton.Text = StringLookup.GetString(-684250997)
+        Me.backupButton.ToolTipBody = StringLookup.GetString(-684250980)
+        Me.backupButton.UniqueName = ""
         '
-        'ButtonSpecOne
+        '_addButton
         '
-        Me.ButtonSpecOne.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecOne.Image = CType(resources.GetObject(StringLookup.GetString(-684250935)), System.Drawing.Image)
-        Me.ButtonSpecOne.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecOne.Text = StringLookup.GetString(-684250907)
-        Me.ButtonSpecOne.ToolTipBody = StringLookup.GetString(-684250904)
-        Me.ButtonSpecOne.UniqueName = ""
+        Me._addButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._addButton.Image = CType(resources.GetObject(StringLookup.GetString(-684250935)), System.Drawing.Image)
+        Me._addButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._addButton.Text = StringLookup.GetString(-684250907)
+        Me._addButton.ToolTipBody = StringLookup.GetString(-684250904)
+        Me._addButton.UniqueName = ""
         '
-        'ButtonSpecTwo
+        '_runButton
         '
-        Me.ButtonSpecTwo.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecTwo.Image = CType(resources.GetObject(StringLookup.GetString(-684251097)), System.Drawing.Image)
-        Me.ButtonSpecTwo.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecTwo.Text = StringLookup.GetString(-684251084)
-        Me.ButtonSpecTwo.ToolTipBody = StringLookup.GetString(-684251080)
-        Me.ButtonSpecTwo.UniqueName = ""
+        Me._runButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._runButton.Image = CType(resources.GetObject(StringLookup.GetString(-684251097)), System.Drawing.Image)
+        Me._runButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._runButton.Text = StringLookup.GetString(-684251084)
+        Me._runButton.ToolTipBody = StringLookup.GetString(-684251080)
+        Me._runButton.UniqueName = ""
         '
-        'ButtonSpecThree
+        '_thirdSeparatorButton
         '
-        Me.ButtonSpecThree.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecThree.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
-        Me.ButtonSpecThree.Text = StringLookup.GetString(-684252316)
-        Me.ButtonSpecThree.UniqueName = ""
+        Me._thirdSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._thirdSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me._thirdSeparatorButton.Text = StringLookup.GetString(-684252316)
+        Me._thirdSeparatorButton.UniqueName = ""
         '
-        'ButtonSpecSeven
+        '_delayButton
         '
-        Me.ButtonSpecSeven.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecSeven.Image = CType(resources.GetObject(StringLookup.GetString(-684251026)), System.Drawing.Image)
-        Me.ButtonSpecSeven.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecSeven.Text = StringLookup.GetString(-684251015)
-        Me.ButtonSpecSeven.ToolTipBody = StringLookup.GetString(-684247157)
-        Me.ButtonSpecSeven.UniqueName = ""
+        Me._delayButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._delayButton.Image = CType(resources.GetObject(StringLookup.GetString(-684251026)), System.Drawing.Image)
+        Me._delayButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._delayButton.Text = StringLookup.GetString(-684251015)
+        Me._delayButton.ToolTipBody = StringLookup.GetString(-684247157)
+        Me._delayButton.UniqueName = ""
         '
-        'ButtonSpecFour
+        '_deleteButton
         '
-        Me.ButtonSpecFour.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecFour.Image = CType(resources.GetObject(StringLookup.GetString(-684247084)), System.Drawing.Image)
-        Me.ButtonSpecFour.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecFour.Text = StringLookup.GetString(-684247058)
-        Me.ButtonSpecFour.ToolTipBody = StringLookup.GetString(-684247056)
-        Me.ButtonSpecFour.UniqueName = ""
+        Me._deleteButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._deleteButton.Image = CType(resources.GetObject(StringLookup.GetString(-684247084)), System.Drawing.Image)
+        Me._deleteButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._deleteButton.Text = StringLookup.GetString(-684247058)
+        Me._deleteButton.ToolTipBody = StringLookup.GetString(-684247056)
+        Me._deleteButton.UniqueName = ""
         '
-        'ButtonSpecFive
+        '_enableButton
         '
-        Me.ButtonSpecFive.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecFive.Image = StringResources.ButtonImage
-        Me.ButtonSpecFive.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecFive.Text = StringLookup.GetString(-684247254)
-        Me.ButtonSpecFive.ToolTipBody = StringLookup.GetString(-684247237)
-        Me.ButtonSpecFive.UniqueName = ""
+        Me._enableButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._enableButton.Image = StringResources.ButtonImage
+        Me._enableButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._enableButton.Text = StringLookup.GetString(-684247254)
+        Me._enableButton.ToolTipBody = StringLookup.GetString(-684247237)
+        Me._enableButton.UniqueName = ""
         '
-        'FooterHeaderGroup
+        'fourthSeparatorButton
         '
-        Me.FooterHeaderGroup.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.FooterHeaderGroup.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
-        Me.FooterHeaderGroup.Text = StringLookup.GetString(-684252316)
-        Me.FooterHeaderGroup.UniqueName = ""
+        Me.fourthSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me.fourthSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me.fourthSeparatorButton.Text = StringLookup.GetString(-684252316)
+        Me.fourthSeparatorButton.UniqueName = ""
         '
-        'ButtonSpecSix
+        '_exportButton
         '
-        Me.ButtonSpecSix.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ButtonSpecSix.Image = CType(resources.GetObject(StringLookup.GetString(-684247176)), System.Drawing.Image)
-        Me.ButtonSpecSix.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecSix.Text = StringLookup.GetString(-684247403)
-        Me.ButtonSpecSix.ToolTipBody = StringLookup.GetString(-684247399)
-        Me.ButtonSpecSix.UniqueName = ""
+        Me._exportButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me._exportButton.Image = CType(resources.GetObject(StringLookup.GetString(-684247176)), System.Drawing.Image)
+        Me._exportButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._exportButton.Text = StringLookup.GetString(-684247403)
+        Me._exportButton.ToolTipBody = StringLookup.GetString(-684247399)
+        Me._exportButton.UniqueName = ""
         '
-        'HeaderGroupTwo
+        '_detailsHeaderGroup
         '
-        Me.HeaderGroupTwo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me._detailsHeaderGroup.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HeaderGroupTwo.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.HeaderGroupButtonTwo, Me.ButtonSpecEight})
-        Me.HeaderGroupTwo.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
-        Me.HeaderGroupTwo.HeaderVisibleSecondary = False
-        Me.HeaderGroupTwo.Location = New System.Drawing.Point(8, 348)
-        Me.HeaderGroupTwo.Name = StringLookup.GetString(-684247354)
+        Me._detailsHeaderGroup.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.searchButton, Me._collapseButton})
+        Me._detailsHeaderGroup.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
+        Me._detailsHeaderGroup.HeaderVisibleSecondary = False
+        Me._detailsHeaderGroup.Location = New System.Drawing.Point(8, 348)
+        Me._detailsHeaderGroup.Name = StringLookup.GetString(-684247354)
         '
-        'HeaderGroupTwo.Panel
+        '_detailsHeaderGroup.Panel
         '
-        Me.HeaderGroupTwo.Panel.Controls.Add(Me.NoteLabel)
-        Me.HeaderGroupTwo.Panel.Controls.Add(Me.InfoLabel)
-        Me.HeaderGroupTwo.Panel.Controls.Add(Me.DetailLabel)
-        Me.HeaderGroupTwo.Panel.Controls.Add(Me.TitleLabel)
-        Me.HeaderGroupTwo.Panel.Controls.Add(Me.LogoPicture)
-        Me.HeaderGroupTwo.Size = New System.Drawing.Size(740, 120)
-        Me.HeaderGroupTwo.StateNormal.Border.Rounding = 2
-        Me.HeaderGroupTwo.StateNormal.HeaderPrimary.Back.ColorStyle = CType(29, ComponentFactory.Krypton.Toolkit.PaletteColorStyle)
-        Me.HeaderGroupTwo.StateNormal.HeaderPrimary.Border.Rounding = 2
-        Me.HeaderGroupTwo.StateNormal.HeaderPrimary.Content.ShortText.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.HeaderGroupTwo.TabIndex = 0
-        Me.HeaderGroupTwo.ValuesPrimary.Heading = StringLookup.GetString(-684247339)
-        Me.HeaderGroupTwo.ValuesPrimary.Image = Nothing
-        Me.HeaderGroupTwo.ValuesSecondary.Heading = ""
+        Me._detailsHeaderGroup.Panel.Controls.Add(Me._trustedLabel)
+        Me._detailsHeaderGroup.Panel.Controls.Add(Me._companyLabel)
+        Me._detailsHeaderGroup.Panel.Controls.Add(Me._productLabel)
+        Me._detailsHeaderGroup.Panel.Controls.Add(Me._descriptionLabel)
+        Me._detailsHeaderGroup.Panel.Controls.Add(Me._detailsPictureBox)
+        Me._detailsHeaderGroup.Size = New System.Drawing.Size(740, 120)
+        Me._detailsHeaderGroup.StateNormal.Border.Rounding = 2
+        Me._detailsHeaderGroup.StateNormal.HeaderPrimary.Back.ColorStyle = CType(29, ComponentFactory.Krypton.Toolkit.PaletteColorStyle)
+        Me._detailsHeaderGroup.StateNormal.HeaderPrimary.Border.Rounding = 2
+        Me._detailsHeaderGroup.StateNormal.HeaderPrimary.Content.ShortText.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._detailsHeaderGroup.TabIndex = 0
+        Me._detailsHeaderGroup.ValuesPrimary.Heading = StringLookup.GetString(-684247339)
+        Me._detailsHeaderGroup.ValuesPrimary.Image = Nothing
+        Me._detailsHeaderGroup.ValuesSecondary.Heading = ""
         '
-        'HeaderGroupButtonTwo
+        'searchButton
         '
-        Me.HeaderGroupButtonTwo.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Far
-        Me.HeaderGroupButtonTwo.Image = CType(resources.GetObject(StringLookup.GetString(-684247327)), System.Drawing.Image)
-        Me.HeaderGroupButtonTwo.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.HeaderGroupButtonTwo.Text = StringLookup.GetString(-684247301)
-        Me.HeaderGroupButtonTwo.ToolTipBody = StringLookup.GetString(-684247539)
-        Me.HeaderGroupButtonTwo.UniqueName = ""
+        Me.searchButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Far
+        Me.searchButton.Image = CType(resources.GetObject(StringLookup.GetString(-684247327)), System.Drawing.Image)
+        Me.searchButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me.searchButton.Text = StringLookup.GetString(-684247301)
+        Me.searchButton.ToolTipBody = StringLookup.GetString(-684247539)
+        Me.searchButton.UniqueName = ""
         '
-        'ButtonSpecEight
+        '_collapseButton
         '
-        Me.ButtonSpecEight.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
-        Me.ButtonSpecEight.Type = CType(22, ComponentFactory.Krypton.Toolkit.PaletteButtonSpecStyle)
-        Me.ButtonSpecEight.UniqueName = ""
+        Me._collapseButton.Style = CType(12, ComponentFactory.Krypton.Toolkit.PaletteButtonStyle)
+        Me._collapseButton.Type = CType(22, ComponentFactory.Krypton.Toolkit.PaletteButtonSpecStyle)
+        Me._collapseButton.UniqueName = ""
         '
-        'NoteLabel
+        '_trustedLabel
         '
-        Me.NoteLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.NoteLabel.BackColor = System.Drawing.Color.White
-        Me.NoteLabel.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.NoteLabel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.NoteLabel.Location = New System.Drawing.Point(625, 51)
-        Me.NoteLabel.Name = StringLookup.GetString(-684247482)
-        Me.NoteLabel.Size = New System.Drawing.Size(105, 32)
-        Me.NoteLabel.TabIndex = 0
-        Me.NoteLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.NoteLabel.Visible = False
+        Me._trustedLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me._trustedLabel.BackColor = System.Drawing.Color.White
+        Me._trustedLabel.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._trustedLabel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me._trustedLabel.Location = New System.Drawing.Point(625, 51)
+        Me._trustedLabel.Name = StringLookup.GetString(-684247482)
+        Me._trustedLabel.Size = New System.Drawing.Size(105, 32)
+        Me._trustedLabel.TabIndex = 0
+        Me._trustedLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me._trustedLabel.Visible = False
         '
-        'InfoLabel
+        '_companyLabel
         '
-        Me.InfoLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me._companyLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.InfoLabel.BackColor = System.Drawing.Color.White
-        Me.InfoLabel.Location = New System.Drawing.Point(60, 62)
-        Me.InfoLabel.Name = StringLookup.GetString(-684247467)
-        Me.InfoLabel.Size = New System.Drawing.Size(540, 15)
-        Me.InfoLabel.TabIndex = 0
+        Me._companyLabel.BackColor = System.Drawing.Color.White
+        Me._companyLabel.Location = New System.Drawing.Point(60, 62)
+        Me._companyLabel.Name = StringLookup.GetString(-684247467)
+        Me._companyLabel.Size = New System.Drawing.Size(540, 15)
+        Me._companyLabel.TabIndex = 0
         '
-        'DetailLabel
+        '_productLabel
         '
-        Me.DetailLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me._productLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DetailLabel.BackColor = System.Drawing.Color.White
-        Me.DetailLabel.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DetailLabel.Location = New System.Drawing.Point(60, 14)
-        Me.DetailLabel.Name = StringLookup.GetString(-684247452)
-        Me.DetailLabel.Size = New System.Drawing.Size(540, 15)
-        Me.DetailLabel.TabIndex = 0
+        Me._productLabel.BackColor = System.Drawing.Color.White
+        Me._productLabel.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._productLabel.Location = New System.Drawing.Point(60, 14)
+        Me._productLabel.Name = StringLookup.GetString(-684247452)
+        Me._productLabel.Size = New System.Drawing.Size(540, 15)
+        Me._productLabel.TabIndex = 0
         '
-        'TitleLabel
+        '_descriptionLabel
         '
-        Me.TitleLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me._descriptionLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TitleLabel.BackColor = System.Drawing.Color.White
-        Me.TitleLabel.Location = New System.Drawing.Point(60, 38)
-        Me.TitleLabel.Name = StringLookup.GetString(-684247437)
-        Me.TitleLabel.Size = New System.Drawing.Size(540, 15)
-        Me.TitleLabel.TabIndex = 0
+        Me._descriptionLabel.BackColor = System.Drawing.Color.White
+        Me._descriptionLabel.Location = New System.Drawing.Point(60, 38)
+        Me._descriptionLabel.Name = StringLookup.GetString(-684247437)
+        Me._descriptionLabel.Size = New System.Drawing.Size(540, 15)
+        Me._descriptionLabel.TabIndex = 0
         '
-        'LogoPicture
+        '_detailsPictureBox
         '
-        Me.LogoPicture.BackColor = System.Drawing.Color.White
-        Me.LogoPicture.ErrorImage = Nothing
-        Me.LogoPicture.InitialImage = Nothing
-        Me.LogoPicture.Location = New System.Drawing.Point(12, 12)
-        Me.LogoPicture.Name = StringLookup.GetString(-684247666)
-        Me.LogoPicture.Size = New System.Drawing.Size(32, 32)
-        Me.LogoPicture.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.LogoPicture.TabIndex = 0
-        Me.LogoPicture.TabStop = False
+        Me._detailsPictureBox.BackColor = System.Drawing.Color.White
+        Me._detailsPictureBox.ErrorImage = Nothing
+        Me._detailsPictureBox.InitialImage = Nothing
+        Me._detailsPictureBox.Location = New System.Drawing.Point(12, 12)
+        Me._detailsPictureBox.Name = StringLookup.GetString(-684247666)
+        Me._detailsPictureBox.Size = New System.Drawing.Size(32, 32)
+        Me._detailsPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me._detailsPictureBox.TabIndex = 0
+        Me._detailsPictureBox.TabStop = False
         '
-        'FileList
+        '_startupList
         '
-        Me.FileList.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me._startupList.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FileList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeaderOne, Me.ColumnHeaderTwo, Me.ColumnHeaderSeven, Me.ColumnHeaderThree, Me.ColumnHeaderFive, Me.ColumnHeaderFour, Me.ColumnHeaderSix})
-        Me.FileList.ContextMenuStrip = Me.TrayContextMenu
-        Me.FileList.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FileList.FullRowSelect = True
-        Me.FileList.GridLines = True
-        Me.FileList.HideSelection = False
-        Me.FileList.Location = New System.Drawing.Point(8, 9)
-        Me.FileList.MultiSelect = False
-        Me.FileList.Name = StringLookup.GetString(-684247651)
-        Me.FileList.Size = New System.Drawing.Size(740, 333)
-        Me.FileList.TabIndex = 1
-        Me.FileList.UseCompatibleStateImageBehavior = False
-        Me.FileList.View = System.Windows.Forms.View.Details
+        Me._startupList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me._nameColumn, Me._targetColumn, Me._categoryColumn, Me._statusColumn, Me._typeColumn, Me._existsColumn, Me._trustedColumn})
+        Me._startupList.ContextMenuStrip = Me._startupMenu
+        Me._startupList.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._startupList.FullRowSelect = True
+        Me._startupList.GridLines = True
+        Me._startupList.HideSelection = False
+        Me._startupList.Location = New System.Drawing.Point(8, 9)
+        Me._startupList.MultiSelect = False
+        Me._startupList.Name = StringLookup.GetString(-684247651)
+        Me._startupList.Size = New System.Drawing.Size(740, 333)
+        Me._startupList.TabIndex = 1
+        Me._startupList.UseCompatibleStateImageBehavior = False
+        Me._startupList.View = System.Windows.Forms.View.Details
         '
-        'ColumnHeaderOne
+        '_nameColumn
         '
-        Me.ColumnHeaderOne.Text = StringLookup.GetString(-684247636)
-        Me.ColumnHeaderOne.Width = 100
+        Me._nameColumn.Text = StringLookup.GetString(-684247636)
+        Me._nameColumn.Width = 100
         '
-        'ColumnHeaderTwo
+        '_targetColumn
         '
-        Me.ColumnHeaderTwo.Text = StringLookup.GetString(-684247631)
-        Me.ColumnHeaderTwo.Width = 150
+        Me._targetColumn.Text = StringLookup.GetString(-684247631)
+        Me._targetColumn.Width = 150
         '
-        'ColumnHeaderSeven
+        '_categoryColumn
         '
-        Me.ColumnHeaderSeven.Text = StringLookup.GetString(-684247612)
-        Me.ColumnHeaderSeven.Width = 180
+        Me._categoryColumn.Text = StringLookup.GetString(-684247612)
+        Me._categoryColumn.Width = 180
         '
-        'ColumnHeaderThree
+        '_statusColumn
         '
-        Me.ColumnHeaderThree.Text = StringLookup.GetString(-684247595)
-        Me.ColumnHeaderThree.Width = 80
+        Me._statusColumn.Text = StringLookup.GetString(-684247595)
+        Me._statusColumn.Width = 80
         '
-        'ColumnHeaderFive
+        '_typeColumn
         '
-        Me.ColumnHeaderFive.Text = StringLookup.GetString(-684247592)
-        Me.ColumnHeaderFive.Width = 70
+        Me._typeColumn.Text = StringLookup.GetString(-684247592)
+        Me._typeColumn.Width = 70
         '
-        'ColumnHeaderFour
+        '_existsColumn
         '
-        Me.ColumnHeaderFour.Text = StringLookup.GetString(-684247571)
+        Me._existsColumn.Text = StringLookup.GetString(-684247571)
         '
-        'ColumnHeaderSix
+        '_trustedColumn
         '
-        Me.ColumnHeaderSix.Text = StringLookup.GetString(-684247568)
-        Me.ColumnHeaderSix.Width = 70
+        Me._trustedColumn.Text = StringLookup.GetString(-684247568)
+        Me._trustedColumn.Width = 70
         '
-        'SaveDialog
+        '_saveFileDialog
         '
-        Me.SaveDialog.DefaultExt = StringLookup.GetString(-684247807)
-        Me.SaveDialog.Filter = StringLookup.GetString(-684247786)
-        Me.SaveDialog.Title = StringLookup.GetString(-684247776)
+        Me._saveFileDialog.DefaultExt = StringLookup.GetString(-684247807)
+        Me._saveFileDialog.Filter = StringLookup.GetString(-684247786)
+        Me._saveFileDialog.Title = StringLookup.GetString(-684247776)
         '
-        'FadeTimer
+        'fadeTimer
         '
-        Me.FadeTimer.Enabled = True
-        Me.FadeTimer.Interval = 50
+        Me.fadeTimer.Enabled = True
+        Me.fadeTimer.Interval = 50
         '
-        'ResultsHeaderGroup
+        'separatorButton
         '
-        Me.ResultsHeaderGroup.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.ResultsHeaderGroup.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
-        Me.ResultsHeaderGroup.UniqueName = ""
+        Me.separatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
+        Me.separatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me.separatorButton.UniqueName = ""
         '
         'FrmMain
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.WhiteSmoke
         Me.ClientSize = New System.Drawing.Size(784, 604)
-        Me.Controls.Add(Me.HeaderPanel)
+        Me.Controls.Add(Me._mainHeader)
         Me.Controls.Add(Me.StatusBar)
-        Me.Controls.Add(Me.HeaderGroupOne)
+        Me.Controls.Add(Me._startupHeaderGroup)
         Me.DoubleBuffered = True
         Me.Font = New System.Drawing.Font(StringLookup.GetString(-684251938), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ForeColor = System.Drawing.Color.Black
@@ -806,19 +806,19 @@ Partial Class FrmMain
         Me.Opacity = 0R
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = StringLookup.GetString(-684247709)
-        Me.TrayContextMenu.ResumeLayout(False)
+        Me._startupMenu.ResumeLayout(False)
         Me.StatusBar.ResumeLayout(False)
         Me.StatusBar.PerformLayout()
-        Me.TrayMenu.ResumeLayout(False)
-        Me.ContextMenu.ResumeLayout(False)
-        Me.HeaderGroupOne.Panel.ResumeLayout(False)
-        CType(Me.HeaderGroupOne, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.HeaderGroupOne.ResumeLayout(False)
-        Me.ListMenu.ResumeLayout(False)
-        Me.HeaderGroupTwo.Panel.ResumeLayout(False)
-        CType(Me.HeaderGroupTwo, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.HeaderGroupTwo.ResumeLayout(False)
-        CType(Me.LogoPicture, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.helpMenu.ResumeLayout(False)
+        Me._viewMenu.ResumeLayout(False)
+        Me._startupHeaderGroup.Panel.ResumeLayout(False)
+        CType(Me._startupHeaderGroup, System.ComponentModel.ISupportInitialize).EndInit()
+        Me._startupHeaderGroup.ResumeLayout(False)
+        Me.moreToolsMenu.ResumeLayout(False)
+        Me._detailsHeaderGroup.Panel.ResumeLayout(False)
+        CType(Me._detailsHeaderGroup, System.ComponentModel.ISupportInitialize).EndInit()
+        Me._detailsHeaderGroup.ResumeLayout(False)
+        CType(Me._detailsPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -13,7 +13,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private _components As System.ComponentModel.IContainer
     Friend WithEvents _kryptonManager As KryptonManager
-    Friend WithEvents _toolSeparator2 As ToolStripSeparator
+    Friend WithEvents _secondSeparator As ToolStripSeparator
     Friend WithEvents _itemsCountLabel As ToolStripStatusLabel
     Friend WithEvents _mainHeader As KryptonHeader
     Friend WithEvents _startupHeaderGroup As KryptonHeaderGroup

@@ -181,8 +181,8 @@ Public Class FrmSettings
             My.Computer.Registry.SetValue(Setting, SettingGard, 1, Microsoft.Win32.RegistryValueKind.DWord)
             ' A width of 70 shows the malware column and a width of 0 hides it.
             If FSML.IsDBLoaded Then
-                FSML.ColumnHeaderSix.Width = 70
-                FSML.NoteLabel.Visible = True
+                FSML._trustedColumn.Width = 70
+                FSML._trustedLabel.Visible = True
             Else
                 ' If the database fails to load, the registry still holds 1 and only the in-memory
                 ' flag is reset.
@@ -194,8 +194,8 @@ Public Class FrmSettings
         Else
             My.Computer.Registry.SetValue(Setting, SettingGard, 0, Microsoft.Win32.RegistryValueKind.DWord)
             FSML.IsScanEnabled = False
-            FSML.ColumnHeaderSix.Width = 0
-            FSML.NoteLabel.Visible = False
+            FSML._trustedColumn.Width = 0
+            FSML._trustedLabel.Visible = False
         End If
 
         'Search Engine

@@ -3,7 +3,7 @@
 ' texts, distinct ids distinct ones, and the code's comparisons keep their sense.
 ' The ids below go to calls that refuse bare digits, so they come back as the same digits in
 ' the form that call takes:
-'   -684247786  "<digits>|*", the save dialog's Filter (FrmMain.Designer.vb, SaveDialog.Filter)
+'   -684247786  "<digits>|*", the save dialog's Filter (FrmMain.Designer.vb, _saveFileDialog.Filter)
 '   -684247682  "HKEY_CURRENT_USER\<digits>", the options key that OnFormLoad reads and
 '               OnFormClosing writes (FrmMain.2.vb)
 '   -684248007  the same form, the key OnFormClosing writes when it finds a match (FrmMain.2.vb)

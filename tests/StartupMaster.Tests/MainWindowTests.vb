@@ -150,11 +150,11 @@ Public Class MainWindowTests
     ''' The listed rows as "name=command".
     ''' </summary>
     Private Function Rows() As String()
-        Return form.FileList.Items.Cast(Of ListViewItem).Select(Function(row) row.Text & "=" & row.SubItems(1).Text).ToArray()
+        Return form._startupList.Items.Cast(Of ListViewItem).Select(Function(row) row.Text & "=" & row.SubItems(1).Text).ToArray()
     End Function
 
     Private Function Row(name As String) As ListViewItem
-        Return form.FileList.Items.Cast(Of ListViewItem).Single(Function(item) item.Text = name)
+        Return form._startupList.Items.Cast(Of ListViewItem).Single(Function(item) item.Text = name)
     End Function
 
     Private Sub SelectRow(name As String)
@@ -212,7 +212,7 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "TestOne", "/usr/bin/true")
         PutValue(Registry.CurrentUser, RunKey, "TestTwo", "/bin/sh -c exit")
         Open()
-        Assert.True(form.MenuItemTwelve.Checked)
+        Assert.True(form._allStartupMenuItem.Checked)
         Assert.Contains("TestOne=/usr/bin/true", Rows())
         Assert.Contains("TestTwo=/bin/sh -c exit", Rows())
         form.Close()
@@ -233,20 +233,20 @@ Public Class MainWindowTests
         Dim run = "MWRun=/usr/bin/true", offValue = "MWOff=/usr/bin/true", machine = "MWMachine=/usr/bin/true", logon = "MWLogon=/usr/bin/true"
         Dim ours As String() = {run, offValue, machine, logon, delayed, off}
         Open()
-        For Each view In {(form.MenuItemTwelve, ours), (form.MenuItemSeven, {run, offValue}), (form.MenuItemEight, {machine}),
-                          (form.MenuItemNine, {run, offValue, machine, logon}), (form.MenuItemFour, {delayed, off}),
-                          (form.MenuItemSix, {delayed, off}), (form.MenuItemFifteen, {logon, delayed}), (form.MenuItemFive, New String() {})}
+        For Each view In {(form._allStartupMenuItem, ours), (form._registryUserMenuItem, {run, offValue}), (form._registryAllUsersMenuItem, {machine}),
+                          (form._registryMenuItem, {run, offValue, machine, logon}), (form._startupDirUserMenuItem, {delayed, off}),
+                          (form._startupDirMenuItem, {delayed, off}), (form._delayedStartupMenuItem, {logon, delayed}), (form._startupDirAllUsersMenuItem, New String() {})}
             view.Item1.PerformClick()
             Assert.True(view.Item1.Checked)
             Assert.Equal(view.Item2.OrderBy(Function(text) text), Rows().Where(Function(text) ours.Contains(text)).OrderBy(Function(text) text))
-            Assert.Equal(StringLookup.GetString(-684259719) & form.FileList.Items.Count & If(form.FileList.Items.Count = 0, "", StringLookup.GetString(-684260589)), form.StatusLabel.Text)
+            Assert.Equal(StringLookup.GetString(-684259719) & form._startupList.Items.Count & If(form._startupList.Items.Count = 0, "", StringLookup.GetString(-684260589)), form._itemsCountLabel.Text)
         Next
-        form.MenuItemSeven.PerformClick()
+        form._registryUserMenuItem.PerformClick()
         Assert.Equal(Disabled, Row("MWOff").SubItems(3).Text)
         Assert.Equal(Enabled, Row("MWRun").SubItems(3).Text)
         PutValue(Registry.CurrentUser, RunKey, "MWLate", "/usr/bin/true")
-        form.MenuItemTwo.PerformClick()
-        Assert.True(form.MenuItemSeven.Checked)
+        form._refreshMenuItem.PerformClick()
+        Assert.True(form._registryUserMenuItem.Checked)
         Assert.Contains("MWLate=/usr/bin/true", Rows())
     End Sub
 
@@ -255,20 +255,20 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", scratch)
         PutValue(Registry.CurrentUser, DisabledKey, "MWOff", "/nowhere/missing")
         Open()
-        form.MenuItemSeven.PerformClick()
+        form._registryUserMenuItem.PerformClick()
         SelectRow("MWOff")
-        Assert.Equal(StringLookup.GetText(-684247254), form.ButtonSpecFive.Text)
-        Assert.Equal(StringLookup.GetText(-684249200), form.MenuItemSixteen.Text)
-        Assert.Equal("/nowhere/missing", form.StatusTextLabel.Text)
-        Assert.Equal(ButtonEnabled.False, form.ButtonSpecTwo.Enabled)
-        Assert.Equal(StringLookup.GetText(-684248825), form.DetailLabel.Text)
+        Assert.Equal(StringLookup.GetText(-684247254), form._enableButton.Text)
+        Assert.Equal(StringLookup.GetText(-684249200), form._enableMenuItem.Text)
+        Assert.Equal("/nowhere/missing", form.targetLabel.Text)
+        Assert.Equal(ButtonEnabled.False, form._runButton.Enabled)
+        Assert.Equal(StringLookup.GetText(-684248825), form._productLabel.Text)
         Assert.Equal(DisabledKey, SelectionState.KeyPath)
         SelectRow("MWRun")
-        Assert.Equal(StringLookup.GetText(-684248381), form.ButtonSpecFive.Text)
-        Assert.Equal(StringLookup.GetText(-684248552), form.MenuItemSixteen.Text)
-        Assert.Equal(scratch, form.StatusTextLabel.Text)
-        Assert.Equal(ButtonEnabled.True, form.ButtonSpecTwo.Enabled)
-        Assert.Equal(StringLookup.GetText(-684248743), form.DetailLabel.Text)
+        Assert.Equal(StringLookup.GetText(-684248381), form._enableButton.Text)
+        Assert.Equal(StringLookup.GetText(-684248552), form._enableMenuItem.Text)
+        Assert.Equal(scratch, form.targetLabel.Text)
+        Assert.Equal(ButtonEnabled.True, form._runButton.Enabled)
+        Assert.Equal(StringLookup.GetText(-684248743), form._productLabel.Text)
         Assert.Equal(("MWRun", RunKey, Registry.CurrentUser), (SelectionState.EntryName, SelectionState.KeyPath, SelectionState.RootKey))
     End Sub
 
@@ -278,24 +278,24 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWSortB", "/usr/bin/true")
         Open()
         Dim ours As Func(Of String()) = Function() Rows().Where(Function(text) text.StartsWith("MWSort")).ToArray()
-        Raise(form.FileList, "OnColumnClick", New ColumnClickEventArgs(0))
+        Raise(form._startupList, "OnColumnClick", New ColumnClickEventArgs(0))
         Assert.Equal({"MWSortA=/usr/bin/true", "MWSortB=/usr/bin/true"}, ours())
-        Raise(form.FileList, "OnColumnClick", New ColumnClickEventArgs(0))
+        Raise(form._startupList, "OnColumnClick", New ColumnClickEventArgs(0))
         Assert.Equal({"MWSortB=/usr/bin/true", "MWSortA=/usr/bin/true"}, ours())
     End Sub
 
     <Fact>
     Public Sub ViewModeIsSavedOnClosingAndRestoredOnTheNextStart()
         Open()
-        form.ToggleMenuItem.PerformClick()
-        Assert.Equal(View.LargeIcon, form.FileList.View)
+        form.largeIconsMenuItem.PerformClick()
+        Assert.Equal(View.LargeIcon, form._startupList.View)
         form.Close()
         Open()
-        Assert.True(form.ToggleMenuItem.Checked)
-        Assert.Equal(View.LargeIcon, form.FileList.View)
-        form.ShowOnStartMenuItem.PerformClick()
-        Assert.Equal(View.Tile, form.FileList.View)
-        Assert.False(form.ToggleMenuItem.Checked)
+        Assert.True(form.largeIconsMenuItem.Checked)
+        Assert.Equal(View.LargeIcon, form._startupList.View)
+        form.tileMenuItem.PerformClick()
+        Assert.Equal(View.Tile, form._startupList.View)
+        Assert.False(form.largeIconsMenuItem.Checked)
         form.Close()
         Assert.Equal(3, Registry.CurrentUser.OpenSubKey(OptionsKey).GetValue(ViewMode))
     End Sub
@@ -303,21 +303,21 @@ Public Class MainWindowTests
     <Fact>
     Public Sub PanelCollapsesAndExpandsColumnsFollowTheWidthAndTheWindowFadesIn()
         Open()
-        Dim listHeight As Integer = form.FileList.Height
-        form.ButtonSpecEight.PerformClick()
-        Assert.Equal((28, listHeight + 93, PaletteButtonSpecStyle.RibbonMinimize), (form.HeaderGroupTwo.Height, form.FileList.Height, form.ButtonSpecEight.Type))
-        form.CheckedMenuItem.PerformClick()
-        Assert.Equal((120, listHeight, PaletteButtonSpecStyle.RibbonExpand), (form.HeaderGroupTwo.Height, form.FileList.Height, form.ButtonSpecEight.Type))
-        Dim widths = (form.ColumnHeaderOne.Width, form.ColumnHeaderTwo.Width)
+        Dim listHeight As Integer = form._startupList.Height
+        form._collapseButton.PerformClick()
+        Assert.Equal((28, listHeight + 93, PaletteButtonSpecStyle.RibbonMinimize), (form._detailsHeaderGroup.Height, form._startupList.Height, form._collapseButton.Type))
+        form._showDetailsMenuItem.PerformClick()
+        Assert.Equal((120, listHeight, PaletteButtonSpecStyle.RibbonExpand), (form._detailsHeaderGroup.Height, form._startupList.Height, form._collapseButton.Type))
+        Dim widths = (form._nameColumn.Width, form._targetColumn.Width)
         Raise(form, "OnResizeBegin", EventArgs.Empty)
         form.Width += 100
         Raise(form, "OnResizeEnd", EventArgs.Empty)
-        Assert.Equal((widths.Item1 + 50, widths.Item2 + 50), (form.ColumnHeaderOne.Width, form.ColumnHeaderTwo.Width))
+        Assert.Equal((widths.Item1 + 50, widths.Item2 + 50), (form._nameColumn.Width, form._targetColumn.Width))
         For tick As Integer = 1 To 6
-            Raise(form.FadeTimer, "OnTick", EventArgs.Empty)
+            Raise(form.fadeTimer, "OnTick", EventArgs.Empty)
         Next
         Assert.Equal(1.0, form.Opacity, 3)
-        Assert.False(form.FadeTimer.Enabled)
+        Assert.False(form.fadeTimer.Enabled)
     End Sub
 
 #End Region
@@ -329,14 +329,14 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", "/usr/bin/true -x")
         Track(Registry.CurrentUser, DisabledKey, "MWRun")
         Open()
-        form.MenuItemSeven.PerformClick()
+        form._registryUserMenuItem.PerformClick()
         SelectRow("MWRun")
-        form.ButtonSpecFive.PerformClick()
+        form._enableButton.PerformClick()
         Assert.Null(Registry.CurrentUser.OpenSubKey(RunKey).GetValue("MWRun"))
         Assert.Equal("/usr/bin/true -x", Registry.CurrentUser.OpenSubKey(DisabledKey).GetValue("MWRun"))
         Assert.Equal(Disabled, Row("MWRun").SubItems(3).Text)
         SelectRow("MWRun")
-        form.MenuItemSixteen.PerformClick()
+        form._enableMenuItem.PerformClick()
         Assert.Null(Registry.CurrentUser.OpenSubKey(DisabledKey).GetValue("MWRun"))
         Assert.Equal(Enabled, Row("MWRun").SubItems(3).Text)
     End Sub
@@ -346,15 +346,15 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", "/usr/bin/true")
         Dim file As String = PutFile(SelectionState.UserStartupFolder)
         Open()
-        form.MenuItemSeven.PerformClick()
+        form._registryUserMenuItem.PerformClick()
         SelectRow("MWRun")
-        Assert.True(Answer("No", Sub() form.ButtonSpecFour.PerformClick()))
+        Assert.True(Answer("No", Sub() form._deleteButton.PerformClick()))
         Assert.Contains("MWRun=/usr/bin/true", Rows())
         SelectRow("MWRun")
-        Assert.True(Answer("Yes", Sub() form.MenuItemSeventeen.PerformClick()))
+        Assert.True(Answer("Yes", Sub() form._deleteMenuItem.PerformClick()))
         Assert.Null(Registry.CurrentUser.OpenSubKey(RunKey).GetValue("MWRun"))
         Assert.DoesNotContain("MWRun=/usr/bin/true", Rows())
-        form.MenuItemFour.PerformClick()
+        form._startupDirUserMenuItem.PerformClick()
         SelectRow(FolderEntry)
         Assert.True(Answer("Yes", Sub() Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Delete))))
         Assert.False(IO.File.Exists(file))
@@ -364,11 +364,11 @@ Public Class MainWindowTests
     <Fact>
     Public Sub WithNoEntryTheActionsAndTheDeleteKeyDoNothing()
         Open()
-        form.MenuItemFive.PerformClick()
-        Assert.Empty(form.FileList.Items)
-        Assert.Equal((-1, ButtonEnabled.False), (SelectionState.SelectedIndex, form.ButtonSpecFour.Enabled))
+        form._startupDirAllUsersMenuItem.PerformClick()
+        Assert.Empty(form._startupList.Items)
+        Assert.Equal((-1, ButtonEnabled.False), (SelectionState.SelectedIndex, form._deleteButton.Enabled))
         Assert.False(Answer("No", Sub() Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Delete))))
-        Assert.False(Answer("OK", Sub() form.ButtonSpecFive.PerformClick()))
+        Assert.False(Answer("OK", Sub() form._enableButton.PerformClick()))
     End Sub
 
     <Fact>
@@ -379,7 +379,7 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", script)
         Open()
         SelectRow("MWRun")
-        form.ButtonSpecTwo.PerformClick()
+        form._runButton.PerformClick()
         Assert.True(WaitFor(Function() IO.File.Exists(marker), 10))
     End Sub
 
@@ -393,7 +393,7 @@ Public Class MainWindowTests
                                                                         CType(dialog, FrmAdd).TxtName.Text = "MWAdded"
                                                                         CType(dialog, FrmAdd).TxtCommand.Text = "/usr/bin/true -a"
                                                                         CType(dialog, FrmAdd).BtnOK.PerformClick()
-                                                                    End Sub, Sub() form.ButtonSpecOne.PerformClick()))
+                                                                    End Sub, Sub() form._addButton.PerformClick()))
         Assert.Equal("/usr/bin/true -a", Registry.CurrentUser.OpenSubKey(RunKey).GetValue("MWAdded"))
         Assert.Contains("MWAdded=/usr/bin/true -a", Rows())
     End Sub
@@ -419,7 +419,7 @@ Public Class MainWindowTests
         restores.Add(Sub() IO.File.Delete(backup))
         Open()
         SelectRow("MWRun")
-        Assert.True(Answer("OK", Sub() form.ScanMenuItem.PerformClick()))
+        Assert.True(Answer("OK", Sub() form.backupMenuItem.PerformClick()))
         Assert.Equal({"Windows Registry Editor Version 5.00", "", "[HKEY_CURRENT_USER\" & RunKey & "]", """MWRun""=""\""C:\\App\\a.exe\"" /s"""}, IO.File.ReadAllLines(backup))
     End Sub
 
@@ -428,13 +428,13 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", "/usr/bin/true")
         Dim report As String = Path.Combine(scratch, "report.txt")
         Open()
-        form.MenuItemSeven.PerformClick()
-        form.SaveDialog.FileName = report
-        Assert.True(WhenShown(Function(open) open.GetType().Name = "DialogForm", Sub(dialog) Press(dialog, "Save"), Sub() form.MenuItemFourteen.PerformClick(), settle:=10))
+        form._registryUserMenuItem.PerformClick()
+        form._saveFileDialog.FileName = report
+        Assert.True(WhenShown(Function(open) open.GetType().Name = "DialogForm", Sub(dialog) Press(dialog, "Save"), Sub() form._exportMenuItem.PerformClick(), settle:=10))
         Dim lines As String() = IO.File.ReadAllLines(report)
         Assert.Contains(vbTab & "Item: MWRun.", lines)
-        Assert.Contains(vbTab & vbTab & form.ColumnHeaderTwo.Text & ": /usr/bin/true.", lines)
-        Assert.Equal("," & form.FileList.Items.Count, lines(lines.Length - 3))
+        Assert.Contains(vbTab & vbTab & form._targetColumn.Text & ": /usr/bin/true.", lines)
+        Assert.Equal("," & form._startupList.Items.Count, lines(lines.Length - 3))
     End Sub
 
     ''' <summary>
@@ -446,12 +446,12 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", PutFile(scratch, "tool"))
         Open()
         SelectRow("MWRun")
-        Assert.True(Answer("OK", Sub() form.MenuItemTwenty.PerformClick()))
-        Assert.True(Answer("OK", Sub() form.HeaderGroupButtonTwo.PerformClick()))
-        Assert.True(Answer("OK", Sub() form.MenuItemEleven.PerformClick()))
-        Assert.True(Answer("No", Sub() form.MenuItemTen.PerformClick()))
-        For Each quiet As Action In {Sub() form.ReportMenuItem.PerformClick(), Sub() form.DeleteMenuItem.PerformClick(), Sub() form.HelpButton.PerformClick(),
-                                     Sub() form.LinkMenuItem.PerformClick(), Sub() form.WebsiteMenuItem.PerformClick()}
+        Assert.True(Answer("OK", Sub() form._openLocationMenuItem.PerformClick()))
+        Assert.True(Answer("OK", Sub() form.searchButton.PerformClick()))
+        Assert.True(Answer("OK", Sub() form._tasksMenuItem.PerformClick()))
+        Assert.True(Answer("No", Sub() form._servicesMenuItem.PerformClick()))
+        For Each quiet As Action In {Sub() form.propertiesMenuItem.PerformClick(), Sub() form.propertiesButton.PerformClick(), Sub() form.adButton.PerformClick(),
+                                     Sub() form.supportMenuItem.PerformClick(), Sub() form.updateMenuItem.PerformClick()}
             Assert.False(Answer("OK", quiet))
         Next
     End Sub
@@ -469,7 +469,7 @@ Public Class MainWindowTests
         ' Without the database file scanning turns off and its column stays hidden.
         Open()
         Assert.False(form.IsScanEnabled)
-        Assert.Equal(0, form.ColumnHeaderSix.Width)
+        Assert.Equal(0, form._trustedColumn.Width)
         form.Close()
         ' The database holds the hash in the form the scan writes it, with the stand-in's format.
         Dim hash As String = String.Concat(MD5.Create().ComputeHash(IO.File.ReadAllBytes(listed)).Select(Function(part) part.ToString(StringLookup.GetString(-684260596)))).ToUpper()
@@ -477,16 +477,16 @@ Public Class MainWindowTests
         IO.File.WriteAllText(database, "0A;" & hash & ";0B")
         restores.Add(Sub() IO.File.Delete(database))
         Open()
-        Assert.Equal(70, form.ColumnHeaderSix.Width)
+        Assert.Equal(70, form._trustedColumn.Width)
         Assert.Equal((StringLookup.GetString(-684248943), Color.MistyRose), (Row("MWListed").SubItems(6).Text, Row("MWListed").BackColor))
         Assert.Equal(StringLookup.GetString(-684248713), Row("MWClean").SubItems(6).Text)
         SelectRow("MWListed")
-        Assert.Equal(StringLookup.GetText(-684248936), form.NoteLabel.Text)
+        Assert.Equal(StringLookup.GetText(-684248936), form._trustedLabel.Text)
         ' A listed entry is enabled again only after a Yes.
         Track(Registry.CurrentUser, DisabledKey, "MWListed")
-        form.MenuItemSixteen.PerformClick()
+        form._enableMenuItem.PerformClick()
         SelectRow("MWListed")
-        Assert.True(Answer("No", Sub() form.MenuItemSixteen.PerformClick()))
+        Assert.True(Answer("No", Sub() form._enableMenuItem.PerformClick()))
         Assert.NotNull(Registry.CurrentUser.OpenSubKey(DisabledKey).GetValue("MWListed"))
     End Sub
 
@@ -506,7 +506,7 @@ Public Class MainWindowTests
                                                                                  options.ChkEnableGuard.Checked = True
                                                                                  options.ChkGuardAlert.Checked = True
                                                                                  options.BtnOK.PerformClick()
-                                                                             End Sub, Sub() form.OptionsButton.PerformClick()))
+                                                                             End Sub, Sub() form.settingsButton.PerformClick()))
             Assert.Equal(SettingNames.SettingBing, form.SearchEngine)
             Assert.Equal(SettingNames.SettingBing, Registry.CurrentUser.OpenSubKey(OptionsKey).GetValue(SettingNames.SettingSearch))
             Assert.Equal(1, Registry.CurrentUser.OpenSubKey(GuardKey).GetValue(SettingNames.SettingGuardAlert))
@@ -516,7 +516,7 @@ Public Class MainWindowTests
             Assert.True(WhenShown(Function(open) TypeOf open Is FrmSettings, Sub(dialog)
                                                                                  CType(dialog, FrmSettings).ChkEnableGuard.Checked = False
                                                                                  CType(dialog, FrmSettings).BtnOK.PerformClick()
-                                                                             End Sub, Sub() form.AboutMenuItem.PerformClick()))
+                                                                             End Sub, Sub() form.aboutMenuItem.PerformClick()))
             Assert.Equal(0, Registry.CurrentUser.OpenSubKey(GuardKey).GetValue(SettingNames.SettingGuardItems))
             Assert.DoesNotContain("StartupGuard=" & Application.StartupPath & SettingNames.GuardFile, Rows())
             Assert.True(WaitFor(Function() Not Guards().Any(), 15))
@@ -582,13 +582,13 @@ Public Class MainWindowTests
                                           upgrade.BtnUpgrade.PerformClick()
                                           upgrade.ChkHideDlg.Checked = True
                                           upgrade.BtnNotNow.PerformClick()
-                                      End Sub, Sub() form.FilterMenuItem.PerformClick()))
+                                      End Sub, Sub() form.upgradeMenuItem.PerformClick()))
         ' A new notice, as at the next start, reads the choice back.
         MainForms.Forms.FrmUpgrade = Nothing
         Assert.True(WhenShown(notice, Sub(dialog)
                                           Assert.True(CType(dialog, FrmUpgrade).ChkHideDlg.Checked)
                                           CType(dialog, FrmUpgrade).BtnNotNow.PerformClick()
-                                      End Sub, Sub() form.FilterMenuItem.PerformClick()))
+                                      End Sub, Sub() form.upgradeMenuItem.PerformClick()))
         Registry.CurrentUser.OpenSubKey(NoticeKey, True).SetValue(StringLookup.GetString(-684248072), 0)
         Assert.True(WhenShown(notice, Sub(dialog) CType(dialog, FrmUpgrade).BtnNotNow.PerformClick(), Sub() form.Close()))
         Assert.True(form.IsDisposed)

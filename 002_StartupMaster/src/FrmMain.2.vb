@@ -60,8 +60,8 @@ Partial Public Class FrmMain
         ' The loop index is OR'ed into the flags and also passed as the list kind, so pass 0 and
         ' pass 1 each fetch and attach a matching pair.
         For index As Integer = 0 To 1
-            _stateCounts(index) = SHGetFileInfoA(String.Empty, 0, fileInfo, Marshal.SizeOf(fileInfo), &H4000 Or index)
-            SendMessageA(_startupList.Handle, &H1003, index, _stateCounts(index))
+            _imageLists(index) = SHGetFileInfoA(String.Empty, 0, fileInfo, Marshal.SizeOf(fileInfo), &H4000 Or index)
+            SendMessageA(_startupList.Handle, &H1003, index, _imageLists(index))
         Next
 
         ' Load the malware database
@@ -110,25 +110,25 @@ Partial Public Class FrmMain
 
     Private Sub RecordWidth(sender As Object, e As EventArgs) Handles Me.ResizeBegin
         ' This saves the starting width so that ResizeEnd can compare against it.
-        _itemIndex = Size.Width
+        _startWidth = Size.Width
     End Sub
 
     Private Sub ResizeColumns(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         Dim delta As Integer
         Dim newWidth As Integer = Size.Width
         Dim column As ColumnHeader
-        If newWidth > _itemIndex Then
+        If newWidth > _startWidth Then
             ' The change is split between the first two columns. Because "/" gives a Double that
             ' is rounded into an Integer, growing by 300 adds 150 to each, and growing by 301 also
             ' adds 150 (150.5 rounds to even).
-            delta = (newWidth - _itemIndex) / 2
+            delta = (newWidth - _startWidth) / 2
             column = _nameColumn
             column.Width += delta
             column = _targetColumn
             column.Width += delta
         Else
             ' An unchanged width lands here with a delta of 0.
-            delta = (_itemIndex - newWidth) / 2
+            delta = (_startWidth - newWidth) / 2
             column = _nameColumn
             column.Width -= delta
             column = _targetColumn
@@ -190,7 +190,7 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub ToggleScanPanel(sender As Object, e As EventArgs) Handles _showDetailsMenuItem.Click
+    Private Sub ToggleDetailsPanel(sender As Object, e As EventArgs) Handles _showDetailsMenuItem.Click
         If Not _showDetailsMenuItem.Checked Then
             ' Both branches move the header and resize the list by the same 93 pixels, so the
             ' list's height change undoes itself over a collapse and expand.
@@ -213,7 +213,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleScanPanelOnClick(sender As Object, e As EventArgs) Handles _collapseButton.Click
+    Private Sub ToggleDetailsPanelOnClick(sender As Object, e As EventArgs) Handles _collapseButton.Click
         ' This routes through the menu item's click so that its handlers run.
         _showDetailsMenuItem.PerformClick()
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub ShowAboutDialog(sender As Object, e As EventArgs) Handles upgradeMenuItem.Click
+    Private Sub ShowUpgradeDialog(sender As Object, e As EventArgs) Handles upgradeMenuItem.Click
         My.Forms.FrmUpgrade.ShowDialog(Me)
     End Sub
 
@@ -252,7 +252,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OpenFilterDialog(sender As Object, e As EventArgs) Handles aboutMenuItem.Click
+    Private Sub ShowAboutTab(sender As Object, e As EventArgs) Handles aboutMenuItem.Click
         My.Forms.FrmSettings.TabMain.SelectedIndex = 2
 
         If My.Forms.FrmSettings.ShowDialog(Me) = DialogResult.OK Then

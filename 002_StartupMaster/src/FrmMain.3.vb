@@ -248,14 +248,14 @@ Partial Public Class FrmMain
     Private Sub OnColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles _startupList.ColumnClick
         Dim clickedColumn As ColumnHeader = Me._startupList.Columns(e.Column)
         Dim order As SortOrder
-        If _extraColumn Is Nothing Then
+        If _sortedColumn Is Nothing Then
             order = SortOrder.Ascending
         Else
             ' Clicking the column that is already sorted flips direction: an ascending prefix
             ' turns into descending, and any other prefix turns into ascending. Clicking a
             ' different column always starts ascending.
-            If clickedColumn.Equals(_extraColumn) Then
-                If _extraColumn.Text.StartsWith(StringLookup.GetText(-684246067)) Then
+            If clickedColumn.Equals(_sortedColumn) Then
+                If _sortedColumn.Text.StartsWith(StringLookup.GetText(-684246067)) Then
                     order = System.Windows.Forms.SortOrder.Descending
                 Else
                     order = System.Windows.Forms.SortOrder.Ascending
@@ -265,13 +265,13 @@ Partial Public Class FrmMain
             End If
             ' Strips the two-character direction prefix added below. Both prefix strings must stay
             ' exactly two characters long, or header text will be cut or left with leftovers.
-            _extraColumn.Text = _extraColumn.Text.Substring(2)
+            _sortedColumn.Text = _sortedColumn.Text.Substring(2)
         End If
-        _extraColumn = clickedColumn
+        _sortedColumn = clickedColumn
         If order = SortOrder.Ascending Then
-            _extraColumn.Text = StringLookup.GetText(-684246067) + _extraColumn.Text
+            _sortedColumn.Text = StringLookup.GetText(-684246067) + _sortedColumn.Text
         Else
-            _extraColumn.Text = StringLookup.GetText(-684246062) + _extraColumn.Text
+            _sortedColumn.Text = StringLookup.GetText(-684246062) + _sortedColumn.Text
         End If
         Me._startupList.ListViewItemSorter = New ListViewColumnSorter(e.Column, order)
         Me._startupList.Sort()
@@ -312,7 +312,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAddClick(ByVal sender As Object, ByVal e As EventArgs)
         ' -1 marks that no row is selected while FrmAdd is open.
         SelectionState.SelectedIndex = -1
         If My.Forms.FrmAdd.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
@@ -323,7 +323,7 @@ Partial Public Class FrmMain
 
     <MethodImpl(MethodImplOptions.NoInlining Or MethodImplOptions.NoOptimization)>
     Private Sub OnActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles _enableButton.Click, _enableMenuItem.Click
-        ' A negative index, as set by OnSettingsClick, falls back to the first row.
+        ' A negative index, as set by OnAddClick, falls back to the first row.
         If SelectionState.SelectedIndex < 0 Then
             SelectionState.SelectedIndex = 0
         End If

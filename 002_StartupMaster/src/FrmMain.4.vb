@@ -259,7 +259,7 @@ Partial Public Class FrmMain
     ''' OriginList(0) the file is written here; for OriginList(1) and OriginList(4) regedit exports
     ''' the key.
     ''' </summary>
-    Private Sub ExportScript(ByVal e As Object, ByVal [as] As System.EventArgs) Handles backupButton.Click, backupMenuItem.Click
+    Private Sub BackupEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles backupButton.Click, backupMenuItem.Click
         If Not Directory.Exists(BackupDir) Then Directory.CreateDirectory(BackupDir)
         ' SelectionState.EntryName becomes the file name unchanged, so characters that are invalid in file names
         ' make the write throw and MsgBackupError is shown.
@@ -309,7 +309,7 @@ Partial Public Class FrmMain
 
 #Region " Open settings "
 
-    Private Sub OpenSettingsDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _editMenuItem.Click
+    Private Sub OpenEditDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _editMenuItem.Click
 
         ' The second item of cmbRegistry is preselected every time the dialog opens.
         FrmAdd.cmbRegistry.SelectedIndex = 1
@@ -323,7 +323,7 @@ Partial Public Class FrmMain
 
 #Region " Open selected item "
 
-    Private Sub OpenSelectedItem(ByVal e As Object, ByVal [as] As System.EventArgs) Handles propertiesMenuItem.Click, propertiesButton.Click
+    Private Sub ShowProperties(ByVal e As Object, ByVal [as] As System.EventArgs) Handles propertiesMenuItem.Click, propertiesButton.Click
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
         Try
@@ -337,7 +337,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub OpenHomepage(ByVal e As Object, ByVal [as] As System.EventArgs) Handles openRegMenuItem.Click, openRegButton.Click
+    Private Sub OpenInRegedit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles openRegMenuItem.Click, openRegButton.Click
 
         Try
             My.Computer.Registry.SetValue("", "", "" & SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath, Microsoft.Win32.RegistryValueKind.String)

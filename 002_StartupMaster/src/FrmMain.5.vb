@@ -218,7 +218,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnOpenHomepageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _servicesMenuItem.Click
+    Private Sub OnServicesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _servicesMenuItem.Click
         ' If the key is absent GetValue returns Nothing and & treats it as empty. Only the suffix
         ' is then tested for existence.
         Dim toolPath As String = CStr(My.Computer.Registry.GetValue(StringLookup.GetString(-684259911), StringLookup.GetString(-684260095), String.Empty)) & StringLookup.GetString(-684260074)
@@ -239,7 +239,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnOpenSystemFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles _tasksMenuItem.Click
+    Private Sub OnTasksClick(ByVal sender As Object, ByVal e As EventArgs) Handles _tasksMenuItem.Click
         Try
             ' Only Win32Exception is caught, the error Process.Start raises when the file cannot
             ' be started. Other exceptions propagate.
@@ -528,11 +528,11 @@ Partial Public Class FrmMain
         Try
             ' The file is split on semicolons only. A trailing semicolon yields an empty last
             ' entry, and line breaks stay attached to the neighbouring fingerprints.
-            _entryNames = My.Computer.FileSystem.ReadAllText(Application.StartupPath & StringLookup.GetString(-684260357)).Split(New Char() {";"c})
+            _databaseEntries = My.Computer.FileSystem.ReadAllText(Application.StartupPath & StringLookup.GetString(-684260357)).Split(New Char() {";"c})
             ' AddRange appends without clearing, so a second successful load duplicates every
-            ' entry. _loadedItems must already exist, or the call throws and the method returns
+            ' entry. _malwareHashes must already exist, or the call throws and the method returns
             ' False.
-            _loadedItems.AddRange(_entryNames)
+            _malwareHashes.AddRange(_databaseEntries)
             ' The width, note and flag change only after the file has been read and added. A
             ' failed load leaves the UI and IsDBLoaded untouched.
             _trustedColumn.Width = 70
@@ -571,7 +571,7 @@ Partial Public Class FrmMain
             ' ArrayList.IndexOf compares strings case-sensitively and exactly. The hex text is
             ' upper-cased first, so database entries must be upper case with no surrounding spaces
             ' or line breaks, or they never match.
-            Dim IndexNum As Integer = _loadedItems.IndexOf(_hexBuilder.ToString.ToUpper) ' Check if the Hash is contained in our MalwareDatabase
+            Dim IndexNum As Integer = _malwareHashes.IndexOf(_hexBuilder.ToString.ToUpper) ' Check if the Hash is contained in our MalwareDatabase
             If IndexNum = -1 Then ' File is Clean
                 Return StringLookup.GetString(-684248713)
             End If
@@ -579,7 +579,7 @@ Partial Public Class FrmMain
             Return StringLookup.GetString(-684248943) ' File is Dirty
         Catch ex As Exception
             ' Any failure returns this third marker instead of a verdict. That includes a missing
-            ' or locked file, or _md5Provider or _loadedItems never having been created. Callers
+            ' or locked file, or _md5Provider or _malwareHashes never having been created. Callers
             ' store it as-is in the scan column.
             Return StringLookup.GetString(-684260427)
         End Try

@@ -70,18 +70,18 @@ Partial Public Class FrmMain
     Friend WithEvents _editMenuItem As ToolStripMenuItem
     Friend WithEvents _runMenuItem As ToolStripMenuItem
     Friend WithEvents _openLocationMenuItem As ToolStripMenuItem
-    Private _extraColumn As ColumnHeader
-    Private _itemIndex As Integer
+    Private _sortedColumn As ColumnHeader
+    Private _startWidth As Integer
     ''' <summary>
-    ''' VB declares the upper bound, not the length, so this holds three counters at indexes 0
-    ''' to 2.
+    ''' VB declares the upper bound, not the length, so this holds three image list handles at
+    ''' indexes 0 to 2.
     ''' </summary>
-    Private _stateCounts(2) As Integer
+    Private _imageLists(2) As Integer
     Protected Friend SearchEngine As String
     Protected Friend IsScanEnabled As Boolean
     Protected Friend IsDBLoaded As Boolean
-    Private _entryNames() As String
-    Private _loadedItems As New ArrayList
+    Private _databaseEntries() As String
+    Private _malwareHashes As New ArrayList
 
     ''' <summary>
     ''' An icon handle that SHGetFileInfoA returns belongs to the caller and stays allocated

@@ -37,12 +37,12 @@ Friend Module Sources
     Friend ReadOnly RunOnceWin As String = StringLookup.GetString(-684252692)
 
     ''' <summary>
-    ''' Where ExportScript writes the .reg backups.
+    ''' Where BackupEntry writes the .reg backups.
     ''' </summary>
     Friend ReadOnly BackupDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Startup Master Backups")
 
     ''' <summary>
-    ''' Regedit's export command; ExportScript adds the quoted file and key.
+    ''' Regedit's export command; BackupEntry adds the quoted file and key.
     ''' </summary>
     Friend ReadOnly SystemRegeditPath As String = "regedit.exe /e "
 

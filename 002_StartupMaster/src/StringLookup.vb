@@ -8,7 +8,7 @@
 '               OnFormClosing writes (FrmMain.2.vb)
 '   -684248007  the same form, the key OnFormClosing writes when it finds a match (FrmMain.2.vb)
 '   -684248133  the same form, the key OnFormClosing reads before the notice (FrmMain.2.vb)
-'   -684259911  the same form, the key OnOpenHomepageClick reads (FrmMain.5.vb)
+'   -684259911  the same form, the key OnServicesClick reads (FrmMain.5.vb)
 
 ''' <summary>
 ''' The program's texts by id. GetString and GetText are one lookup under two names.

@@ -13,6 +13,10 @@ Partial Public Class FrmMain
     ''' </summary>
     Private _components As System.ComponentModel.IContainer
     Friend WithEvents _kryptonManager As KryptonManager
+    Friend WithEvents StatusBar As System.Windows.Forms.StatusStrip
+    Friend WithEvents _exportButton As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
+    Friend WithEvents _helpButton As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _deleteMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _secondSeparator As ToolStripSeparator
     Friend WithEvents _itemsCountLabel As ToolStripStatusLabel
     Friend WithEvents _mainHeader As KryptonHeader

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The messages and source types that FrmMain.4.vb shows. Where another piece asks
+''' The messages and source types that FrmMain.EntryCommands.vb shows. Where another piece asks
 ''' StringLookup for the same text, these ask it too.
 ''' </summary>
 Friend Module Language

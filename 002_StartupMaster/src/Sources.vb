@@ -1,6 +1,6 @@
 ''' <summary>
-''' The registry keys, folders and labels that FrmMain.4.vb loads, under the names it uses.
-''' Each asks StringLookup for the same key or label as the matching view in FrmMain.5.vb.
+''' The registry keys, folders and labels that FrmMain.EntryCommands.vb loads, under the names it
+''' uses. Each asks StringLookup for the same key or label as the matching view in FrmMain.Views.vb.
 ''' </summary>
 Friend Module Sources
 

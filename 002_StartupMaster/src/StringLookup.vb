@@ -5,10 +5,11 @@
 ' the form that call takes:
 '   -684247786  "<digits>|*", the save dialog's Filter (FrmMain.Designer.vb, _saveFileDialog.Filter)
 '   -684247682  "HKEY_CURRENT_USER\<digits>", the options key that OnFormLoad reads and
-'               OnFormClosing writes (FrmMain.2.vb)
-'   -684248007  the same form, the key OnFormClosing writes when it finds a match (FrmMain.2.vb)
-'   -684248133  the same form, the key OnFormClosing reads before the notice (FrmMain.2.vb)
-'   -684259911  the same form, the key OnServicesClick reads (FrmMain.5.vb)
+'               OnFormClosing writes (FrmMain.FormEvents.vb)
+'   -684248007  the same form, the key OnFormClosing writes when it finds a match
+'               (FrmMain.FormEvents.vb)
+'   -684248133  the same form, the key OnFormClosing reads before the notice (FrmMain.FormEvents.vb)
+'   -684259911  the same form, the key OnServicesClick reads (FrmMain.Views.vb)
 
 ''' <summary>
 ''' The program's texts by id. GetString and GetText are one lookup under two names.

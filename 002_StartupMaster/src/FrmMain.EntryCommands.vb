@@ -5,10 +5,6 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class FrmMain
     Inherits Form
 
-#Region " Declarations "
-
-#End Region
-
 #Region " Registry - Delete a entry "
 
     ''' <summary>
@@ -307,7 +303,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-#Region " Open settings "
+#Region " Open the edit dialog "
 
     Private Sub OpenEditDialog(ByVal e As Object, ByVal [as] As System.EventArgs) Handles _editMenuItem.Click
 
@@ -321,7 +317,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-#Region " Open selected item "
+#Region " Show properties "
 
     Private Sub ShowProperties(ByVal e As Object, ByVal [as] As System.EventArgs) Handles propertiesMenuItem.Click, propertiesButton.Click
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0

@@ -12,9 +12,6 @@ Imports System.Security.Cryptography
 Partial Public Class FrmMain
     Inherits Form
 
-#Region "Variables"
-#End Region
-
     ''' <summary>
     ''' Lists the entries of the current user's startup folders.
     ''' </summary>

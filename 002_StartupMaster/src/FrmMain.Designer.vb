@@ -523,7 +523,7 @@ Partial Class FrmMain
         'firstSeparatorButton
         '
         Me.firstSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.firstSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me.firstSeparatorButton.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.[False]
         Me.firstSeparatorButton.Text = StringLookup.GetString(-684252316)
         Me.firstSeparatorButton.UniqueName = ""
         '
@@ -539,7 +539,7 @@ Partial Class FrmMain
         '_secondSeparatorButton
         '
         Me._secondSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me._secondSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me._secondSeparatorButton.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.[False]
         Me._secondSeparatorButton.Text = StringLookup.GetString(-684252316)
         Me._secondSeparatorButton.UniqueName = ""
         '
@@ -573,7 +573,7 @@ Partial Class FrmMain
         '_thirdSeparatorButton
         '
         Me._thirdSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me._thirdSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me._thirdSeparatorButton.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.[False]
         Me._thirdSeparatorButton.Text = StringLookup.GetString(-684252316)
         Me._thirdSeparatorButton.UniqueName = ""
         '
@@ -607,7 +607,7 @@ Partial Class FrmMain
         'fourthSeparatorButton
         '
         Me.fourthSeparatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.fourthSeparatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me.fourthSeparatorButton.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.[False]
         Me.fourthSeparatorButton.Text = StringLookup.GetString(-684252316)
         Me.fourthSeparatorButton.UniqueName = ""
         '
@@ -785,7 +785,7 @@ Partial Class FrmMain
         'separatorButton
         '
         Me.separatorButton.Edge = ComponentFactory.Krypton.Toolkit.PaletteRelativeEdgeAlign.Inherit
-        Me.separatorButton.Enabled = CType(2, ComponentFactory.Krypton.Toolkit.ButtonEnabled)
+        Me.separatorButton.Enabled = ComponentFactory.Krypton.Toolkit.ButtonEnabled.[False]
         Me.separatorButton.UniqueName = ""
         '
         'FrmMain

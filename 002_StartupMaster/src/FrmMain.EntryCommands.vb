@@ -290,7 +290,7 @@ Partial Public Class FrmMain
                 ' Quotes are stripped from the file path and the key name before each is wrapped
                 ' in quotes, so neither can split the arguments. Shell does not wait, so the
                 ' message below appears before regedit finishes writing the file.
-                Shell((SystemRegeditPath & """") & path.Replace("""", "") & """ """ & line2.Replace("""", "") & """", AppWinStyle.Hide, False, -1)
+                Shell(SystemRegeditPath & """" & path.Replace("""", "") & """ """ & line2.Replace("""", "") & """", AppWinStyle.Hide, False, -1)
 
             End If
 

@@ -172,28 +172,28 @@ Partial Public Class FrmMain
     End Function
 
     Private Structure ShellExecuteInfo
-        Friend Attributes As Integer
-        Friend Kind As Integer
-        Friend Handle As IntPtr
-        Friend Title As String
-        Friend Path As String
-        Friend Location As String
-        Friend Label As String
-        Friend Flags As Integer
-        Friend Offset As IntPtr
-        Friend Length As IntPtr
-        Friend Description As String
-        Friend Token As IntPtr
-        Friend Revision As Integer
-        Friend Cookie As IntPtr
-        Friend Context As IntPtr
+        Friend cbSize As Integer
+        Friend fMask As Integer
+        Friend hwnd As IntPtr
+        Friend lpVerb As String
+        Friend lpFile As String
+        Friend lpParameters As String
+        Friend lpDirectory As String
+        Friend nShow As Integer
+        Friend hInstApp As IntPtr
+        Friend lpIDList As IntPtr
+        Friend lpClass As String
+        Friend hkeyClass As IntPtr
+        Friend dwHotKey As Integer
+        Friend hIcon As IntPtr
+        Friend hProcess As IntPtr
     End Structure
 
     Private Structure ShellFileInfo
-        Friend Code As Integer
-        Friend Count As Integer
-        Friend Index As Integer
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> <VBFixedString(260)> Friend FullName As String
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> <VBFixedString(80)> Friend ShortName As String
+        Friend hIcon As Integer
+        Friend iIcon As Integer
+        Friend dwAttributes As Integer
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> <VBFixedString(260)> Friend szDisplayName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> <VBFixedString(80)> Friend szTypeName As String
     End Structure
 End Class

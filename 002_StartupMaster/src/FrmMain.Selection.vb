@@ -54,12 +54,12 @@ Partial Public Class FrmMain
             Me._delayMenuItem.Text = StringLookup.GetText(-684249130)
         End If
         Try
-            ' With the Icon flag, shellInfo.Code receives an icon handle. When no icon is found,
+            ' With the Icon flag, shellInfo.hIcon receives an icon handle. When no icon is found,
             ' the handle is zero and Icon.FromHandle throws ArgumentException. Only that exception
             ' is caught. The bitmap is a copy, so the handle is destroyed once it is made.
             SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, flags)
-            Me._detailsPictureBox.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.Code)).ToBitmap()
-            DestroyIcon(shellInfo.Code)
+            Me._detailsPictureBox.Image = System.Drawing.Icon.FromHandle(New IntPtr(shellInfo.hIcon)).ToBitmap()
+            DestroyIcon(shellInfo.hIcon)
         Catch ex As ArgumentException
             Me._detailsPictureBox.Image = StringResources.DefaultIcon
         End Try

@@ -284,13 +284,13 @@ Partial Public Class FrmMain
                     ' shellInfo is reused for every value. A call that fills nothing leaves the
                     ' previous entry's image index in place; one that succeeds also returns an
                     ' icon handle, which only the index is wanted from, so it is destroyed.
-                    If SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
+                    If SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.hIcon)
 
-                    ' shellInfo.Count is passed as the image index into the list's image list.
-                    Dim item As New ListViewItem(valueName.Trim, shellInfo.Count)
+                    ' shellInfo.iIcon is passed as the image index into the list's image list.
+                    Dim item As New ListViewItem(valueName.Trim, shellInfo.iIcon)
                     ' Column 1 keeps the raw value data, while column 7 holds the path after
                     ' Get_TruePath, which is the one tested for existence and hashed.
-                    item.SubItems.Add((valueData)) ' 1: Path
+                    item.SubItems.Add(valueData) ' 1: Path
                     item.SubItems.Add(label) ' 2: Key
                     item.SubItems.Add(sourceType) ' 3: Reg
 
@@ -359,9 +359,9 @@ Partial Public Class FrmMain
                 ' The test is a substring match on the lower-cased text of the attribute flags.
                 ' Any entry whose flag names contain the lookup string is hidden from the list.
                 If Not entryFile.Attributes.ToString.ToLower.Contains(StringLookup.GetString(-684260393)) Then
-                    If SHGetFileInfoA(entryFile.FullName, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
+                    If SHGetFileInfoA(entryFile.FullName, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.hIcon)
 
-                    Dim fileItem As New ListViewItem(entryFile.Name, shellInfo.Count)
+                    Dim fileItem As New ListViewItem(entryFile.Name, shellInfo.iIcon)
 
                     ' Only files with the looked-up extension are resolved as shortcuts. For them
                     ' column 1 shows the resolved target, not the shortcut's own path as for other
@@ -371,7 +371,7 @@ Partial Public Class FrmMain
                     Else
                         targetPath = entryFile.FullName
                     End If
-                    fileItem.SubItems.Add((targetPath)) ' 1: Path
+                    fileItem.SubItems.Add(targetPath) ' 1: Path
 
                     fileItem.SubItems.Add(label) ' 2: Key
                     fileItem.SubItems.Add(sourceType) ' 3: Reg
@@ -406,9 +406,9 @@ Partial Public Class FrmMain
 
             For Each entryFolder As DirectoryInfo In folder.GetDirectories(StringLookup.GetString(-684252324), SearchOption.TopDirectoryOnly)
                 If Not entryFolder.Attributes.ToString.ToLower.Contains(StringLookup.GetString(-684260393)) Then
-                    If SHGetFileInfoA(entryFolder.FullName, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
+                    If SHGetFileInfoA(entryFolder.FullName, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.hIcon)
 
-                    Dim folderItem As New ListViewItem(entryFolder.Name, shellInfo.Count)
+                    Dim folderItem As New ListViewItem(entryFolder.Name, shellInfo.iIcon)
 
                     folderItem.SubItems.Add(entryFolder.FullName) ' 1: Path
                     folderItem.SubItems.Add(label) ' 2: Key
@@ -448,7 +448,7 @@ Partial Public Class FrmMain
                 ' Each subkey is reopened by its full path under LocalMachine, whatever hive the
                 ' caller had in mind. A subkey that cannot be opened or read is skipped.
                 Try
-                    Dim entryKey As RegistryKey = Registry.LocalMachine.OpenSubKey((keyPath & StringLookup.GetString(-684252332) & subKeyName), False)
+                    Dim entryKey As RegistryKey = Registry.LocalMachine.OpenSubKey(keyPath & StringLookup.GetString(-684252332) & subKeyName, False)
                     ' A missing value yields String.Empty. That row then falls through to the
                     ' invalid branch unless Get_TruePath turns it into an existing path.
                     rawPath = entryKey.GetValue(StringLookup.GetString(-684260390), String.Empty).ToString
@@ -457,9 +457,9 @@ Partial Public Class FrmMain
                     Continue For
                 End Try
                 targetPath = Get_TruePath(rawPath)
-                If SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.Code)
+                If SHGetFileInfoA(targetPath, 0, shellInfo, infoSize, infoFlags) <> 0 Then DestroyIcon(shellInfo.hIcon)
 
-                Dim item As New ListViewItem(subKeyName.Trim, shellInfo.Count)
+                Dim item As New ListViewItem(subKeyName.Trim, shellInfo.iIcon)
                 item.SubItems.Add(rawPath) ' 1: Path
                 item.SubItems.Add(label) ' 2: Key
                 ' The source type is fixed here, unlike the other builders which take it as a
@@ -507,13 +507,13 @@ Partial Public Class FrmMain
         Dim execInfo As New ShellExecuteInfo
         ' The structure's own marshalled size must be set before the call. It is computed after
         ' construction so it matches the declared layout.
-        execInfo.Attributes = Marshal.SizeOf(execInfo)
-        execInfo.Path = filePath
-        execInfo.Flags = 5
-        execInfo.Kind = 12
-        execInfo.Title = StringLookup.GetString(-684260372)
+        execInfo.cbSize = Marshal.SizeOf(execInfo)
+        execInfo.lpFile = filePath
+        execInfo.nShow = 5
+        execInfo.fMask = 12
+        execInfo.lpVerb = StringLookup.GetString(-684260372)
         ' The form handle is the owner for any window or message the shell shows.
-        execInfo.Handle = Me.Handle
+        execInfo.hwnd = Me.Handle
         ' The return value is ignored, so a failed call gives no feedback here.
         ShellExecuteEx(execInfo)
     End Sub

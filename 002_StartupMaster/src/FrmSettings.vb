@@ -220,7 +220,7 @@ Public Class FrmSettings
         For x = 0 To 3
             ' The list order is saved as Priority0 to Priority3, which ShowSettings reads back in
             ' the same order.
-            My.Computer.Registry.SetValue(Setting, SettingPriority & x, CStr(LstDelayed.Items.Item(x).ToString), Microsoft.Win32.RegistryValueKind.String)
+            My.Computer.Registry.SetValue(Setting, SettingPriority & x, LstDelayed.Items.Item(x).ToString, Microsoft.Win32.RegistryValueKind.String)
         Next
 
         If ChkMonDelStart.Checked Then

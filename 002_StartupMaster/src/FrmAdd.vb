@@ -15,7 +15,7 @@ Public Class FrmAdd
         Try
             Select Case cmbRegistry.SelectedIndex
                 Case 0, 1
-                    Using key As RegistryKey = If(cmbRegistry.SelectedIndex = 0, Registry.CurrentUser, Registry.LocalMachine).CreateSubKey(RegSubKey1)
+                    Using key As RegistryKey = If(cmbRegistry.SelectedIndex = 0, Registry.CurrentUser, Registry.LocalMachine).CreateSubKey(RunKey1)
                         key.SetValue(TxtName.Text, TxtCommand.Text, RegistryValueKind.String)
                     End Using
                 Case Else

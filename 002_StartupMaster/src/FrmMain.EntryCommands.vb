@@ -9,7 +9,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Removes the selected entry after a Yes answer. The store touched depends on SelectionState.EntryKind:
-    ''' OriginList(0) deletes a value under SelectionState.RootKey\SelectionState.KeyPath, OriginList(2) deletes a file or
+    ''' EntryKinds(0) deletes a value under SelectionState.RootKey\SelectionState.KeyPath, EntryKinds(2) deletes a file or
     ''' folder at SelectionState.FolderPath\SelectionState.EntryName, and any other origin deletes a subkey tree under
     ''' HKEY_LOCAL_MACHINE\SelectionState.KeyPath.
     ''' </summary>
@@ -27,7 +27,7 @@ Partial Public Class FrmMain
             Try
                 Dim key As RegistryKey
 
-                If SelectionState.EntryKind = Language.OriginList(0) Then
+                If SelectionState.EntryKind = Language.EntryKinds(0) Then
 
                     key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
                     ' With throwOnMissingValue False, a value that is already gone is not an
@@ -36,7 +36,7 @@ Partial Public Class FrmMain
                     key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()
 
-                ElseIf SelectionState.EntryKind = Language.OriginList(2) Then
+                ElseIf SelectionState.EntryKind = Language.EntryKinds(2) Then
 
                     If IO.File.Exists(SelectionState.FolderPath & IO.Path.DirectorySeparatorChar & SelectionState.EntryName) Then
                         IO.File.Delete(SelectionState.FolderPath & IO.Path.DirectorySeparatorChar & SelectionState.EntryName)
@@ -77,14 +77,14 @@ Partial Public Class FrmMain
 #Region " Registry - Disable and Enable "
 
     ''' <summary>
-    ''' While the button text reads MsgAction1 the entry is disabled, otherwise it is re-enabled.
-    ''' Registry values of OriginList(0) go to RegStrName on disable and to RegSubKey1 on enable.
+    ''' While the button text reads DisableText the entry is disabled, otherwise it is re-enabled.
+    ''' Registry values of EntryKinds(0) go to WinlogonKey on disable and to RunKey1 on enable.
     ''' Files and folders move between the Startup folders and SelectionState.DisabledUserFolder or SelectionState.DisabledCommonFolder.
     ''' </summary>
     Private Sub ToggleStartupEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
         If SelectionState.SelectedIndex < 0 Then SelectionState.SelectedIndex = 0
 
-        If _delayButton.Text = Language.MsgAction1 Then
+        If _delayButton.Text = Language.DisableText Then
 
             ' Disabling needs StartupMaster.dll beside the executable. Without it nothing moves,
             ' MsgBadCore is shown, and Exit Sub skips the reload.
@@ -92,11 +92,11 @@ Partial Public Class FrmMain
 
                 Try
 
-                    If SelectionState.EntryKind = Language.OriginList(0) Then
+                    If SelectionState.EntryKind = Language.EntryKinds(0) Then
 
                         ' The copy is written before the original is deleted, so a failure between
                         ' the two steps leaves the entry in both places rather than in neither.
-                        Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RegStrName, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                        Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(WinlogonKey, RegistryKeyPermissionCheck.ReadWriteSubTree)
                         key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
                         key.Close()
                         key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
@@ -158,14 +158,14 @@ Partial Public Class FrmMain
 
             Try
 
-                If SelectionState.EntryKind = Language.OriginList(0) Then
+                If SelectionState.EntryKind = Language.EntryKinds(0) Then
 
-                    ' Re-enabling writes the value under RegSubKey1 and then removes it from
-                    ' RegStrName.
-                    Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RegSubKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                    ' Re-enabling writes the value under RunKey1 and then removes it from
+                    ' WinlogonKey.
+                    Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RunKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
                     key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
                     key.Close()
-                    key = SelectionState.RootKey.OpenSubKey(RegStrName, True)
+                    key = SelectionState.RootKey.OpenSubKey(WinlogonKey, True)
                     key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()
 
@@ -252,7 +252,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Writes BackupDir\SelectionState.EntryName.reg and replaces any earlier backup with the same name. For
-    ''' OriginList(0) the file is written here; for OriginList(1) and OriginList(4) regedit exports
+    ''' EntryKinds(0) the file is written here; for EntryKinds(1) and EntryKinds(4) regedit exports
     ''' the key.
     ''' </summary>
     Private Sub BackupEntry(ByVal e As Object, ByVal [as] As System.EventArgs) Handles backupButton.Click, backupMenuItem.Click
@@ -263,7 +263,7 @@ Partial Public Class FrmMain
         If File.Exists(path) Then File.Delete(path)
 
         Try
-            If SelectionState.EntryKind = Language.OriginList(0) Then
+            If SelectionState.EntryKind = Language.EntryKinds(0) Then
 
                 ' In .reg string data, backslash and double quote are escaped with a backslash.
                 ' For example, "C:\App\a.exe" /s becomes \"C:\\App\\a.exe\" /s. Backslashes are
@@ -284,7 +284,7 @@ Partial Public Class FrmMain
                     .Close()
                 End With
 
-            ElseIf SelectionState.EntryKind = Language.OriginList(1) OrElse SelectionState.EntryKind = Language.OriginList(4) Then
+            ElseIf SelectionState.EntryKind = Language.EntryKinds(1) OrElse SelectionState.EntryKind = Language.EntryKinds(4) Then
 
                 Dim line2 As String = SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath & "\" & SelectionState.EntryName
                 ' Quotes are stripped from the file path and the key name before each is wrapped
@@ -488,47 +488,47 @@ Partial Public Class FrmMain
             _startupList.SuspendLayout()
             _startupList.Items.Clear()
 
-            AddRegistryItems(Registry.CurrentUser, RegSubKey1, StartMenu1, Language.MsgLoaded)
-            AddRegistryItems(Registry.CurrentUser, RegSubKey3, StartMenu1, Language.MsgLoaded)
+            AddRegistryItems(Registry.CurrentUser, RunKey1, UserRunLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.CurrentUser, RunKey2, UserRunLabel, Language.StatusEnabled)
 
-            AddRegistryItems(Registry.CurrentUser, RegSubKey4, StartMenu1, Language.MsgLoaded)
-            AddRegistryItems(Registry.CurrentUser, RegSubKey5, StartMenu1, Language.MsgLoaded)
-            AddRegistryItems(Registry.CurrentUser, RegSubKey6, StartMenu1, Language.MsgLoaded)
+            AddRegistryItems(Registry.CurrentUser, RunKey3, UserRunLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.CurrentUser, RunKey4, UserRunLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.CurrentUser, RunKey5, UserRunLabel, Language.StatusEnabled)
 
 
-            AddRegistryItems(Registry.LocalMachine, RegSubKey1, grpCommon, Language.MsgLoaded)
-            AddRegistryItems(Registry.LocalMachine, RegSubKey3, grpCommon, Language.MsgLoaded)
+            AddRegistryItems(Registry.LocalMachine, RunKey1, MachineRunLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.LocalMachine, RunKey2, MachineRunLabel, Language.StatusEnabled)
 
-            AddRegistryItems(Registry.LocalMachine, RegSubKey4, grpCommon, Language.MsgLoaded)
-            AddRegistryItems(Registry.LocalMachine, RegSubKey5, grpCommon, Language.MsgLoaded)
-            AddRegistryItems(Registry.LocalMachine, RegSubKey6, grpCommon, Language.MsgLoaded)
+            AddRegistryItems(Registry.LocalMachine, RunKey3, MachineRunLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.LocalMachine, RunKey4, MachineRunLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.LocalMachine, RunKey5, MachineRunLabel, Language.StatusEnabled)
 
 
             ' Reads the SID subkey under HKEY_USERS.
-            AddRegistryItems(Registry.Users, SID, UsersGroupCommon, Language.MsgLoaded)
+            AddRegistryItems(Registry.Users, SID, UsersLabel, Language.StatusEnabled)
 
-            AddRegistryItems(Registry.CurrentUser, RegStrName, StartMenu2, Language.MsgLoaded)
-            AddRegistryItems(Registry.LocalMachine, RegStrName, StartMenu2, Language.MsgLoaded)
+            AddRegistryItems(Registry.CurrentUser, WinlogonKey, UserWinlogonLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.LocalMachine, WinlogonKey, UserWinlogonLabel, Language.StatusEnabled)
 
-            AddRegistryItems(Registry.CurrentUser, RegSubKey7, RunServicesOnce, Language.MsgLoadedW)
-            AddRegistryItems(Registry.CurrentUser, RegSubKey8, RunServices, Language.MsgLoadedW)
-            AddRegistryItems(Registry.CurrentUser, RegSubKey9, RunServicesOnce, Language.MsgLoadedW)
+            AddRegistryItems(Registry.CurrentUser, DisabledKey1, UserDisabledLabel1, Language.StatusDisabled)
+            AddRegistryItems(Registry.CurrentUser, DisabledKey2, UserDisabledLabel2, Language.StatusDisabled)
+            AddRegistryItems(Registry.CurrentUser, DisabledKey3, UserDisabledLabel1, Language.StatusDisabled)
 
-            AddRegistryItems(Registry.LocalMachine, RegSubKey7, grpServices, Language.MsgLoadedW)
-            AddRegistryItems(Registry.LocalMachine, RegSubKey8, grpServices, Language.MsgLoadedW)
-            AddRegistryItems(Registry.LocalMachine, RegSubKey9, grpServices, Language.MsgLoadedW)
+            AddRegistryItems(Registry.LocalMachine, DisabledKey1, MachineDisabledLabel1, Language.StatusDisabled)
+            AddRegistryItems(Registry.LocalMachine, DisabledKey2, MachineDisabledLabel1, Language.StatusDisabled)
+            AddRegistryItems(Registry.LocalMachine, DisabledKey3, MachineDisabledLabel1, Language.StatusDisabled)
 
             AddInstalledProgramItems("", "")
             AddInstalledProgramItems("", "")
 
-            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
-            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), UserStartupLabel, Language.StatusEnabled)
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), CommonStartupLabel, Language.StatusEnabled)
 
-            AddDirectoryItems(SelectionState.DisabledUserFolder, StartupUserOFF, Language.MsgLoaded)
-            AddDirectoryItems(SelectionState.DisabledCommonFolder, StartupUserOFFCommon, Language.MsgLoaded)
+            AddDirectoryItems(SelectionState.DisabledUserFolder, UserDisabledFolderLabel, Language.StatusEnabled)
+            AddDirectoryItems(SelectionState.DisabledCommonFolder, CommonDisabledFolderLabel, Language.StatusEnabled)
 
-            AddDirectoryItems(SelectionState.UserStartupFolder, RunOnceWin, Language.MsgLoadedW)
-            AddDirectoryItems(SelectionState.CommonStartupFolder, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(SelectionState.UserStartupFolder, DelayedFolderLabel, Language.StatusDisabled)
+            AddDirectoryItems(SelectionState.CommonStartupFolder, DelayedFolderLabel, Language.StatusDisabled)
 
             _startupList.ResumeLayout()
 
@@ -560,14 +560,14 @@ Partial Public Class FrmMain
             _startupList.SuspendLayout()
             _startupList.Items.Clear()
 
-            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), StartupUser, Language.MsgLoaded)
-            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), StartupUserCommon, Language.MsgLoaded)
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.Startup), UserStartupLabel, Language.StatusEnabled)
+            AddDirectoryItems(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), CommonStartupLabel, Language.StatusEnabled)
 
-            AddDirectoryItems(SelectionState.DisabledUserFolder, StartupUserOFF, Language.MsgLoaded)
-            AddDirectoryItems(SelectionState.DisabledCommonFolder, StartupUserOFFCommon, Language.MsgLoaded)
+            AddDirectoryItems(SelectionState.DisabledUserFolder, UserDisabledFolderLabel, Language.StatusEnabled)
+            AddDirectoryItems(SelectionState.DisabledCommonFolder, CommonDisabledFolderLabel, Language.StatusEnabled)
 
-            AddDirectoryItems(SelectionState.UserStartupFolder, RunOnceWin, Language.MsgLoadedW)
-            AddDirectoryItems(SelectionState.CommonStartupFolder, RunOnceWin, Language.MsgLoadedW)
+            AddDirectoryItems(SelectionState.UserStartupFolder, DelayedFolderLabel, Language.StatusDisabled)
+            AddDirectoryItems(SelectionState.CommonStartupFolder, DelayedFolderLabel, Language.StatusDisabled)
 
             _startupList.ResumeLayout()
 

@@ -102,18 +102,18 @@ Public Class FrmSettings
 
     Private Sub ShowSettings()
         ' A missing value reads as 0, so reporting starts unchecked.
-        If CType(My.Computer.Registry.GetValue(Setting, SettingGard, 0), Integer) = 1 Then
+        If CType(My.Computer.Registry.GetValue(SettingsKey, SettingScan, 0), Integer) = 1 Then
             ChkMalware.Checked = True
         Else
             ChkMalware.Checked = False
         End If
         ' Indexes follow the combo order Bing, Ask, Google. A missing or unknown value falls back
         ' to Google.
-        If CType(My.Computer.Registry.GetValue(Setting, SettingSearch, String.Empty), String) = SettingGoogle Then
+        If CType(My.Computer.Registry.GetValue(SettingsKey, SettingSearch, String.Empty), String) = SettingGoogle Then
             CboSearchEngine.SelectedIndex = 2
-        ElseIf CType(My.Computer.Registry.GetValue(Setting, SettingSearch, String.Empty), String) = SettingAsk Then
+        ElseIf CType(My.Computer.Registry.GetValue(SettingsKey, SettingSearch, String.Empty), String) = SettingAsk Then
             CboSearchEngine.SelectedIndex = 1
-        ElseIf CType(My.Computer.Registry.GetValue(Setting, SettingSearch, String.Empty), String) = SettingBing Then
+        ElseIf CType(My.Computer.Registry.GetValue(SettingsKey, SettingSearch, String.Empty), String) = SettingBing Then
             CboSearchEngine.SelectedIndex = 0
         Else
             CboSearchEngine.SelectedIndex = 2
@@ -121,13 +121,13 @@ Public Class FrmSettings
         Try
             ' Values outside 60 to 600, or ones that do not convert, throw when assigned and fall
             ' back to 120.
-            NumDelayBefore.Value = CType(My.Computer.Registry.GetValue(Setting, SettingDelayBefore, 120), Integer)
+            NumDelayBefore.Value = CType(My.Computer.Registry.GetValue(SettingsKey, SettingDelayBefore, 120), Integer)
         Catch ex As Exception
             NumDelayBefore.Value = 120
         End Try
         Try
             ' The range here is 10 to 180. Anything else falls back to 30.
-            NumDelayBetween.Value = CType(My.Computer.Registry.GetValue(Setting, SettingDelayBetween, 30), Integer)
+            NumDelayBetween.Value = CType(My.Computer.Registry.GetValue(SettingsKey, SettingDelayBetween, 30), Integer)
         Catch ex As Exception
             NumDelayBetween.Value = 30
         End Try
@@ -135,7 +135,7 @@ Public Class FrmSettings
         Try
             ' SaveSettings reads exactly items 0 to 3, so the list must end up with four entries.
             For x = 0 To 3
-                LstDelayed.Items.Add(CType(My.Computer.Registry.GetValue(Setting, SettingPriority & x, String.Empty), String).Trim)
+                LstDelayed.Items.Add(CType(My.Computer.Registry.GetValue(SettingsKey, SettingPriority & x, String.Empty), String).Trim)
             Next
         Catch ex As Exception
             ' If a read fails, the four built-in names are used instead.
@@ -145,7 +145,7 @@ Public Class FrmSettings
 
         ' The guard shows as enabled only when its flag is 1 and the stored run path matches the
         ' guard file in this install folder. A path from another folder reads as off.
-        If CType(My.Computer.Registry.GetValue(SettingGuardLocation, SettingGuardItems, 0), Integer) = 1 AndAlso CType(My.Computer.Registry.GetValue(SettingGuardRunKey, SettingGuardPath, String.Empty), String) = Application.StartupPath & GuardFile Then
+        If CType(My.Computer.Registry.GetValue(SettingGuardLocation, SettingGuardItems, 0), Integer) = 1 AndAlso CType(My.Computer.Registry.GetValue(SettingGuardRunKey, SettingGuardName, String.Empty), String) = Application.StartupPath & GuardFile Then
             ChkEnableGuard.Checked = True
             ChkMonDelStart.Enabled = True
             ChkGuardAlert.Enabled = True
@@ -177,50 +177,50 @@ Public Class FrmSettings
     Private Sub SaveSettings()
         'Enable Scan 
         If ChkMalware.Checked Then
-            FSML.IsScanEnabled = True
-            My.Computer.Registry.SetValue(Setting, SettingGard, 1, Microsoft.Win32.RegistryValueKind.DWord)
+            MainWindow.IsScanEnabled = True
+            My.Computer.Registry.SetValue(SettingsKey, SettingScan, 1, Microsoft.Win32.RegistryValueKind.DWord)
             ' A width of 70 shows the malware column and a width of 0 hides it.
-            If FSML.IsDBLoaded Then
-                FSML._trustedColumn.Width = 70
-                FSML._trustedLabel.Visible = True
+            If MainWindow.IsDBLoaded Then
+                MainWindow._trustedColumn.Width = 70
+                MainWindow._trustedLabel.Visible = True
             Else
                 ' If the database fails to load, the registry still holds 1 and only the in-memory
                 ' flag is reset.
-                If FSML.LoadMalwareDB Then
+                If MainWindow.LoadMalwareDB Then
                 Else
-                    FSML.IsScanEnabled = False
+                    MainWindow.IsScanEnabled = False
                 End If
             End If
         Else
-            My.Computer.Registry.SetValue(Setting, SettingGard, 0, Microsoft.Win32.RegistryValueKind.DWord)
-            FSML.IsScanEnabled = False
-            FSML._trustedColumn.Width = 0
-            FSML._trustedLabel.Visible = False
+            My.Computer.Registry.SetValue(SettingsKey, SettingScan, 0, Microsoft.Win32.RegistryValueKind.DWord)
+            MainWindow.IsScanEnabled = False
+            MainWindow._trustedColumn.Width = 0
+            MainWindow._trustedLabel.Visible = False
         End If
 
         'Search Engine
         If CboSearchEngine.SelectedIndex = 0 Then
-            FSML.SearchEngine = SettingBing
-            My.Computer.Registry.SetValue(Setting, SettingSearch, SettingBing, Microsoft.Win32.RegistryValueKind.String)
+            MainWindow.SearchEngine = SettingBing
+            My.Computer.Registry.SetValue(SettingsKey, SettingSearch, SettingBing, Microsoft.Win32.RegistryValueKind.String)
         ElseIf CboSearchEngine.SelectedIndex = 1 Then
-            FSML.SearchEngine = SettingAsk
-            My.Computer.Registry.SetValue(Setting, SettingSearch, SettingAsk, Microsoft.Win32.RegistryValueKind.String)
+            MainWindow.SearchEngine = SettingAsk
+            My.Computer.Registry.SetValue(SettingsKey, SettingSearch, SettingAsk, Microsoft.Win32.RegistryValueKind.String)
         Else
-            FSML.SearchEngine = SettingGoogle
-            My.Computer.Registry.SetValue(Setting, SettingSearch, SettingGoogle, Microsoft.Win32.RegistryValueKind.String)
+            MainWindow.SearchEngine = SettingGoogle
+            My.Computer.Registry.SetValue(SettingsKey, SettingSearch, SettingGoogle, Microsoft.Win32.RegistryValueKind.String)
         End If
 
         'RunOnce Delay
-        My.Computer.Registry.SetValue(Setting, SettingDelayBefore, NumDelayBefore.Value.ToString, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue(SettingsKey, SettingDelayBefore, NumDelayBefore.Value.ToString, Microsoft.Win32.RegistryValueKind.String)
 
         'Delay Between
-        My.Computer.Registry.SetValue(Setting, SettingDelayBetween, NumDelayBetween.Value.ToString, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue(SettingsKey, SettingDelayBetween, NumDelayBetween.Value.ToString, Microsoft.Win32.RegistryValueKind.String)
 
         'Delayed Item Priority
         For x = 0 To 3
             ' The list order is saved as Priority0 to Priority3, which ShowSettings reads back in
             ' the same order.
-            My.Computer.Registry.SetValue(Setting, SettingPriority & x, LstDelayed.Items.Item(x).ToString, Microsoft.Win32.RegistryValueKind.String)
+            My.Computer.Registry.SetValue(SettingsKey, SettingPriority & x, LstDelayed.Items.Item(x).ToString, Microsoft.Win32.RegistryValueKind.String)
         Next
 
         If ChkMonDelStart.Checked Then
@@ -252,10 +252,10 @@ Public Class FrmSettings
             'Set Monitor run = yes
             My.Computer.Registry.SetValue(SettingGuardLocation, SettingGuardItems, 1, Microsoft.Win32.RegistryValueKind.DWord)
             'Save path to registry
-            My.Computer.Registry.SetValue(SettingGuardRunKey, SettingGuardPath, Application.StartupPath & GuardFile, Microsoft.Win32.RegistryValueKind.String)
+            My.Computer.Registry.SetValue(SettingGuardRunKey, SettingGuardName, Application.StartupPath & GuardFile, Microsoft.Win32.RegistryValueKind.String)
             'Execute monitor
             Try
-                System.Diagnostics.Process.Start(Application.StartupPath & GuardFile, SupValue)
+                System.Diagnostics.Process.Start(Application.StartupPath & GuardFile, GuardStartArgument)
             Catch ex As System.ComponentModel.Win32Exception
                 MessageBox.Show("Error Starting System Guard File", My.Application.Info.Description, MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, 0, False)
             End Try
@@ -266,8 +266,8 @@ Public Class FrmSettings
             'Clear path from registry
             Dim oKey As Microsoft.Win32.RegistryKey
             ' DeleteValue with False does not throw when the value is already absent.
-            oKey = (Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SettingGuardCommand, True))
-            Call oKey.DeleteValue(SettingGuardPath, False)   'Remove Key=Value from Registry
+            oKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SettingGuardRunSubKey, True)
+            Call oKey.DeleteValue(SettingGuardName, False)   'Remove Key=Value from Registry
             Call oKey.Close()
             ' Clearing the box also disables the sub-options through CheckedChanged.
             ChkEnableGuard.Checked = False
@@ -276,14 +276,14 @@ Public Class FrmSettings
             My.Computer.Registry.SetValue(SettingGuardLocation, SettingGuardItems, 0, Microsoft.Win32.RegistryValueKind.DWord)
             'Clear path from registry
             Dim oKey As Microsoft.Win32.RegistryKey
-            oKey = (Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SettingGuardCommand, True))
-            Call oKey.DeleteValue(SettingGuardPath, False)   'Remove Key=Value from Registry
+            oKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SettingGuardRunSubKey, True)
+            Call oKey.DeleteValue(SettingGuardName, False)   'Remove Key=Value from Registry
             Call oKey.Close()
             'Close Guard if open
             Dim ExploreList() As Process
             ' The guard file is started with "/close" once for each running process with this
             ' name.
-            ExploreList = Process.GetProcessesByName(SettingGardAttach)
+            ExploreList = Process.GetProcessesByName(SettingGuardProcess)
             For Each MyProcess As Process In ExploreList
                 System.Diagnostics.Process.Start(Application.StartupPath & GuardFile, "/close")
             Next

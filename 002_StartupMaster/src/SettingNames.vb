@@ -5,8 +5,8 @@
 Friend Module SettingNames
 
     ' The main window reads these two options under the same key and value names.
-    Friend ReadOnly Setting As String = StringLookup.GetString(-684247682)
-    Friend ReadOnly SettingGard As String = StringLookup.GetString(-684247878)
+    Friend ReadOnly SettingsKey As String = StringLookup.GetString(-684247682)
+    Friend ReadOnly SettingScan As String = StringLookup.GetString(-684247878)
     Friend ReadOnly SettingSearch As String = StringLookup.GetString(-684247864)
     Friend ReadOnly SettingDelayBefore As String = "Delay Before"
     Friend ReadOnly SettingDelayBetween As String = "Delay Between"
@@ -27,25 +27,25 @@ Friend Module SettingNames
     Friend ReadOnly SettingGuardLogging As String = "Guard Logging"
 
     ' The guard's run entry: the run key the main window lists, with and without its hive.
-    Friend ReadOnly SettingGuardCommand As String = RegSubKey1
-    Friend ReadOnly SettingGuardRunKey As String = "HKEY_LOCAL_MACHINE\" & SettingGuardCommand
-    Friend ReadOnly SettingGuardPath As String = "StartupGuard"
+    Friend ReadOnly SettingGuardRunSubKey As String = RunKey1
+    Friend ReadOnly SettingGuardRunKey As String = "HKEY_LOCAL_MACHINE\" & SettingGuardRunSubKey
+    Friend ReadOnly SettingGuardName As String = "StartupGuard"
 
     Friend ReadOnly GuardFile As String = IO.Path.DirectorySeparatorChar & "StartupGuard.exe"
     ''' <summary>
     ''' The argument of an ordinary guard start.
     ''' </summary>
-    Friend ReadOnly SupValue As String = "/start"
+    Friend ReadOnly GuardStartArgument As String = "/start"
     ''' <summary>
     ''' The process name a running guard is found under; Mono lists every program it runs under
     ''' its own name.
     ''' </summary>
-    Friend ReadOnly SettingGardAttach As String = If(Type.GetType("Mono.Runtime") Is Nothing, "StartupGuard", "mono-sgen")
+    Friend ReadOnly SettingGuardProcess As String = If(Type.GetType("Mono.Runtime") Is Nothing, "StartupGuard", "mono-sgen")
 
     ''' <summary>
     ''' The main window.
     ''' </summary>
-    Friend ReadOnly Property FSML As FrmMain
+    Friend ReadOnly Property MainWindow As FrmMain
         Get
             Return My.Forms.FrmMain
         End Get

@@ -5,36 +5,36 @@
 Friend Module Sources
 
     ' The run keys, read under both hives.
-    Friend ReadOnly RegSubKey1 As String = StringLookup.GetString(-684252074)
-    Friend ReadOnly RegSubKey3 As String = StringLookup.GetString(-684252286)
-    Friend ReadOnly RegSubKey4 As String = StringLookup.GetString(-684248859)
-    Friend ReadOnly RegSubKey5 As String = StringLookup.GetString(-684249012)
-    Friend ReadOnly RegSubKey6 As String = StringLookup.GetString(-684245068)
-    Friend ReadOnly StartMenu1 As String = StringLookup.GetString(-684252859)
-    Friend ReadOnly grpCommon As String = StringLookup.GetString(-684253004)
+    Friend ReadOnly RunKey1 As String = StringLookup.GetString(-684252074)
+    Friend ReadOnly RunKey2 As String = StringLookup.GetString(-684252286)
+    Friend ReadOnly RunKey3 As String = StringLookup.GetString(-684248859)
+    Friend ReadOnly RunKey4 As String = StringLookup.GetString(-684249012)
+    Friend ReadOnly RunKey5 As String = StringLookup.GetString(-684245068)
+    Friend ReadOnly UserRunLabel As String = StringLookup.GetString(-684252859)
+    Friend ReadOnly MachineRunLabel As String = StringLookup.GetString(-684253004)
 
     ' The one key read under HKEY_USERS.
     Friend ReadOnly SID As String = StringLookup.GetString(-684245356)
-    Friend ReadOnly UsersGroupCommon As String = StringLookup.GetString(-684245129)
+    Friend ReadOnly UsersLabel As String = StringLookup.GetString(-684245129)
 
     ' The Winlogon key.
-    Friend ReadOnly RegStrName As String = StringLookup.GetString(-684252230)
-    Friend ReadOnly StartMenu2 As String = StringLookup.GetString(-684253045)
+    Friend ReadOnly WinlogonKey As String = StringLookup.GetString(-684252230)
+    Friend ReadOnly UserWinlogonLabel As String = StringLookup.GetString(-684253045)
 
     ' The keys of disabled values.
-    Friend ReadOnly RegSubKey7 As String = StringLookup.GetString(-684245261)
-    Friend ReadOnly RegSubKey8 As String = StringLookup.GetString(-684245422)
-    Friend ReadOnly RegSubKey9 As String = StringLookup.GetString(-684245564)
-    Friend ReadOnly RunServicesOnce As String = StringLookup.GetString(-684245289)
-    Friend ReadOnly RunServices As String = StringLookup.GetString(-684245458)
-    Friend ReadOnly grpServices As String = StringLookup.GetString(-684245739)
+    Friend ReadOnly DisabledKey1 As String = StringLookup.GetString(-684245261)
+    Friend ReadOnly DisabledKey2 As String = StringLookup.GetString(-684245422)
+    Friend ReadOnly DisabledKey3 As String = StringLookup.GetString(-684245564)
+    Friend ReadOnly UserDisabledLabel1 As String = StringLookup.GetString(-684245289)
+    Friend ReadOnly UserDisabledLabel2 As String = StringLookup.GetString(-684245458)
+    Friend ReadOnly MachineDisabledLabel1 As String = StringLookup.GetString(-684245739)
 
     ' The folder labels.
-    Friend ReadOnly StartupUser As String = StringLookup.GetString(-684252613)
-    Friend ReadOnly StartupUserCommon As String = StringLookup.GetString(-684252724)
-    Friend ReadOnly StartupUserOFF As String = StringLookup.GetString(-684245898)
-    Friend ReadOnly StartupUserOFFCommon As String = StringLookup.GetString(-684246120)
-    Friend ReadOnly RunOnceWin As String = StringLookup.GetString(-684252692)
+    Friend ReadOnly UserStartupLabel As String = StringLookup.GetString(-684252613)
+    Friend ReadOnly CommonStartupLabel As String = StringLookup.GetString(-684252724)
+    Friend ReadOnly UserDisabledFolderLabel As String = StringLookup.GetString(-684245898)
+    Friend ReadOnly CommonDisabledFolderLabel As String = StringLookup.GetString(-684246120)
+    Friend ReadOnly DelayedFolderLabel As String = StringLookup.GetString(-684252692)
 
     ''' <summary>
     ''' Where BackupEntry writes the .reg backups.

@@ -60,7 +60,7 @@ Public Class MainWindowTests
     Public Sub New()
         ' Closing the window opens the notice unless this value is 1.
         PutValue(Registry.CurrentUser, NoticeKey, StringLookup.GetString(-684248072), 1)
-        Track(Registry.CurrentUser, OptionsKey, ViewMode, SettingNames.SettingGard)
+        Track(Registry.CurrentUser, OptionsKey, ViewMode, SettingNames.SettingScan)
         restores.Add(Sub() Directory.Delete(scratch, True))
     End Sub
 
@@ -465,7 +465,7 @@ Public Class MainWindowTests
         Dim listed As String = PutFile(scratch, "listed", "bad")
         PutValue(Registry.CurrentUser, RunKey, "MWListed", listed)
         PutValue(Registry.CurrentUser, RunKey, "MWClean", PutFile(scratch, "clean", "good"))
-        PutValue(Registry.CurrentUser, OptionsKey, SettingNames.SettingGard, 1)
+        PutValue(Registry.CurrentUser, OptionsKey, SettingNames.SettingScan, 1)
         ' Without the database file scanning turns off and its column stays hidden.
         Open()
         Assert.False(form.IsScanEnabled)
@@ -494,7 +494,7 @@ Public Class MainWindowTests
     Public Sub OptionsOKSavesStartsAndStopsTheGuardAndReloadsTheList()
         Track(Registry.CurrentUser, OptionsKey, SettingNames.SettingSearch, SettingNames.SettingDelayBefore, SettingNames.SettingDelayBetween, "Priority0", "Priority1", "Priority2", "Priority3")
         Track(Registry.CurrentUser, GuardKey, SettingNames.SettingGuardItems, SettingNames.SettingGuardStart, SettingNames.SettingGuardAlert, SettingNames.SettingGuardLogging)
-        Track(Registry.LocalMachine, SettingNames.SettingGuardCommand, SettingNames.SettingGuardPath)
+        Track(Registry.LocalMachine, SettingNames.SettingGuardRunSubKey, SettingNames.SettingGuardName)
         ' The guard keeps its baseline in its data folder.
         Keep(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".StartupGuard"))
         Open()
@@ -533,7 +533,7 @@ Public Class MainWindowTests
             PutValue(Registry.CurrentUser, OptionsKey, SettingNames.SettingPriority & x, "Group " & x)
         Next
         PutValue(Registry.CurrentUser, GuardKey, SettingNames.SettingGuardItems, 1)
-        PutValue(Registry.LocalMachine, SettingNames.SettingGuardCommand, SettingNames.SettingGuardPath, Application.StartupPath & SettingNames.GuardFile)
+        PutValue(Registry.LocalMachine, SettingNames.SettingGuardRunSubKey, SettingNames.SettingGuardName, Application.StartupPath & SettingNames.GuardFile)
         Using options As New FrmSettings
             WhenShown(Function(open) open Is options, Sub()
                                                           options.LstDelayed.SelectedIndex = 1
@@ -553,7 +553,7 @@ Public Class MainWindowTests
     ''' The running guards, found by their command line.
     ''' </summary>
     Private Shared Function Guards() As List(Of Process)
-        Return Process.GetProcessesByName(SettingNames.SettingGardAttach).Where(Function(running)
+        Return Process.GetProcessesByName(SettingNames.SettingGuardProcess).Where(Function(running)
                                                                                     Try
                                                                                         Return IO.File.ReadAllText("/proc/" & running.Id & "/cmdline").Contains("StartupGuard.exe")
                                                                                     Catch ex As IOException

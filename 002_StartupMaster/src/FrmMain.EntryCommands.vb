@@ -269,7 +269,7 @@ Partial Public Class FrmMain
                 ' For example, "C:\App\a.exe" /s becomes \"C:\\App\\a.exe\" /s. Backslashes are
                 ' doubled first; otherwise the backslashes added before the quotes would be
                 ' doubled as well.
-                Dim line1 As String = SelectionState.EntryCommand.Replace("\", "\\").Replace("""", "\""")
+                Dim escapedCommand As String = SelectionState.EntryCommand.Replace("\", "\\").Replace("""", "\""")
 
                 Dim sw As New StreamWriter(path)
                 With sw
@@ -280,17 +280,17 @@ Partial Public Class FrmMain
                     ' HKEY_CURRENT_USER, followed here by the subkey path.
                     .WriteLine("[" & SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath & "]")
                     .WriteLine("""" & SelectionState.EntryName & """=" & _
-                                    """" & line1 & """")
+                                    """" & escapedCommand & """")
                     .Close()
                 End With
 
             ElseIf SelectionState.EntryKind = Language.EntryKinds(1) OrElse SelectionState.EntryKind = Language.EntryKinds(4) Then
 
-                Dim line2 As String = SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath & "\" & SelectionState.EntryName
+                Dim keyName As String = SelectionState.RootKey.ToString & "\" & SelectionState.KeyPath & "\" & SelectionState.EntryName
                 ' Quotes are stripped from the file path and the key name before each is wrapped
                 ' in quotes, so neither can split the arguments. Shell does not wait, so the
                 ' message below appears before regedit finishes writing the file.
-                Shell(SystemRegeditPath & """" & path.Replace("""", "") & """ """ & line2.Replace("""", "") & """", AppWinStyle.Hide, False, -1)
+                Shell(SystemRegeditPath & """" & path.Replace("""", "") & """ """ & keyName.Replace("""", "") & """", AppWinStyle.Hide, False, -1)
 
             End If
 
@@ -405,9 +405,9 @@ Partial Public Class FrmMain
             ParsedReport.AppendLine(vbTab & "Item: " & _startupList.Items(i).Text & ".")
 
             ' Column 0 is already printed as the item text, and column 7 is not included.
-            For i2 As Integer = 1 To 6
+            For column As Integer = 1 To 6
                 With ParsedReport
-                    .AppendLine(vbTab & vbTab & _startupList.Columns(i2).Text & ": " & _startupList.Items(i).SubItems(i2).Text & ".")
+                    .AppendLine(vbTab & vbTab & _startupList.Columns(column).Text & ": " & _startupList.Items(i).SubItems(column).Text & ".")
                 End With
             Next
             ParsedReport.AppendLine(".")
@@ -514,9 +514,9 @@ Partial Public Class FrmMain
             AddRegistryItems(Registry.CurrentUser, DisabledKey2, UserDisabledLabel2, Language.StatusDisabled)
             AddRegistryItems(Registry.CurrentUser, DisabledKey3, UserDisabledLabel1, Language.StatusDisabled)
 
-            AddRegistryItems(Registry.LocalMachine, DisabledKey1, MachineDisabledLabel1, Language.StatusDisabled)
-            AddRegistryItems(Registry.LocalMachine, DisabledKey2, MachineDisabledLabel1, Language.StatusDisabled)
-            AddRegistryItems(Registry.LocalMachine, DisabledKey3, MachineDisabledLabel1, Language.StatusDisabled)
+            AddRegistryItems(Registry.LocalMachine, DisabledKey1, MachineDisabledLabel, Language.StatusDisabled)
+            AddRegistryItems(Registry.LocalMachine, DisabledKey2, MachineDisabledLabel, Language.StatusDisabled)
+            AddRegistryItems(Registry.LocalMachine, DisabledKey3, MachineDisabledLabel, Language.StatusDisabled)
 
             AddInstalledProgramItems("", "")
             AddInstalledProgramItems("", "")

@@ -27,7 +27,7 @@ Friend Module Sources
     Friend ReadOnly DisabledKey3 As String = StringLookup.GetString(-684245564)
     Friend ReadOnly UserDisabledLabel1 As String = StringLookup.GetString(-684245289)
     Friend ReadOnly UserDisabledLabel2 As String = StringLookup.GetString(-684245458)
-    Friend ReadOnly MachineDisabledLabel1 As String = StringLookup.GetString(-684245739)
+    Friend ReadOnly MachineDisabledLabel As String = StringLookup.GetString(-684245739)
 
     ' The folder labels.
     Friend ReadOnly UserStartupLabel As String = StringLookup.GetString(-684252613)

@@ -14,11 +14,11 @@ Friend Module AppState
     Friend Const OptionsKey As String = "HKEY_CURRENT_USER\Software\Startup-Master\Guard"
 
     ' Guard on: new entries raise a window instead of joining the baseline.
-    Friend al As Boolean
+    Friend EnableGuard As Boolean
     ' Removal watch on.
-    Friend am As Boolean
+    Friend EnableRemovalWatch As Boolean
     ' Activity log on.
-    Friend an As Boolean
+    Friend EnableLog As Boolean
     ' Alert sound on.
     Friend EnableSounds As Boolean
 

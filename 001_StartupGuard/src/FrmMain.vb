@@ -31,14 +31,14 @@ Public Class FrmMain
         components.Add(NIcon)
 
         ' The options saved by StartupMaster's settings set the guard, its icon and its menu.
-        AppState.al = AppState.SavedOption("Guard Items")
-        AppState.am = AppState.SavedOption("Guard Start")
-        AppState.an = AppState.SavedOption("Guard Logging")
+        AppState.EnableGuard = AppState.SavedOption("Guard Items")
+        AppState.EnableRemovalWatch = AppState.SavedOption("Guard Start")
+        AppState.EnableLog = AppState.SavedOption("Guard Logging")
         AppState.EnableSounds = AppState.SavedOption("Guard Alert")
-        NIcon.Icon = If(AppState.al, Resources2.aj(), Resources2.er())
-        ItmEnableGuard.Checked = AppState.al
-        ItmEnableLog.Checked = AppState.an
-        ItmOpenLog.Enabled = AppState.an
+        NIcon.Icon = If(AppState.EnableGuard, Resources2.aj(), Resources2.er())
+        ItmEnableGuard.Checked = AppState.EnableGuard
+        ItmEnableLog.Checked = AppState.EnableLog
+        ItmOpenLog.Enabled = AppState.EnableLog
         ItmPlayAlert.Checked = AppState.EnableSounds
 
         ' The baseline has to be in place before the first timer tick compares against it.
@@ -70,7 +70,7 @@ Public Class FrmMain
         'HACK: Enable/Disable the key Guard.
         If ItmEnableGuard.Checked Then
 
-            AppState.al = False
+            AppState.EnableGuard = False
 
             NIcon.Icon = Resources2.er()
 
@@ -80,7 +80,7 @@ Public Class FrmMain
 
         Else
 
-            AppState.al = True
+            AppState.EnableGuard = True
 
             NIcon.Icon = Resources2.aj()
 
@@ -104,7 +104,7 @@ Public Class FrmMain
         'HACK: Enable/Disable the activity log.
         If ItmEnableLog.Checked Then
 
-            AppState.an = False
+            AppState.EnableLog = False
 
             ' Opening the log is allowed only while logging is on.
             ItmOpenLog.Enabled = False
@@ -115,7 +115,7 @@ Public Class FrmMain
 
         Else
 
-            AppState.an = True
+            AppState.EnableLog = True
 
             ItmOpenLog.Enabled = True
 
@@ -176,7 +176,7 @@ Public Class FrmMain
             ' raising a window on every one-second tick.
             If Not AppState.AllowedValues.Contains(entry) AndAlso Not AppState.DetectedValues.Contains(entry) Then
 
-                If AppState.al Then
+                If AppState.EnableGuard Then
 
                     ' The record is split on one separator character and fields 0, 1 and 3 are
                     ' read, so a record with fewer than four fields throws
@@ -224,7 +224,7 @@ Public Class FrmMain
 
             If Not AppState.AllowedStartupFiles.Contains(entry) AndAlso Not AppState.DetectedStartupFiles.Contains(entry) Then
 
-                If AppState.al Then
+                If AppState.EnableGuard Then
 
                     Dim parts As String() = entry.Split(Chr(63))
 
@@ -256,11 +256,11 @@ Public Class FrmMain
 
         Next
 
-        ' Removals are checked only while AppState.am is set. A removal is an entry still in the
-        ' baseline (ap or au) that this tick's scan no longer found. New entries go to ar and aw,
-        ' not to the baseline, so an entry that appeared and then disappeared is never reported as
-        ' removed.
-        If AppState.am Then
+        ' Removals are checked only while AppState.EnableRemovalWatch is set. A removal is an entry
+        ' still in the baseline (ap or au) that this tick's scan no longer found. New entries go to
+        ' ar and aw, not to the baseline, so an entry that appeared and then disappeared is never
+        ' reported as removed.
+        If AppState.EnableRemovalWatch Then
 
             AppState.at.Clear()
 
@@ -273,7 +273,7 @@ Public Class FrmMain
                     ' With the guard off, a removed entry is neither reported nor added to at. It
                     ' stays in ap and is reported on the first tick after the guard is turned back
                     ' on.
-                    If AppState.al Then
+                    If AppState.EnableGuard Then
 
                         Dim parts As String() = entry.Split(Chr(63))
 
@@ -317,7 +317,7 @@ Public Class FrmMain
 
                 If Not AppState.av.Contains(entry) Then
 
-                    If AppState.al Then
+                    If AppState.EnableGuard Then
 
                         Dim parts As String() = entry.Split(Chr(63))
 

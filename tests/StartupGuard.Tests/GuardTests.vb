@@ -115,7 +115,7 @@ Public Class GuardTests
         Assert.Empty(Notices())
         Assert.Contains(AppState.AllowedValues, Function(entry) entry.StartsWith(valueName))
         ' As Enable Guard does.
-        AppState.al = True
+        AppState.EnableGuard = True
         Tick()
         Assert.Empty(Notices())
     End Sub
@@ -204,14 +204,14 @@ Public Class GuardTests
         ' Each handler saves under a hidden key name, which My.Computer.Registry refuses once the
         ' flag, the check mark and what depends on them have flipped.
         Assert.Throws(Of ArgumentException)(Sub() form.ItmEnableGuard.PerformClick())
-        Assert.True(AppState.al AndAlso form.ItmEnableGuard.Checked)
+        Assert.True(AppState.EnableGuard AndAlso form.ItmEnableGuard.Checked)
         Assert.Equal(Pixel(Resources2.aj()), Pixel(form.NIcon.Icon))
         Assert.Throws(Of ArgumentException)(Sub() form.ItmEnableLog.PerformClick())
-        Assert.True(AppState.an AndAlso form.ItmEnableLog.Checked AndAlso form.ItmOpenLog.Enabled)
+        Assert.True(AppState.EnableLog AndAlso form.ItmEnableLog.Checked AndAlso form.ItmOpenLog.Enabled)
         Assert.Throws(Of ArgumentException)(Sub() form.ItmPlayAlert.PerformClick())
         Assert.True(AppState.EnableSounds AndAlso form.ItmPlayAlert.Checked)
         Assert.Throws(Of ArgumentException)(Sub() form.ItmEnableGuard.PerformClick())
-        Assert.False(AppState.al OrElse form.ItmEnableGuard.Checked)
+        Assert.False(AppState.EnableGuard OrElse form.ItmEnableGuard.Checked)
         Assert.Equal(Pixel(Resources2.er()), Pixel(form.NIcon.Icon))
     End Sub
 

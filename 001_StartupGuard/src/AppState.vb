@@ -25,15 +25,15 @@ Friend Module AppState
     ' Registry baseline, this tick's registry scan, the new values already raised, and the
     ' baseline values this tick found removed.
     Friend AllowedValues As New List(Of String)
-    Friend aq As New List(Of String)
+    Friend ScannedValues As New List(Of String)
     Friend DetectedValues As New List(Of String)
-    Friend at As New List(Of String)
+    Friend RemovedValues As New List(Of String)
 
     ' The same four sets for the watched folders.
     Friend AllowedStartupFiles As New List(Of String)
-    Friend av As New List(Of String)
+    Friend ScannedStartupFiles As New List(Of String)
     Friend DetectedStartupFiles As New List(Of String)
-    Friend ax As New List(Of String)
+    Friend RemovedStartupFiles As New List(Of String)
 
     Friend History As New StringBuilder
 

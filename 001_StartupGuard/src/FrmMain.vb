@@ -163,17 +163,17 @@ Public Class FrmMain
     ''' </summary>
     Private Sub TmrMonitor_Tick(sender As Object, e As System.EventArgs) Handles TmrMonitor.Tick
 
-        ' aq holds only the current scan. It is cleared first so that ScanRegistry, which skips
-        ' duplicates, rebuilds it from scratch.
-        AppState.aq.Clear()
+        ' ScannedValues holds only the current scan. It is cleared first so that ScanRegistry,
+        ' which skips duplicates, rebuilds it from scratch.
+        AppState.ScannedValues.Clear()
 
         ScanRegistry()
 
-        For Each entry As String In AppState.aq
+        For Each entry As String In AppState.ScannedValues
 
-            ' An entry counts as new only if it is in neither the baseline (ap) nor the set
-            ' already alerted this session (ar). Adding it to ar below stops the same entry from
-            ' raising a window on every one-second tick.
+            ' An entry counts as new only if it is in neither the baseline (AllowedValues) nor the
+            ' set already alerted this session (DetectedValues). Adding it to DetectedValues below
+            ' stops the same entry from raising a window on every one-second tick.
             If Not AppState.AllowedValues.Contains(entry) AndAlso Not AppState.DetectedValues.Contains(entry) Then
 
                 If AppState.EnableGuard Then
@@ -216,11 +216,11 @@ Public Class FrmMain
         Next
 
         'HACK: Chacking auto start with system.
-        AppState.av.Clear()
+        AppState.ScannedStartupFiles.Clear()
 
         ScanFolders()
 
-        For Each entry As String In AppState.av
+        For Each entry As String In AppState.ScannedStartupFiles
 
             If Not AppState.AllowedStartupFiles.Contains(entry) AndAlso Not AppState.DetectedStartupFiles.Contains(entry) Then
 
@@ -257,22 +257,22 @@ Public Class FrmMain
         Next
 
         ' Removals are checked only while AppState.EnableRemovalWatch is set. A removal is an entry
-        ' still in the baseline (ap or au) that this tick's scan no longer found. New entries go to
-        ' ar and aw, not to the baseline, so an entry that appeared and then disappeared is never
-        ' reported as removed.
+        ' still in the baseline (AllowedValues or AllowedStartupFiles) that this tick's scan no
+        ' longer found. New entries go to DetectedValues and DetectedStartupFiles, not to the
+        ' baseline, so an entry that appeared and then disappeared is never reported as removed.
         If AppState.EnableRemovalWatch Then
 
-            AppState.at.Clear()
+            AppState.RemovedValues.Clear()
 
-            AppState.ax.Clear()
+            AppState.RemovedStartupFiles.Clear()
 
             For Each entry As String In AppState.AllowedValues
 
-                If Not AppState.aq.Contains(entry) Then
+                If Not AppState.ScannedValues.Contains(entry) Then
 
-                    ' With the guard off, a removed entry is neither reported nor added to at. It
-                    ' stays in ap and is reported on the first tick after the guard is turned back
-                    ' on.
+                    ' With the guard off, a removed entry is neither reported nor added to
+                    ' RemovedValues. It stays in AllowedValues and is reported on the first tick
+                    ' after the guard is turned back on.
                     If AppState.EnableGuard Then
 
                         Dim parts As String() = entry.Split(Chr(63))
@@ -294,7 +294,7 @@ Public Class FrmMain
 
                         notify.Show()
 
-                        AppState.at.Add(entry)
+                        AppState.RemovedValues.Add(entry)
 
                         ' The log line is written only for removals reported with the guard on.
                         AppState.History.AppendLine(Chr(32) & Chr(32) & Chr(32) & Chr(91) & Chr(37) & Chr(103) & Chr(114) & Chr(111) & Chr(117) & Chr(112) & Chr(32) & Chr(62) & Chr(49) & Chr(93) & Chr(32) & Chr(68) & Chr(101) & Chr(115) & Chr(107) & Chr(116) & Chr(111) & Chr(112) & Chr(32) & Chr(75) & Chr(101) & Chr(121) & Chr(32) & Chr(97) & Chr(117) & Chr(116) & Chr(111) & Chr(32) & Chr(114) & Chr(117) & Chr(110) & Chr(102) & Chr(32) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(0).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(80) & Chr(97) & Chr(116) & Chr(104) & Chr(32) & Chr(62) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(1).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(84) & Chr(105) & Chr(109) & Chr(101) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
@@ -306,8 +306,8 @@ Public Class FrmMain
             Next
 
             ' Baseline entries are dropped in a second pass rather than inside the loop above, so
-            ' ap is never changed while it is being enumerated.
-            For Each removed As String In AppState.at
+            ' AllowedValues is never changed while it is being enumerated.
+            For Each removed As String In AppState.RemovedValues
 
                 AppState.AllowedValues.Remove(removed)
 
@@ -315,7 +315,7 @@ Public Class FrmMain
 
             For Each entry As String In AppState.AllowedStartupFiles
 
-                If Not AppState.av.Contains(entry) Then
+                If Not AppState.ScannedStartupFiles.Contains(entry) Then
 
                     If AppState.EnableGuard Then
 
@@ -337,7 +337,7 @@ Public Class FrmMain
 
                         notify.Show()
 
-                        AppState.ax.Add(entry)
+                        AppState.RemovedStartupFiles.Add(entry)
 
                         AppState.History.AppendLine(Chr(32) & Chr(32) & Chr(32) & Chr(91) & Chr(37) & Chr(103) & Chr(114) & Chr(111) & Chr(117) & Chr(112) & Chr(32) & Chr(62) & Chr(49) & Chr(93) & Chr(32) & Chr(68) & Chr(101) & Chr(115) & Chr(107) & Chr(116) & Chr(111) & Chr(112) & Chr(32) & Chr(75) & Chr(101) & Chr(121) & Chr(32) & Chr(97) & Chr(117) & Chr(116) & Chr(111) & Chr(32) & Chr(114) & Chr(117) & Chr(110) & Chr(102) & Chr(32) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(0).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(80) & Chr(97) & Chr(116) & Chr(104) & Chr(32) & Chr(62) & Chr(49) & Chr(58) & Chr(49) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & Chr(34) & parts(1).Trim() & Chr(34) & Chr(44) & Chr(32) & Chr(32) & Chr(84) & Chr(105) & Chr(109) & Chr(101) & Chr(32) & Chr(58) & Chr(32) & Chr(32) & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
 
@@ -347,7 +347,7 @@ Public Class FrmMain
 
             Next
 
-            For Each removed As String In AppState.ax
+            For Each removed As String In AppState.RemovedStartupFiles
 
                 AppState.AllowedStartupFiles.Remove(removed)
 
@@ -407,17 +407,18 @@ Public Class FrmMain
 
         End If
 
-        ' While baselineLoaded is still False, these scans write into the baseline sets ap and au,
-        ' so a first run reports nothing as new. With a loaded baseline they fill aq and av, which
-        ' the first tick clears and rescans anyway.
+        ' While baselineLoaded is still False, these scans write into the baseline sets
+        ' AllowedValues and AllowedStartupFiles, so a first run reports nothing as new. With a
+        ' loaded baseline they fill ScannedValues and ScannedStartupFiles, which the first tick
+        ' clears and rescans anyway.
         ScanRegistry()
 
         ScanFolders()
 
         AppState.be()
 
-        ' From here on every scan fills the current sets aq and av, which is what the tick handler
-        ' compares against the baseline.
+        ' From here on every scan fills the current sets ScannedValues and ScannedStartupFiles,
+        ' which is what the tick handler compares against the baseline.
         If Not baselineLoaded Then
 
             baselineLoaded = True
@@ -495,9 +496,9 @@ Public Class FrmMain
                 ' twice in one scan is stored once.
                 If baselineLoaded Then
 
-                    If Not AppState.aq.Contains(record) Then
+                    If Not AppState.ScannedValues.Contains(record) Then
 
-                        AppState.aq.Add(record)
+                        AppState.ScannedValues.Add(record)
 
                     End If
 
@@ -543,9 +544,9 @@ Public Class FrmMain
 
                     If baselineLoaded Then
 
-                        If Not AppState.av.Contains(record) Then
+                        If Not AppState.ScannedStartupFiles.Contains(record) Then
 
-                            AppState.av.Add(record)
+                            AppState.ScannedStartupFiles.Add(record)
 
                         End If
 
@@ -571,9 +572,9 @@ Public Class FrmMain
 
                     If baselineLoaded Then
 
-                        If Not AppState.av.Contains(record) Then
+                        If Not AppState.ScannedStartupFiles.Contains(record) Then
 
-                            AppState.av.Add(record)
+                            AppState.ScannedStartupFiles.Add(record)
 
                         End If
 

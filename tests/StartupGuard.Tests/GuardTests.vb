@@ -28,7 +28,7 @@ Public Class GuardTests
         AppState.bc = Path.Combine(folder, "registry.xml")
         AppState.bd = Path.Combine(folder, "folders.xml")
         AppState.ay = Path.Combine(folder, "activity.txt")
-        For Each list In {AppState.AllowedValues, AppState.aq, AppState.DetectedValues, AppState.at, AppState.AllowedStartupFiles, AppState.av, AppState.DetectedStartupFiles, AppState.ax}
+        For Each list In {AppState.AllowedValues, AppState.ScannedValues, AppState.DetectedValues, AppState.RemovedValues, AppState.AllowedStartupFiles, AppState.ScannedStartupFiles, AppState.DetectedStartupFiles, AppState.RemovedStartupFiles}
             list.Clear()
         Next
         AppState.History.Clear()

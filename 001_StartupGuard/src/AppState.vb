@@ -42,15 +42,15 @@ Friend Module AppState
     Private ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".StartupGuard")
 
     ' The activity log.
-    Friend ay As String = Path.Combine(DataFolder, "Activity.txt")
+    Friend LogFile As String = Path.Combine(DataFolder, "Activity.txt")
 
     ' Two more watched folders, beside the two startup folders.
-    Friend az As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-    Friend ba As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+    Friend AppDataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+    Friend LocalAppDataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
 
     ' The saved registry and folder baselines.
-    Friend bc As String = Path.Combine(DataFolder, "RegistryBaseline.xml")
-    Friend bd As String = Path.Combine(DataFolder, "FolderBaseline.xml")
+    Friend RegistryBaselineFile As String = Path.Combine(DataFolder, "RegistryBaseline.xml")
+    Friend FolderBaselineFile As String = Path.Combine(DataFolder, "FolderBaseline.xml")
 
     ''' <summary>
     ''' One saved option; a missing value reads as off.
@@ -62,10 +62,10 @@ Friend Module AppState
     ''' <summary>
     ''' Saves the registry and folder baselines, one element for each entry.
     ''' </summary>
-    Friend Sub be()
+    Friend Sub SaveBaselines()
         Directory.CreateDirectory(DataFolder)
-        SaveEntries(bc, AllowedValues)
-        SaveEntries(bd, AllowedStartupFiles)
+        SaveEntries(RegistryBaselineFile, AllowedValues)
+        SaveEntries(FolderBaselineFile, AllowedStartupFiles)
     End Sub
 
     Private Sub SaveEntries(ByVal fileName As String, ByVal entries As List(Of String))
@@ -83,9 +83,9 @@ Friend Module AppState
     ''' <summary>
     ''' Adds the history gathered since the last call to the activity log.
     ''' </summary>
-    Friend Sub bf()
+    Friend Sub AppendLog()
         Directory.CreateDirectory(DataFolder)
-        File.AppendAllText(ay, History.ToString())
+        File.AppendAllText(LogFile, History.ToString())
         History.Clear()
     End Sub
 

@@ -49,13 +49,13 @@ Public Class FrmMain
     Private Sub ItmOpenLog_Click(sender As Object, e As System.EventArgs) Handles ItmOpenLog.Click
 
         'HACK: Opening the log.
-        AppState.bf()
+        AppState.AppendLog()
 
         ' Only Win32Exception is caught, which Process.Start raises when the file cannot be
         ' opened. Any other exception leaves this handler.
         Try
 
-            Process.Start(AppState.ay + Chr(0) + Chr(46) + Chr(108) + Chr(111) + Chr(103) + Chr(0))
+            Process.Start(AppState.LogFile + Chr(0) + Chr(46) + Chr(108) + Chr(111) + Chr(103) + Chr(0))
 
         Catch ex As System.ComponentModel.Win32Exception
 
@@ -369,7 +369,7 @@ Public Class FrmMain
 
         ' The saved baseline is used only when both XML files exist. If either is missing, neither
         ' is read and the live scan below becomes the baseline.
-        If File.Exists(AppState.bc) AndAlso File.Exists(AppState.bd) Then
+        If File.Exists(AppState.RegistryBaselineFile) AndAlso File.Exists(AppState.FolderBaselineFile) Then
 
             registryDoc = New XmlDocument
 
@@ -377,7 +377,7 @@ Public Class FrmMain
             ' files.
             registryDoc.XmlResolver = Nothing
 
-            registryDoc.Load(AppState.bc)
+            registryDoc.Load(AppState.RegistryBaselineFile)
 
             registryNodes = registryDoc.GetElementsByTagName(Chr(81) & Chr(117) & Chr(111) & Chr(114) & Chr(105) & Chr(0))
 
@@ -393,7 +393,7 @@ Public Class FrmMain
 
             folderDoc.XmlResolver = Nothing
 
-            folderDoc.Load(AppState.bd)
+            folderDoc.Load(AppState.FolderBaselineFile)
 
             folderNodes = folderDoc.GetElementsByTagName(Chr(81) & Chr(117) & Chr(111) & Chr(114) & Chr(105) & Chr(0))
 
@@ -415,7 +415,7 @@ Public Class FrmMain
 
         ScanFolders()
 
-        AppState.be()
+        AppState.SaveBaselines()
 
         ' From here on every scan fills the current sets ScannedValues and ScannedStartupFiles,
         ' which is what the tick handler compares against the baseline.
@@ -465,9 +465,9 @@ Public Class FrmMain
 
         ScanFolder(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), Chr(67) & Chr(108) & Chr(97) & Chr(115) & Chr(115) & Chr(105) & Chr(99) & Chr(0))
 
-        ScanFolder(AppState.az, Chr(86) & Chr(69) & Chr(76) & Chr(68) & Chr(79) & Chr(78) & Chr(0))
+        ScanFolder(AppState.AppDataFolder, Chr(86) & Chr(69) & Chr(76) & Chr(68) & Chr(79) & Chr(78) & Chr(0))
 
-        ScanFolder(AppState.ba, Chr(116) & Chr(104) & Chr(101) & Chr(0) & Chr(102) & Chr(97) & Chr(116) & Chr(101) & Chr(0) & Chr(97) & Chr(108) & Chr(105) & Chr(101) & Chr(110) & Chr(0) & Chr(115) & Chr(116) & Chr(97) & Chr(107) & Chr(101) & Chr(114) & Chr(0))
+        ScanFolder(AppState.LocalAppDataFolder, Chr(116) & Chr(104) & Chr(101) & Chr(0) & Chr(102) & Chr(97) & Chr(116) & Chr(101) & Chr(0) & Chr(97) & Chr(108) & Chr(105) & Chr(101) & Chr(110) & Chr(0) & Chr(115) & Chr(116) & Chr(97) & Chr(107) & Chr(101) & Chr(114) & Chr(0))
 
     End Sub
 

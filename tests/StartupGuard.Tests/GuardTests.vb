@@ -23,11 +23,11 @@ Public Class GuardTests
     Private form As FrmMain
 
     Public Sub New()
-        AppState.az = Directory.CreateDirectory(Path.Combine(folder, "az")).FullName
-        AppState.ba = Directory.CreateDirectory(Path.Combine(folder, "ba")).FullName
-        AppState.bc = Path.Combine(folder, "registry.xml")
-        AppState.bd = Path.Combine(folder, "folders.xml")
-        AppState.ay = Path.Combine(folder, "activity.txt")
+        AppState.AppDataFolder = Directory.CreateDirectory(Path.Combine(folder, "appdata")).FullName
+        AppState.LocalAppDataFolder = Directory.CreateDirectory(Path.Combine(folder, "localappdata")).FullName
+        AppState.RegistryBaselineFile = Path.Combine(folder, "registry.xml")
+        AppState.FolderBaselineFile = Path.Combine(folder, "folders.xml")
+        AppState.LogFile = Path.Combine(folder, "activity.txt")
         For Each list In {AppState.AllowedValues, AppState.ScannedValues, AppState.DetectedValues, AppState.RemovedValues, AppState.AllowedStartupFiles, AppState.ScannedStartupFiles, AppState.DetectedStartupFiles, AppState.RemovedStartupFiles}
             list.Clear()
         Next
@@ -66,7 +66,7 @@ Public Class GuardTests
     End Sub
 
     Private Function Drop(name As String) As String
-        Dim fileName = Path.Combine(AppState.az, name)
+        Dim fileName = Path.Combine(AppState.AppDataFolder, name)
         File.WriteAllText(fileName, "")
         Return fileName
     End Function
@@ -87,8 +87,8 @@ Public Class GuardTests
         Assert.True(form.ItmEnableGuard.Checked AndAlso form.ItmEnableLog.Checked AndAlso form.ItmOpenLog.Enabled)
         Assert.False(form.ItmPlayAlert.Checked)
         Assert.Contains(AppState.AllowedStartupFiles, Function(entry) entry.StartsWith("present.desktop"))
-        Assert.Contains("present.desktop", File.ReadAllText(AppState.bd))
-        Assert.True(File.Exists(AppState.bc))
+        Assert.Contains("present.desktop", File.ReadAllText(AppState.FolderBaselineFile))
+        Assert.True(File.Exists(AppState.RegistryBaselineFile))
     End Sub
 
     <Fact>
@@ -185,7 +185,7 @@ Public Class GuardTests
         Assert.False(Notices().Single().BtnUndo.Visible)
         Assert.DoesNotContain(AppState.AllowedStartupFiles, Function(entry) entry.StartsWith("r?s"))
         ' The log line quotes field 1, which ends with the path up to the file name's "?".
-        Assert.Contains(Path.Combine(AppState.az, "r"), AppState.History.ToString())
+        Assert.Contains(Path.Combine(AppState.AppDataFolder, "r"), AppState.History.ToString())
     End Sub
 
     <Fact>
@@ -229,7 +229,7 @@ Public Class GuardTests
             closer.Start()
             form.ItmOpenLog.PerformClick()
         End Using
-        Assert.Contains("guard test line", File.ReadAllText(AppState.ay))
+        Assert.Contains("guard test line", File.ReadAllText(AppState.LogFile))
     End Sub
 
     <Fact>

@@ -425,7 +425,7 @@ Public Class FrmMain
 
         End If
 
-        AppState.History.AppendLine("" & DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
+        AppState.History.AppendLine(DateTime.Now.ToString & Chr(34) & Chr(13) & Chr(10))
 
     End Sub
 

@@ -14,26 +14,26 @@ Friend Module AppState
     Friend Const OptionsKey As String = "HKEY_CURRENT_USER\Software\Startup-Master\Guard"
 
     ' Guard on: new entries raise a window instead of joining the baseline.
-    Friend al As Boolean
+    Friend EnableGuard As Boolean
     ' Removal watch on.
-    Friend am As Boolean
+    Friend EnableRemovalWatch As Boolean
     ' Activity log on.
-    Friend an As Boolean
+    Friend EnableLog As Boolean
     ' Alert sound on.
     Friend EnableSounds As Boolean
 
     ' Registry baseline, this tick's registry scan, the new values already raised, and the
     ' baseline values this tick found removed.
     Friend AllowedValues As New List(Of String)
-    Friend aq As New List(Of String)
+    Friend ScannedValues As New List(Of String)
     Friend DetectedValues As New List(Of String)
-    Friend at As New List(Of String)
+    Friend RemovedValues As New List(Of String)
 
     ' The same four sets for the watched folders.
     Friend AllowedStartupFiles As New List(Of String)
-    Friend av As New List(Of String)
+    Friend ScannedStartupFiles As New List(Of String)
     Friend DetectedStartupFiles As New List(Of String)
-    Friend ax As New List(Of String)
+    Friend RemovedStartupFiles As New List(Of String)
 
     Friend History As New StringBuilder
 
@@ -42,15 +42,15 @@ Friend Module AppState
     Private ReadOnly DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".StartupGuard")
 
     ' The activity log.
-    Friend ay As String = Path.Combine(DataFolder, "Activity.txt")
+    Friend LogFile As String = Path.Combine(DataFolder, "Activity.txt")
 
     ' Two more watched folders, beside the two startup folders.
-    Friend az As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-    Friend ba As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+    Friend AppDataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+    Friend LocalAppDataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
 
     ' The saved registry and folder baselines.
-    Friend bc As String = Path.Combine(DataFolder, "RegistryBaseline.xml")
-    Friend bd As String = Path.Combine(DataFolder, "FolderBaseline.xml")
+    Friend RegistryBaselineFile As String = Path.Combine(DataFolder, "RegistryBaseline.xml")
+    Friend FolderBaselineFile As String = Path.Combine(DataFolder, "FolderBaseline.xml")
 
     ''' <summary>
     ''' One saved option; a missing value reads as off.
@@ -62,10 +62,10 @@ Friend Module AppState
     ''' <summary>
     ''' Saves the registry and folder baselines, one element for each entry.
     ''' </summary>
-    Friend Sub be()
+    Friend Sub SaveBaselines()
         Directory.CreateDirectory(DataFolder)
-        SaveEntries(bc, AllowedValues)
-        SaveEntries(bd, AllowedStartupFiles)
+        SaveEntries(RegistryBaselineFile, AllowedValues)
+        SaveEntries(FolderBaselineFile, AllowedStartupFiles)
     End Sub
 
     Private Sub SaveEntries(ByVal fileName As String, ByVal entries As List(Of String))
@@ -83,9 +83,9 @@ Friend Module AppState
     ''' <summary>
     ''' Adds the history gathered since the last call to the activity log.
     ''' </summary>
-    Friend Sub bf()
+    Friend Sub AppendLog()
         Directory.CreateDirectory(DataFolder)
-        File.AppendAllText(ay, History.ToString())
+        File.AppendAllText(LogFile, History.ToString())
         History.Clear()
     End Sub
 

@@ -23,12 +23,12 @@ Public Class GuardTests
     Private form As FrmMain
 
     Public Sub New()
-        AppState.az = Directory.CreateDirectory(Path.Combine(folder, "az")).FullName
-        AppState.ba = Directory.CreateDirectory(Path.Combine(folder, "ba")).FullName
-        AppState.bc = Path.Combine(folder, "registry.xml")
-        AppState.bd = Path.Combine(folder, "folders.xml")
-        AppState.ay = Path.Combine(folder, "activity.txt")
-        For Each list In {AppState.AllowedValues, AppState.aq, AppState.DetectedValues, AppState.at, AppState.AllowedStartupFiles, AppState.av, AppState.DetectedStartupFiles, AppState.ax}
+        AppState.AppDataFolder = Directory.CreateDirectory(Path.Combine(folder, "appdata")).FullName
+        AppState.LocalAppDataFolder = Directory.CreateDirectory(Path.Combine(folder, "localappdata")).FullName
+        AppState.RegistryBaselineFile = Path.Combine(folder, "registry.xml")
+        AppState.FolderBaselineFile = Path.Combine(folder, "folders.xml")
+        AppState.LogFile = Path.Combine(folder, "activity.txt")
+        For Each list In {AppState.AllowedValues, AppState.ScannedValues, AppState.DetectedValues, AppState.RemovedValues, AppState.AllowedStartupFiles, AppState.ScannedStartupFiles, AppState.DetectedStartupFiles, AppState.RemovedStartupFiles}
             list.Clear()
         Next
         AppState.History.Clear()
@@ -66,7 +66,7 @@ Public Class GuardTests
     End Sub
 
     Private Function Drop(name As String) As String
-        Dim fileName = Path.Combine(AppState.az, name)
+        Dim fileName = Path.Combine(AppState.AppDataFolder, name)
         File.WriteAllText(fileName, "")
         Return fileName
     End Function
@@ -87,8 +87,8 @@ Public Class GuardTests
         Assert.True(form.ItmEnableGuard.Checked AndAlso form.ItmEnableLog.Checked AndAlso form.ItmOpenLog.Enabled)
         Assert.False(form.ItmPlayAlert.Checked)
         Assert.Contains(AppState.AllowedStartupFiles, Function(entry) entry.StartsWith("present.desktop"))
-        Assert.Contains("present.desktop", File.ReadAllText(AppState.bd))
-        Assert.True(File.Exists(AppState.bc))
+        Assert.Contains("present.desktop", File.ReadAllText(AppState.FolderBaselineFile))
+        Assert.True(File.Exists(AppState.RegistryBaselineFile))
     End Sub
 
     <Fact>
@@ -115,7 +115,7 @@ Public Class GuardTests
         Assert.Empty(Notices())
         Assert.Contains(AppState.AllowedValues, Function(entry) entry.StartsWith(valueName))
         ' As Enable Guard does.
-        AppState.al = True
+        AppState.EnableGuard = True
         Tick()
         Assert.Empty(Notices())
     End Sub
@@ -185,7 +185,7 @@ Public Class GuardTests
         Assert.False(Notices().Single().BtnUndo.Visible)
         Assert.DoesNotContain(AppState.AllowedStartupFiles, Function(entry) entry.StartsWith("r?s"))
         ' The log line quotes field 1, which ends with the path up to the file name's "?".
-        Assert.Contains(Path.Combine(AppState.az, "r"), AppState.History.ToString())
+        Assert.Contains(Path.Combine(AppState.AppDataFolder, "r"), AppState.History.ToString())
     End Sub
 
     <Fact>
@@ -204,14 +204,14 @@ Public Class GuardTests
         ' Each handler saves under a hidden key name, which My.Computer.Registry refuses once the
         ' flag, the check mark and what depends on them have flipped.
         Assert.Throws(Of ArgumentException)(Sub() form.ItmEnableGuard.PerformClick())
-        Assert.True(AppState.al AndAlso form.ItmEnableGuard.Checked)
+        Assert.True(AppState.EnableGuard AndAlso form.ItmEnableGuard.Checked)
         Assert.Equal(Pixel(Resources2.aj()), Pixel(form.NIcon.Icon))
         Assert.Throws(Of ArgumentException)(Sub() form.ItmEnableLog.PerformClick())
-        Assert.True(AppState.an AndAlso form.ItmEnableLog.Checked AndAlso form.ItmOpenLog.Enabled)
+        Assert.True(AppState.EnableLog AndAlso form.ItmEnableLog.Checked AndAlso form.ItmOpenLog.Enabled)
         Assert.Throws(Of ArgumentException)(Sub() form.ItmPlayAlert.PerformClick())
         Assert.True(AppState.EnableSounds AndAlso form.ItmPlayAlert.Checked)
         Assert.Throws(Of ArgumentException)(Sub() form.ItmEnableGuard.PerformClick())
-        Assert.False(AppState.al OrElse form.ItmEnableGuard.Checked)
+        Assert.False(AppState.EnableGuard OrElse form.ItmEnableGuard.Checked)
         Assert.Equal(Pixel(Resources2.er()), Pixel(form.NIcon.Icon))
     End Sub
 
@@ -229,7 +229,7 @@ Public Class GuardTests
             closer.Start()
             form.ItmOpenLog.PerformClick()
         End Using
-        Assert.Contains("guard test line", File.ReadAllText(AppState.ay))
+        Assert.Contains("guard test line", File.ReadAllText(AppState.LogFile))
     End Sub
 
     <Fact>

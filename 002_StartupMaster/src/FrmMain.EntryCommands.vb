@@ -78,7 +78,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' While the button text reads DisableText the entry is disabled, otherwise it is re-enabled.
-    ''' Registry values of EntryKinds(0) go to WinlogonKey on disable and to RunKey1 on enable.
+    ''' Registry values of EntryKinds(0) go to DelayedKey on disable and to RunKey1 on enable.
     ''' Files and folders move between the Startup folders and SelectionState.DisabledUserFolder or SelectionState.DisabledCommonFolder.
     ''' </summary>
     Private Sub ToggleStartupEntry(ByVal e As Object, ByVal [as] As System.EventArgs)
@@ -96,7 +96,7 @@ Partial Public Class FrmMain
 
                         ' The copy is written before the original is deleted, so a failure between
                         ' the two steps leaves the entry in both places rather than in neither.
-                        Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(WinlogonKey, RegistryKeyPermissionCheck.ReadWriteSubTree)
+                        Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(DelayedKey, RegistryKeyPermissionCheck.ReadWriteSubTree)
                         key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
                         key.Close()
                         key = SelectionState.RootKey.OpenSubKey(SelectionState.KeyPath, True)
@@ -161,11 +161,11 @@ Partial Public Class FrmMain
                 If SelectionState.EntryKind = Language.EntryKinds(0) Then
 
                     ' Re-enabling writes the value under RunKey1 and then removes it from
-                    ' WinlogonKey.
+                    ' DelayedKey.
                     Dim key As RegistryKey = SelectionState.RootKey.CreateSubKey(RunKey1, RegistryKeyPermissionCheck.ReadWriteSubTree)
                     key.SetValue(SelectionState.EntryName, SelectionState.EntryCommand, Microsoft.Win32.RegistryValueKind.String)
                     key.Close()
-                    key = SelectionState.RootKey.OpenSubKey(WinlogonKey, True)
+                    key = SelectionState.RootKey.OpenSubKey(DelayedKey, True)
                     key.DeleteValue(SelectionState.EntryName, False)
                     key.Close()
 
@@ -507,8 +507,8 @@ Partial Public Class FrmMain
             ' Reads the SID subkey under HKEY_USERS.
             AddRegistryItems(Registry.Users, SID, UsersLabel, Language.StatusEnabled)
 
-            AddRegistryItems(Registry.CurrentUser, WinlogonKey, UserWinlogonLabel, Language.StatusEnabled)
-            AddRegistryItems(Registry.LocalMachine, WinlogonKey, UserWinlogonLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.CurrentUser, DelayedKey, UserDelayedLabel, Language.StatusEnabled)
+            AddRegistryItems(Registry.LocalMachine, DelayedKey, UserDelayedLabel, Language.StatusEnabled)
 
             AddRegistryItems(Registry.CurrentUser, DisabledKey1, UserDisabledLabel1, Language.StatusDisabled)
             AddRegistryItems(Registry.CurrentUser, DisabledKey2, UserDisabledLabel2, Language.StatusDisabled)

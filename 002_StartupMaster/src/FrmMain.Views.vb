@@ -187,9 +187,9 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Lists the Winlogon entries.
+    ''' Lists the delayed startup entries, from the registry and the delayed folders.
     ''' </summary>
-    Private Sub OnWinlogonChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _delayedStartupMenuItem.Click
+    Private Sub OnDelayedStartupChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _delayedStartupMenuItem.Click
         If Not _delayedStartupMenuItem.Checked Then
             _startupList.SuspendLayout()
             _startupList.Items.Clear()

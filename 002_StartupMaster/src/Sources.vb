@@ -17,9 +17,9 @@ Friend Module Sources
     Friend ReadOnly SID As String = StringLookup.GetString(-684245356)
     Friend ReadOnly UsersLabel As String = StringLookup.GetString(-684245129)
 
-    ' The Winlogon key.
-    Friend ReadOnly WinlogonKey As String = StringLookup.GetString(-684252230)
-    Friend ReadOnly UserWinlogonLabel As String = StringLookup.GetString(-684253045)
+    ' The key of delayed registry entries.
+    Friend ReadOnly DelayedKey As String = StringLookup.GetString(-684252230)
+    Friend ReadOnly UserDelayedLabel As String = StringLookup.GetString(-684253045)
 
     ' The keys of disabled values.
     Friend ReadOnly DisabledKey1 As String = StringLookup.GetString(-684245261)

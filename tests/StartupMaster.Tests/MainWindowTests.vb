@@ -28,7 +28,7 @@ Public Class MainWindowTests
 
         Public Sub New()
             For Each hive As RegistryKey In {Registry.CurrentUser, Registry.LocalMachine}
-                For Each key As String In {RunKey, DisabledKey, WinlogonKey, OptionsKey, NoticeKey, "Software\Startup-Master"}
+                For Each key As String In {RunKey, DisabledKey, DelayedKey, OptionsKey, NoticeKey, "Software\Startup-Master"}
                     If hive.OpenSubKey(key) Is Nothing Then made.Add((hive, key))
                 Next
             Next
@@ -41,7 +41,7 @@ Public Class MainWindowTests
 
     Private Shared ReadOnly RunKey As String = StringLookup.GetString(-684252074)
     Private Shared ReadOnly DisabledKey As String = StringLookup.GetString(-684245261)
-    Private Shared ReadOnly WinlogonKey As String = StringLookup.GetString(-684252230)
+    Private Shared ReadOnly DelayedKey As String = StringLookup.GetString(-684252230)
     Private Shared ReadOnly OptionsKey As String = StringLookup.GetString(-684247682).Substring(18)
     Private Shared ReadOnly ViewMode As String = StringLookup.GetString(-684248034)
     Private Shared ReadOnly NoticeKey As String = StringLookup.GetString(-684248133).Substring(18)
@@ -227,15 +227,15 @@ Public Class MainWindowTests
         PutValue(Registry.CurrentUser, RunKey, "MWRun", "/usr/bin/true")
         PutValue(Registry.CurrentUser, DisabledKey, "MWOff", "/usr/bin/true")
         PutValue(Registry.LocalMachine, RunKey, "MWMachine", "/usr/bin/true")
-        PutValue(Registry.CurrentUser, WinlogonKey, "MWLogon", "/usr/bin/true")
+        PutValue(Registry.CurrentUser, DelayedKey, "MWDelayed", "/usr/bin/true")
         Dim delayed As String = FolderEntry & "=" & PutFile(SelectionState.UserStartupFolder)
         Dim off As String = FolderEntry & "=" & PutFile(SelectionState.DisabledUserFolder)
-        Dim run = "MWRun=/usr/bin/true", offValue = "MWOff=/usr/bin/true", machine = "MWMachine=/usr/bin/true", logon = "MWLogon=/usr/bin/true"
-        Dim ours As String() = {run, offValue, machine, logon, delayed, off}
+        Dim run = "MWRun=/usr/bin/true", offValue = "MWOff=/usr/bin/true", machine = "MWMachine=/usr/bin/true", delayedValue = "MWDelayed=/usr/bin/true"
+        Dim ours As String() = {run, offValue, machine, delayedValue, delayed, off}
         Open()
         For Each view In {(form._allStartupMenuItem, ours), (form._registryUserMenuItem, {run, offValue}), (form._registryAllUsersMenuItem, {machine}),
-                          (form._registryMenuItem, {run, offValue, machine, logon}), (form._startupDirUserMenuItem, {delayed, off}),
-                          (form._startupDirMenuItem, {delayed, off}), (form._delayedStartupMenuItem, {logon, delayed}), (form._startupDirAllUsersMenuItem, New String() {})}
+                          (form._registryMenuItem, {run, offValue, machine, delayedValue}), (form._startupDirUserMenuItem, {delayed, off}),
+                          (form._startupDirMenuItem, {delayed, off}), (form._delayedStartupMenuItem, {delayedValue, delayed}), (form._startupDirAllUsersMenuItem, New String() {})}
             view.Item1.PerformClick()
             Assert.True(view.Item1.Checked)
             Assert.Equal(view.Item2.OrderBy(Function(text) text), Rows().Where(Function(text) ours.Contains(text)).OrderBy(Function(text) text))
